@@ -19,6 +19,18 @@ Public Class ClickEvent
     ''' This gets the time at which the ClickEvent object was created. Since ClickEvent objects are automatically generated the TimeStamp is a good indication of when the <see cref="LorroNex.ClickEvent">ClickEvent</see> object occured.
     ''' </summary>
     Public Property TimeStamp As Date
+    ''' <summary>
+    ''' The horizontal position of the click within the form's client area.
+    ''' </summary>
+    Public Property HorizontalPosition As Integer
+    ''' <summary>
+    ''' The vertical position of the click within the form's client area.
+    ''' </summary>
+    Public Property VerticalPosition As Integer
+    ''' <summary>
+    ''' A readable account of the click, such as "Clicked btnOK on frmMain".
+    ''' </summary>
+    Public Property NameInterpretted As String
 #End Region
 
 #Region "Constructors"

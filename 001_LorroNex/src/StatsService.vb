@@ -18,7 +18,11 @@ Public Class StatsService
     ''' </summary>
     Private Sub ConnectServiceViaChannelFactory()
         '' 5/1/2016 - Enabled SSL connection 
-        server = CreateServiceProxy(Of StatsServer.IStatsService)(CreateStreamingBinding(), "https://data.telemetry.example/StatsService.svc")
+        ' The address is a setting that the caller's config may override; http needs no security.
+        Dim address = My.Settings.StatsServiceAddress
+        Dim binding = CreateStreamingBinding()
+        If New Uri(address).Scheme = Uri.UriSchemeHttp Then binding.Security.Mode = BasicHttpSecurityMode.None
+        server = CreateServiceProxy(Of StatsServer.IStatsService)(binding, address)
     End Sub
 
     ''' <summary>
