@@ -241,7 +241,7 @@ Module AppUtilities
     ''' </summary>
     Public Function FormatUnit(ByVal value As Unit) As String
         ' Any display style other than Scientific uses the non-scientific text.
-        If Globals.UserPreferences.nDisplay = Globals.UnitDisplayStyle.Scientific Then
+        If GetSettings().GetUnitDisplayStyle() = Globals.UnitDisplayStyle.Scientific Then
             Return value.Scientific
         Else
             Return value.NonScientific
@@ -320,7 +320,7 @@ Module AppUtilities
             ' temp is never assigned, so this stores the default value of ConversionResponse in
             ' the global, discarding the previous response.
             Dim temp As ConversionResponse
-            Globals.ConversionResponse = temp
+            Globals.SetResponse(temp)
 
             .GetToolButtonThree().Enabled = False
             .GetFileMenuItemThree().Enabled = False
@@ -559,7 +559,7 @@ Module AppUtilities
             End If
 
             Globals.Conversion = fcr.GetRequest().GetConversion()
-            Globals.ConversionResponse = fcr
+            Globals.SetResponse(fcr)
             Globals.History.Add(dbo.GetConversionResponse())
 
             With current
@@ -600,18 +600,18 @@ Module AppUtilities
                 ' then thousand separators, then digit grouping, then the user's rounding
                 ' preference.
                 If .GetSecondCheckBox().Checked = True Then
-                    .GetNotesMemo().Text = Globals.ConversionResponse.FormatRoundedWithUnit(-1)
+                    .GetNotesMemo().Text = Globals.GetResponse().FormatRoundedWithUnit(-1)
                 ElseIf .GetThousandSeparatorCheckBox().Checked = True Then
-                    .GetNotesMemo().Text = Globals.ConversionResponse.FormatGroupedWithUnit(-1)
+                    .GetNotesMemo().Text = Globals.GetResponse().FormatGroupedWithUnit(-1)
                 ElseIf .GetDigitGroupingCheckBox().Checked = True Then
-                    .GetNotesMemo().Text = Globals.ConversionResponse.FormatFullyGroupedWithUnit(-1)
+                    .GetNotesMemo().Text = Globals.GetResponse().FormatFullyGroupedWithUnit(-1)
                 Else
                     ' With a rounding type that is neither decimal places nor significant figures,
                     ' the notes memo keeps whatever text it already had.
-                    If Globals.UserPreferences.nRoundingType = Globals.RoundingType.DecimalPlaces Then
-                        .GetNotesMemo().Text = Globals.ConversionResponse.FormatDecimalPlaces(-1)
-                    ElseIf Globals.UserPreferences.nRoundingType = Globals.RoundingType.SignificantFigures Then
-                        .GetNotesMemo().Text = Globals.ConversionResponse.FormatSignificant(-1)
+                    If GetSettings().GetRoundingType() = Globals.RoundingType.DecimalPlaces Then
+                        .GetNotesMemo().Text = Globals.GetResponse().FormatDecimalPlaces(-1)
+                    ElseIf GetSettings().GetRoundingType() = Globals.RoundingType.SignificantFigures Then
+                        .GetNotesMemo().Text = Globals.GetResponse().FormatSignificant(-1)
                     End If
                 End If
             End With

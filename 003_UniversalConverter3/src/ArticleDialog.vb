@@ -1,5 +1,17 @@
 Public Class ArticleDialog
 
+    Public Enum MessageKind
+        Digit
+        Microsoft
+        Writer
+        ThinkFree
+        Other
+        Prank
+        Bouncy
+        GoatMan
+        Spiderman
+    End Enum
+
     Public Sub New(ByVal status As MessageKind)
         InitializeComponent()
 

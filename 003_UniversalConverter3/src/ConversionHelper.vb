@@ -24,9 +24,9 @@ Public Module ConversionHelper
         sRounded = Globals.GetResponse().FormatGroupedWithUnit(-1)
       ElseIf .GetFourthCheckBox().Checked Then
         sRounded = Globals.GetResponse().FormatFullyGroupedWithUnit(-1)
-      ElseIf Globals.GetSettings().GetRoundingType() = Globals.RoundingType.DecimalPlaces Then
+      ElseIf GetSettings().GetRoundingType() = Globals.RoundingType.DecimalPlaces Then
         sRounded = Globals.GetResponse().FormatDecimalPlaces(-1)
-      ElseIf Globals.GetSettings().GetRoundingType() = Globals.RoundingType.SignificantFigures Then
+      ElseIf GetSettings().GetRoundingType() = Globals.RoundingType.SignificantFigures Then
         sRounded = Globals.GetResponse().FormatSignificant(-1)
       End If
     End With

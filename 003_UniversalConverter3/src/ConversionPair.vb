@@ -1,4 +1,5 @@
-Public Structure ConversionPair
+Namespace Conversions
+Partial Public Structure ConversionInfo
 
 #Region "Constructors"
   Public Sub New(name As String, description As String, formulas As List(Of String), conversions As ConversionItem)
@@ -56,3 +57,4 @@ Public Structure ConversionPair
     SetItem(New ConversionItem())
   End Sub
 End Structure
+End Namespace

@@ -22,20 +22,20 @@ Public Module ConversionRunner
         ' returned.
         Dim response As New ConversionResponse(request, request.GetConversion().Convert(frm, request.GetData(), request.GetConvertFrom(), request.GetConvertTo(), request.GetOtherArgs(), succeeded), succeeded)
         ' Stored first because the formatting below reads the result back through GetLastResponse.
-        Globals.SetLastResponse(response)
+        Globals.SetResponse(response)
         With frm
             ' The checkboxes take priority in this order, then the rounding option. If none
             ' applies, the memo keeps its previous text.
             If .GetSecondCheckBox().Checked Then
-                .GetNotesMemo().Text = Globals.GetLastResponse().FormatRoundedWithUnit(-1)
+                .GetNotesMemo().Text = Globals.GetResponse().FormatRoundedWithUnit(-1)
             ElseIf .GetThirdCheckBox().Checked Then
-                .GetNotesMemo().Text = Globals.GetLastResponse().FormatGroupedWithUnit(-1)
+                .GetNotesMemo().Text = Globals.GetResponse().FormatGroupedWithUnit(-1)
             ElseIf .GetFourthCheckBox().Checked Then
-                .GetNotesMemo().Text = Globals.GetLastResponse().FormatFullyGroupedWithUnit(-1)
-            ElseIf Globals.GetOptions().GetRoundingType() = Globals.RoundingType.DecimalPlaces Then
-                .GetNotesMemo().Text = Globals.GetLastResponse().FormatDecimalPlaces(-1)
-            ElseIf Globals.GetOptions().GetRoundingType() = Globals.RoundingType.SignificantFigures Then
-                .GetNotesMemo().Text = Globals.GetLastResponse().FormatSignificant(-1)
+                .GetNotesMemo().Text = Globals.GetResponse().FormatFullyGroupedWithUnit(-1)
+            ElseIf Globals.GetUserSettings().GetRoundingType() = Globals.RoundingType.DecimalPlaces Then
+                .GetNotesMemo().Text = Globals.GetResponse().FormatDecimalPlaces(-1)
+            ElseIf Globals.GetUserSettings().GetRoundingType() = Globals.RoundingType.SignificantFigures Then
+                .GetNotesMemo().Text = Globals.GetResponse().FormatSignificant(-1)
             End If
         End With
         Return response
@@ -50,7 +50,7 @@ Public Module ConversionRunner
     Private Function BuildRequest(ByVal frm As frmMainScreen) As ConversionRequest
         Dim request As ConversionRequest
         request = New ConversionRequest()
-        request.SetConversion(Globals.GetActiveConversion())
+        request.SetConversion(Globals.GetCurrentConversion())
         request.SetConvertFrom(frm.GetTargetComboBox().SelectedItem)
         request.SetConvertTo(frm.GetSourceComboBox().SelectedItem)
         request.SetData(frm.GetInputButtonEdit().Text)

@@ -1,3 +1,4 @@
+Namespace Conversions
 Public Interface IConversion
     ''' <summary>
     ''' error is ByRef, so the implementation reports failure to the caller through it,
@@ -29,3 +30,4 @@ Public Interface IConversion
 
     ReadOnly Property NeedsInternet() As Boolean
 End Interface
+End Namespace

@@ -4,7 +4,7 @@ Partial Public Interface IConversionHost
     ''' <summary>
     ''' This receives the conversion whose entry was rejected.
     ''' </summary>
-    Sub ShowInvalidEntryError(ByVal provider As Universal_Converter_3.IConversion)
+    Sub ShowInvalidEntryError(ByVal provider As Conversions.IConversion)
     Function GetVersion() As String
     ReadOnly Property InvalidEntryErrorMessage() As String
 

@@ -1,10 +1,11 @@
 Imports Universal_Converter_3.Globals
+Namespace Conversions
 
 ''' <summary>
 ''' The conversion item containing all the data of a unit
 ''' </summary>
 <Serializable()>
-Public NotInheritable Class ConversionItem
+Partial Public NotInheritable Class ConversionItem
        Private m_id As String 'ID is basically the name of the unit, you want to convert (convert m to ft -> 'm' and 'ft' are IDs)
        Private m_sifactor As Double
        Private m_convToFunc As Func(Of Object, Double)
@@ -85,6 +86,12 @@ Public NotInheritable Class ConversionItem
 	End Function
 	Public Function GetUnit() As Unit
            Return m_unit
+       End Function
+       Public Function GetBaseType() As Unit
+           Return m_unit
+       End Function
+       Public Function GetAbbreviation() As String
+           Return m_unit.Abbreviation
        End Function
 
 	''' <summary>
@@ -260,7 +267,7 @@ Public NotInheritable Class ConversionItem
 
        Public Function FormatRoundedWithUnit(ByVal len As Int32) As String
            If m_isNumerical Then
-               Return GetEngineeringString(GetCorrectValue(CDbl(m_result.GetValue), cUD.GetConvMethod, len), len) & AppUtilities.FormatUnit(m_result.GetUnit())
+               Return GetEngineeringString(GetCorrectValue(CDbl(m_result.GetValue), GetUserSettings().GetRoundingType(), len), len) & AppUtilities.FormatUnit(m_result.GetUnit())
            Else
                If m_result.GetValue Is Nothing = False Then
                    Return (m_result.GetValue.ToString & AppUtilities.FormatUnit(m_result.GetUnit()))
@@ -272,7 +279,7 @@ Public NotInheritable Class ConversionItem
 
        Public Function FormatGroupedWithUnit(ByVal len As Int32) As String
            If m_isNumerical Then
-               Return GetSeparatedString(GetCorrectValue(CDbl(m_result.GetValue), cUD.GetConvMethod, len), String.Empty) & AppUtilities.FormatUnit(m_result.GetUnit())
+               Return GetSeparatedString(GetCorrectValue(CDbl(m_result.GetValue), GetUserSettings().GetRoundingType(), len), String.Empty) & AppUtilities.FormatUnit(m_result.GetUnit())
            Else
                If m_result.GetValue Is Nothing = False Then
                    Return (m_result.GetValue.ToString & AppUtilities.FormatUnit(m_result.GetUnit()))
@@ -284,7 +291,7 @@ Public NotInheritable Class ConversionItem
 
        Public Function FormatFullyGroupedWithUnit(ByVal len As Int32) As String
            If m_isNumerical Then
-               Return GetSigNumberString(GetCorrectValue(CDbl(m_result.GetValue), cUD.GetConvMethod, len)) & AppUtilities.FormatUnit(m_result.GetUnit())
+               Return GetSigNumberString(GetCorrectValue(CDbl(m_result.GetValue), GetUserSettings().GetRoundingType(), len)) & AppUtilities.FormatUnit(m_result.GetUnit())
            Else
                If m_result.GetValue Is Nothing = False Then
                    Return (m_result.GetValue.ToString & AppUtilities.FormatUnit(m_result.GetUnit()))
@@ -311,7 +318,7 @@ Public NotInheritable Class ConversionItem
            Dim DecimalSep As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
            If CompleteString.Contains(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then CompleteString = CompleteString.TrimEnd(ChrW(48)).TrimEnd(CChar(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
            If type = RoundingType.DecimalPlaces Then
-               CompleteString = value.ToString("###################################." & If(len = -1, GetCXDecimalPlaces(), len).ToString)
+               CompleteString = value.ToString("###################################0." & New String("#"c, If(len = -1, CurrentPrecision, len)))
                If CompleteString.Contains(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then CompleteString = CompleteString.TrimEnd(ChrW(48)).TrimEnd(CChar(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
            ElseIf type = RoundingType.SignificantFigures Then
                Return GetSignificantFiguresFromDouble(value, len)
@@ -328,11 +335,11 @@ Public NotInheritable Class ConversionItem
            Dim sattr As String
 
            Dim d As Double = CDbl(CompleteString)
-           spopp = d.ToString("###############################." & AppUtilities.RepeatChar("#"c, 99) & ChrW(69) & ChrW(43) & "0")
+           spopp = d.ToString("0." & AppUtilities.RepeatChar("#"c, 99) & ChrW(69) & ChrW(43) & "0")
            spaceparr = spopp.Split(ChrW(69))
            baseNr = spaceparr(0).TrimEnd({ChrW(48), ChrW(46)})
-           If cUD.GetConvMethod = RoundingType.SignificantFigures Then
-               If len = -1 Then len = GetCXDecimalPlaces()
+           If GetUserSettings().GetRoundingType() = RoundingType.SignificantFigures Then
+               If len = -1 Then len = CurrentPrecision
                baseNr = GetSignificantFiguresFromDouble(CDbl(baseNr), len)
            End If
            exponent = spaceparr(1).Substring(0, 1)
@@ -443,7 +450,7 @@ Public NotInheritable Class ConversionItem
            Dim decimalPlaces As Int32 = 0
            Dim rounded_double As Double = 0
 
-           Dim length As Int32 = If(len = -1, GetCXDecimalPlaces(), len)
+           Dim length As Int32 = If(len = -1, CurrentPrecision, len)
 
            decimalPlaces = length - 1 - CInt(Math.Floor(Math.Log10(Math.Abs(value))))
 
@@ -459,12 +466,11 @@ Public NotInheritable Class ConversionItem
                Return 0.ToString(provider)
            End If
 
-           If (decimalPlaces > 0 AndAlso decimalPlaces < 100) Then
+           If (decimalPlaces >= 0 AndAlso decimalPlaces < 100) Then
                Return String.Format(provider, "{0:F" & decimalPlaces & "}", rounded_double)
            End If
 
-           Dim format_string As String = String.Format(provider, "{0:E}", rounded_double)
-           format_string = format_string.Substring(0, format_string.Length - 2)
+           Dim format_string As String = String.Format(provider, "{0:0." & New String("0"c, length - 1) & "E+0}", rounded_double)
            Return format_string
 
        End Function
@@ -570,3 +576,4 @@ Public NotInheritable Class ConversionItem
        End Operator
 
    End Structure
+End Namespace

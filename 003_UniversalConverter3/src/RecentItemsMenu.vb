@@ -320,4 +320,36 @@ Public NotInheritable Class RecentItemsMenu
             End Try
         End If
     End Sub
+
+    ' The names the other files call this list's methods by.
+    Public Sub EnqueueFile(ByVal fileName As String, ByVal extension As String, ByVal silentmode As Boolean)
+        AddAndSave(fileName, extension, silentmode)
+    End Sub
+
+    ''' <summary>
+    ''' Leaves fileName out of the stored list: AddAndSave writes every item but the one given as
+    ''' its extension.
+    ''' </summary>
+    Public Sub RemoveRecentFile(ByVal extension As String, ByVal fileName As String, ByVal silentmode As Boolean)
+        AddAndSave(extension, fileName, silentmode)
+    End Sub
+
+    ''' <summary>
+    ''' Stores the list again, trimmed to its maximum, without touching the menu.
+    ''' </summary>
+    Public Sub SaveQueue()
+        AddAndSave(String.Empty, String.Empty, True)
+    End Sub
+
+    Public Sub SaveUserSettingsToXml()
+        SaveQueue()
+    End Sub
+
+    Public Sub SetMaxCount(ByVal value As Integer)
+        SetMaxItems(value)
+    End Sub
+
+    Public Sub Refresh()
+        RebuildMenu()
+    End Sub
 End Class

@@ -531,9 +531,9 @@ Public Module TemplateHelper
         Dim template As String = String.Empty, templatePath As String = String.Empty, temp As String = String.Empty
 
         ' The values that will be replaced with
-        Dim data As String = CStr(Globals.GetConversionResponse().GetRequest().GetData())
-        Dim convertFrom As String = CStr(Globals.GetConversionResponse().GetRequest().GetConvertFrom())
-        Dim convertTo As String = CStr(Globals.GetConversionResponse().GetRequest().GetConvertTo())
+        Dim data As String = CStr(Globals.GetResponse().GetRequest().GetData())
+        Dim convertFrom As String = CStr(Globals.GetResponse().GetRequest().GetConvertFrom())
+        Dim convertTo As String = CStr(Globals.GetResponse().GetRequest().GetConvertTo())
 
         ' Lets get the template we are going to be using
         If String.IsNullOrWhiteSpace(templateName) OrElse templateName.Trim().ToLower() = StringTable.LookupString(73412923) Then
@@ -616,7 +616,7 @@ Public Module TemplateHelper
 
             ' lets set the converted value accordingly
             template = Replace(template, StringTable.LookupString(73456702), sourceFile)
-            template = Replace(template, StringTable.LookupString(73456754), Globals.GetCurrentCategory().Name.Replace(StringTable.LookupString(73575522), StringTable.LookupString(73412298)))
+            template = Replace(template, StringTable.LookupString(73456754), Globals.GetCurrentConversion().Name.Replace(StringTable.LookupString(73575522), StringTable.LookupString(73412298)))
             template = Replace(template, StringTable.LookupString(73457090), convertFrom.Replace(StringTable.LookupString(73575522), StringTable.LookupString(73412298)))
             template = Replace(template, StringTable.LookupString(73456914), convertTo.Replace(StringTable.LookupString(73575522), StringTable.LookupString(73412298)))
             template = Replace(template, StringTable.LookupString(73456998), data)
@@ -792,7 +792,7 @@ Public Module TemplateHelper
         If newTemplate.Contains(StringTable.LookupString(73454827)) Then
             ' Reads txtNum from the default frmMainScreen instance, then adds one of two suffixes
             ' depending on whether rounding is by decimal places.
-            newTemplate = Replace(newTemplate, StringTable.LookupString(73454827), My.Forms.frmMainScreen.txtNum.Value.ToString() & StringTable.LookupString(73578506) & If(Globals.GetOptions().GetRoundingType() = Globals.RoundingType.DecimalPlaces, StringTable.LookupString(73411289), StringTable.LookupString(73411285)))
+            newTemplate = Replace(newTemplate, StringTable.LookupString(73454827), My.Forms.frmMainScreen.txtNum.Value.ToString() & StringTable.LookupString(73578506) & If(Globals.GetUserSettings().GetRoundingType() = Globals.RoundingType.DecimalPlaces, StringTable.LookupString(73411289), StringTable.LookupString(73411285)))
         End If
 
     End Sub

@@ -80,7 +80,7 @@ Partial Class frmMyNotes
         'tsbRefresh
         '
         Me.tsbRefresh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbRefresh.Image = Global.ImageResources.ico_16_refresh
+        Me.tsbRefresh.Image = ImageResources.ico_16_refresh
         Me.tsbRefresh.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbRefresh.Name = "tsbRefresh"
         Me.tsbRefresh.Size = New System.Drawing.Size(23, 22)
@@ -100,7 +100,7 @@ Partial Class frmMyNotes
         'tsbNew
         '
         Me.tsbNew.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbNew.Image = Global.ImageResources.ico_16_note_add
+        Me.tsbNew.Image = ImageResources.ico_16_note_add
         Me.tsbNew.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbNew.Name = "tsbNew"
         Me.tsbNew.Size = New System.Drawing.Size(23, 22)
@@ -115,7 +115,7 @@ Partial Class frmMyNotes
         'tsbSave
         '
         Me.tsbSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbSave.Image = Global.ImageResources.ico_16_save
+        Me.tsbSave.Image = ImageResources.ico_16_save
         Me.tsbSave.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbSave.Name = "tsbSave"
         Me.tsbSave.Size = New System.Drawing.Size(23, 22)
@@ -125,7 +125,7 @@ Partial Class frmMyNotes
         'tsbDelete
         '
         Me.tsbDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbDelete.Image = Global.ImageResources.ico_16_remove
+        Me.tsbDelete.Image = ImageResources.ico_16_remove
         Me.tsbDelete.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbDelete.Name = "tsbDelete"
         Me.tsbDelete.Size = New System.Drawing.Size(23, 22)
@@ -135,7 +135,7 @@ Partial Class frmMyNotes
         'tsbRename
         '
         Me.tsbRename.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbRename.Image = Global.ImageResources.NameTag
+        Me.tsbRename.Image = ImageResources.NameTag
         Me.tsbRename.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbRename.Name = "tsbRename"
         Me.tsbRename.Size = New System.Drawing.Size(23, 22)
@@ -145,7 +145,7 @@ Partial Class frmMyNotes
         'tsbCut
         '
         Me.tsbCut.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbCut.Image = Global.ImageResources.cut
+        Me.tsbCut.Image = ImageResources.cut
         Me.tsbCut.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbCut.Name = "tsbCut"
         Me.tsbCut.Size = New System.Drawing.Size(23, 22)
@@ -154,7 +154,7 @@ Partial Class frmMyNotes
         'tsbCopy
         '
         Me.tsbCopy.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbCopy.Image = Global.ImageResources.ico_16_copy
+        Me.tsbCopy.Image = ImageResources.ico_16_copy
         Me.tsbCopy.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbCopy.Name = "tsbCopy"
         Me.tsbCopy.Size = New System.Drawing.Size(23, 22)
@@ -163,7 +163,7 @@ Partial Class frmMyNotes
         'tsbPaste
         '
         Me.tsbPaste.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbPaste.Image = Global.ImageResources.ico_16_paste
+        Me.tsbPaste.Image = ImageResources.ico_16_paste
         Me.tsbPaste.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbPaste.Name = "tsbPaste"
         Me.tsbPaste.Size = New System.Drawing.Size(23, 22)

@@ -22,7 +22,7 @@ Public Class frmMyNotes
             Dim result As DialogResult = objModalForm.ShowDialog
             If result = Windows.Forms.DialogResult.OK Then
                 'Add (Save) new note
-                AddNote_InternalFunction(objModalForm.txtNoteName.Text.Trim)
+                AddNote_InternalFunction(objModalForm.tbNoteName.Text.Trim)
             End If
         Else
             'Save Existed note
@@ -53,7 +53,7 @@ Public Class frmMyNotes
 
         Try 'Save text to file
             ' The last argument False overwrites the file instead of appending to it.
-            My.Computer.FileSystem.WriteAllText(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+            My.Computer.FileSystem.WriteAllText(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                               "Note - " & NoteName & ".note"),
                                                                 tbNotes.Text, False)
             XtraMessageBox.Show("Note was saved succesfully", "Universal Converter 3", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -101,7 +101,7 @@ Public Class frmMyNotes
             tsbDelete.Enabled = False
             tsbRename.Enabled = False
         Else 'Valid note
-            Dim FilePath As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+            Dim FilePath As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                       "Note - " & lstNotes.SelectedItem.ToString & ".note")
             Dim file As New System.IO.FileInfo(FilePath)
             If file.Exists = False Then
@@ -113,7 +113,7 @@ Public Class frmMyNotes
                 Exit Sub
             End If
             m_CurrentNoteName = lstNotes.SelectedItem.ToString
-            tbNotes.Text = My.Computer.FileSystem.ReadAllText(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+            tbNotes.Text = My.Computer.FileSystem.ReadAllText(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                       "Note - " & m_CurrentNoteName & ".note"))
             'Enable buttons
             tsbDelete.Enabled = True
@@ -136,8 +136,8 @@ Public Class frmMyNotes
                                                                                             "My Saved Notes"),
                                                                                             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories,
                                                                                             "*.note")
-            lstNotes.Items.Add(My.Computer.FileSystem.GetFileInfo(strNoteFilePath).Name.Substring(0,
-                                                                                                      My.Computer.FileSystem.GetFileInfo(strNoteFilePath).Name.Length - 4))
+            lstNotes.Items.Add(My.Computer.FileSystem.GetFileInfo(strNoteFilePath).Name.Substring(7,
+                                                                                                      My.Computer.FileSystem.GetFileInfo(strNoteFilePath).Name.Length - 12))
         Next
         ' Leaves nothing selected. Callers that want a note shown select it afterwards.
         lstNotes.SelectedIndex = -1
@@ -188,7 +188,7 @@ Public Class frmMyNotes
         End If
         If XtraMessageBox.Show("Are you sure you want to delete note: " & lstNotes.SelectedItem.ToString & " ?", "Universal Converter 3", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             Try
-                My.Computer.FileSystem.DeleteFile(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+                My.Computer.FileSystem.DeleteFile(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                           "Note - " & lstNotes.SelectedItem.ToString & ".note"))
             Catch ex As FileNotFoundException
                 XtraMessageBox.Show("The selected note was deleted." & vbNewLine &
@@ -210,10 +210,10 @@ Public Class frmMyNotes
         End If
         Dim objModalForm As New frmNoteName
         Dim strOldName As String = lstNotes.SelectedItem.ToString
-        objModalForm.txtNoteName.Text = strOldName 'Current note name
+        objModalForm.tbNoteName.Text = strOldName 'Current note name
         ' Checked before the dialog opens, so a stale entry is dropped without asking for a new
         ' name.
-        Dim FoundOldFile As Boolean = My.Computer.FileSystem.GetFileInfo(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+        Dim FoundOldFile As Boolean = My.Computer.FileSystem.GetFileInfo(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                                  "Note - " & lstNotes.SelectedItem.ToString & ".note")).Exists
         If FoundOldFile = False Then
             XtraMessageBox.Show("The selected note was deleted." & vbNewLine &
@@ -224,17 +224,17 @@ Public Class frmMyNotes
         Dim result As DialogResult = objModalForm.ShowDialog
         If result = Windows.Forms.DialogResult.OK Then
             Try
-                Dim strNewName As String = objModalForm.txtNoteName.Text.Trim
+                Dim strNewName As String = objModalForm.tbNoteName.Text.Trim
                 ' An unchanged name leaves the file alone.
                 If strNewName = lstNotes.SelectedItem.ToString Then Exit Sub
                 ' RenameFile takes a bare file name, not a path, so the file stays in its folder
                 ' and ".note" is appended to the new name.
-                My.Computer.FileSystem.RenameFile(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments,
+                My.Computer.FileSystem.RenameFile(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes",
                                                           "Note - " & lstNotes.SelectedItem.ToString & ".note"),
-                                                  strNewName & ".note")
+                                                  "Note - " & strNewName & ".note")
                 FillListNotes()
                 ' Reselecting by the trimmed name loads the renamed note.
-                lstNotes.SelectedItem = objModalForm.txtNoteName.Text.Trim
+                lstNotes.SelectedItem = objModalForm.tbNoteName.Text.Trim
             Catch ex As Exception
                 XtraMessageBox.Show("Unexpected error while renaming note." & vbNewLine &
                                     "Perhaps access was denied to the file.",

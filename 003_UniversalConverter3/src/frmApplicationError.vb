@@ -5,7 +5,7 @@ Public Class frmApplicationError
         ' Cancel exits at once; with no exception held, no report is sent.
         If enter.ShowDialog() = Windows.Forms.DialogResult.Cancel Then End
         If exn IsNot Nothing Then
-            Dim rep As New Universal_Converter_3.frmErrorReport(exn, enter.txtName.Text.Trim, enter.txtEmail.Text.Trim)
+            Dim rep As New Universal_Converter_3.frmErrorReport(exn, enter.tbName.Text.Trim, enter.tbEmail.Text.Trim)
             rep.ShowDialog()
         End If
         End

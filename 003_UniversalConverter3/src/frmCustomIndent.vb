@@ -3,4 +3,8 @@
 ''' </summary>
 Public Class frmCustomIndent
 
+    Public Function GetTbIndentValue() As DevExpress.XtraEditors.TextEdit
+        Return tbIndentValue
+    End Function
+
 End Class

@@ -8,7 +8,6 @@ Partial Public Class frmMainScreen
     ''' moment. Assigning a new control moves those handlers to it, and assigning Nothing detaches
     ''' them. A control created separately and never stored in the field gets none of them.
     ''' </summary>
-    Friend WithEvents _registerProductMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _checkForUpdatesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _updatesSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _reportBugMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -13,11 +13,11 @@ Partial Public Class frmMainScreen
 #Region "FIELDS"
 
     Private Sub RefreshButtonVisibility(ByVal sender As Object, ByVal e As EventArgs)
-        If Globals.CurrentConversion Is Nothing Then
+        If Globals.Conversion Is Nothing Then
             Return
         End If
 
-        If Not TypeOf Globals.CurrentConversion Is NumericalConversion Then
+        If Not TypeOf Globals.Conversion Is NumericalConversion Then
             Return
         End If
 
@@ -90,7 +90,7 @@ Partial Public Class frmMainScreen
 
     Private Sub ShowReport(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Globals.AppliedUCConverter = Nothing Then
+        If Globals.Conversion Is Nothing Then
             XtraMessageBox.Show(My.Resources.ErrorNoConverterSelected, My.Resources.GenericErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
         End If
@@ -126,13 +126,13 @@ Partial Public Class frmMainScreen
             Dim d As New ThreadExceptionHandler(AddressOf ShowThreadException)
             Me.Invoke(d, New Object() {sender, e})
         Else
-            Dim ex As New ExceptionForm(e.Exception)
+            Dim ex As New frmApplicationError(e.Exception)
             ex.ShowDialog()
         End If
     End Sub
 
     Private Sub OnUnhandledException(ByVal sender As Object, ByVal e As System.UnhandledExceptionEventArgs)
-        Dim ex As New ExceptionForm(CType(e.ExceptionObject, Exception))
+        Dim ex As New frmApplicationError(CType(e.ExceptionObject, Exception))
         ex.ShowDialog()
     End Sub
 

@@ -74,5 +74,8 @@ Partial Class frmOptions
     Friend WithEvents NotesMemo As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents LogMemo As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents ErrorMemo As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents SourceCombo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PathListHeaderLabel As Label
+    Friend WithEvents PathListResetButton As DevExpress.XtraEditors.SimpleButton
 
 End Class

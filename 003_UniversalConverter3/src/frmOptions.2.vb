@@ -13,7 +13,7 @@ Partial Public Class frmOptions
     ''' is then filled from settings, so index n holds Conversion(n+1), e.g. index 0 = Conversion1.
     ''' </summary>
     Private Sub SaveTextBoxValues()
-        GetSettings.SetConversion1(ConversionHelper.FindConversion(cboLongDistanceConvert.Text, False))
+        GetSettings.SetConversion1(ConversionHelper.FindConversion(SourceCombo.Text, False))
         GetSettings.SetConversion2(ConversionHelper.FindConversion(QualityCombo.Text, False))
         GetSettings.SetConversion3(ConversionHelper.FindConversion(ChannelCombo.Text, False))
         GetSettings.SetConversion4(ConversionHelper.FindConversion(SampleRateCombo.Text, False))
@@ -22,7 +22,7 @@ Partial Public Class frmOptions
         GetSettings.SetConversion7(ConversionHelper.FindConversion(ContainerCombo.Text, False))
         GetSettings.SetConversion8(ConversionHelper.FindConversion(ProfileCombo.Text, False))
         GetSettings.SetConversion9(ConversionHelper.FindConversion(PresetCombo.Text, False))
-        GetSettings.SetConversion10(ConversionHelper.FindConversion(cboOtherConvert4.Text, False))
+        GetSettings.SetConversion10(ConversionHelper.FindConversion(DeviceCombo.Text, False))
         GetSettings.SetConversion11(ConversionHelper.FindConversion(EncoderCombo.Text, False))
         GetSettings.SetConversion12(ConversionHelper.FindConversion(OutputCombo.Text, False))
         FavouriteConversions(0) = GetSettings.GetConversion1
@@ -39,7 +39,7 @@ Partial Public Class frmOptions
         FavouriteConversions(11) = GetSettings.GetConversion12
     End Sub
 
-    Private Sub OnSaveClicked(sender As Object, e As EventArgs)
+    Private Sub OnSaveClicked(sender As Object, e As EventArgs) Handles TestButton.Click
         ' LockWindowUpdate freezes redrawing of this window while many controls and settings
         ' change. The unlock with IntPtr.Zero below must run at the end of every path through this
         ' handler.
@@ -90,7 +90,7 @@ Partial Public Class frmOptions
         RefreshTimer.Enabled = True
     End Sub
 
-    Private Sub OnResetClicked(sender As Object, e As EventArgs)
+    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles HelpButton.Click
         ' The box offers only Yes and No, so anything but No goes ahead with the reset.
         If XtraMessageBox.Show("Are you sure you want to reset your Universal Converter settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ResetSettings()
@@ -139,7 +139,7 @@ Partial Public Class frmOptions
             LocaleCombo.SelectedItem = "Classic"
         End If
 
-        cboLongDistanceConvert.Properties.Items.Clear()
+        SourceCombo.Properties.Items.Clear()
         QualityCombo.Properties.Items.Clear()
         ChannelCombo.Properties.Items.Clear()
         SampleRateCombo.Properties.Items.Clear()
@@ -148,12 +148,12 @@ Partial Public Class frmOptions
         ContainerCombo.Properties.Items.Clear()
         ProfileCombo.Properties.Items.Clear()
         PresetCombo.Properties.Items.Clear()
-        cboOtherConvert4.Properties.Items.Clear()
+        DeviceCombo.Properties.Items.Clear()
         EncoderCombo.Properties.Items.Clear()
         OutputCombo.Properties.Items.Clear()
 
         ' Every favourite combo gets the same full list of conversion names.
-        cboLongDistanceConvert.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        SourceCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         QualityCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         ChannelCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         SampleRateCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
@@ -162,12 +162,12 @@ Partial Public Class frmOptions
         ContainerCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         ProfileCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         PresetCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        cboOtherConvert4.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        DeviceCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         EncoderCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
         OutputCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
 
         ' SelectedItem is matched against the list just added, so it must run after AddRange.
-        cboLongDistanceConvert.SelectedItem = GetSettings.GetConversion1.Name
+        SourceCombo.SelectedItem = GetSettings.GetConversion1.Name
         QualityCombo.SelectedItem = GetSettings.GetConversion2.Name
         ChannelCombo.SelectedItem = GetSettings.GetConversion3.Name
         SampleRateCombo.SelectedItem = GetSettings.GetConversion4.Name
@@ -176,27 +176,27 @@ Partial Public Class frmOptions
         ContainerCombo.SelectedItem = GetSettings.GetConversion7.Name
         ProfileCombo.SelectedItem = GetSettings.GetConversion8.Name
         PresetCombo.SelectedItem = GetSettings.GetConversion9.Name
-        cboOtherConvert4.SelectedItem = GetSettings.GetConversion10.Name
+        DeviceCombo.SelectedItem = GetSettings.GetConversion10.Name
         EncoderCombo.SelectedItem = GetSettings.GetConversion11.Name
         OutputCombo.SelectedItem = GetSettings.GetConversion12.Name
     End Sub
 
-    Private Sub OnChooseFontClicked(sender As Object, e As EventArgs)
+    Private Sub OnChooseFontClicked(sender As Object, e As EventArgs) Handles ApplyButton.Click
         ' The font is held on ApplyButton and read from there on save. Cancelling the dialog
         ' leaves it unchanged.
         If FontDialogControl.ShowDialog() = DialogResult.OK Then ApplyButton.Font = FontDialogControl.Font
     End Sub
 
-    Private Sub OnReloadClicked(sender As Object, e As EventArgs)
+    Private Sub OnReloadClicked(sender As Object, e As EventArgs) Handles Me.Load
         Me.LoadSettingsIntoControls()
     End Sub
 
-    Private Sub OnHidePanelsClicked(sender As Object, e As EventArgs)
+    Private Sub OnHidePanelsClicked(sender As Object, e As EventArgs) Handles RefreshTimer.Tick
         PreviewPicture.Visible = False
         RefreshTimer.Enabled = False
     End Sub
 
-    Private Sub OnTreeNodeSelected(sender As Object, e As TreeViewEventArgs)
+    Private Sub OnTreeNodeSelected(sender As Object, e As TreeViewEventArgs) Handles SettingsTree.AfterSelect
         ' Node text is compared exactly and is case-sensitive. Any unmatched text shows FontPanel.
         Dim sltPanel As String = Me.SettingsTree.SelectedNode.Text
         If sltPanel = "Appearance" Then
@@ -204,7 +204,7 @@ Partial Public Class frmOptions
         ElseIf sltPanel = "General" Then
             PathScrollPanel.BringToFront()
         ElseIf sltPanel = "Long Distance" Then
-            pnlLongDistance.BringToFront()
+            AdvancedScrollPanel.BringToFront()
         ElseIf sltPanel = "Liquid" Then
             GeneralScrollPanel.BringToFront()
         ElseIf sltPanel = "Energy" Then
@@ -212,32 +212,32 @@ Partial Public Class frmOptions
         ElseIf sltPanel = "Resistance" Then
             PathListScrollPanel.BringToFront()
         ElseIf sltPanel = "Temperature" Then
-            pnlTemperature.BringToFront()
+            FormatScrollPanel.BringToFront()
         Else
             FontPanel.BringToFront()
         End If
     End Sub
 
-    Private Sub OnResetRoundingClicked(sender As Object, e As EventArgs)
+    Private Sub OnResetRoundingClicked(sender As Object, e As EventArgs) Handles BrowseButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ' Index 1 is SignificantFigures and index 0 is Scientific, matching the load mapping.
         Me.ThresholdSpin.Value = 4
         Me.RoundingTypeCombo.SelectedIndex = 1
         Me.UnitDisplayStyleCombo.SelectedIndex = 0
-        ' PerformClick raises SimpleButton1's Click handlers, so the reset values go through the
+        ' PerformClick raises TestButton's Click handlers, so the reset values go through the
         ' same path as a user click.
-        SimpleButton1.PerformClick()
+        TestButton.PerformClick()
     End Sub
 
-    Private Sub OnResetFontClicked(sender As Object, e As EventArgs)
+    Private Sub OnResetFontClicked(sender As Object, e As EventArgs) Handles SaveButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ApplyButton.Font = New Font("Segoe UI", 11.25F, FontStyle.Bold)
-        SimpleButton1.PerformClick()
+        TestButton.PerformClick()
     End Sub
 
-    Private Sub OnResetUnitNamesClicked(sender As Object, e As EventArgs)
+    Private Sub OnResetUnitNamesClicked(sender As Object, e As EventArgs) Handles OpenFolderButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your favourite conversions?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
-        Me.cboLongDistanceConvert.SelectedItem = "Kilometres"
+        Me.SourceCombo.SelectedItem = "Kilometres"
         Me.QualityCombo.SelectedItem = "Kilometres/Hour"
         Me.ChannelCombo.SelectedItem = "Hectares"
         Me.SampleRateCombo.SelectedItem = "Kilowatt Hours"
@@ -246,29 +246,29 @@ Partial Public Class frmOptions
         Me.ContainerCombo.SelectedItem = "Pascals"
         Me.ProfileCombo.SelectedItem = "Newtons"
         Me.PresetCombo.SelectedItem = "Second"
-        Me.cboOtherConvert4.SelectedItem = "Seconds"
+        Me.DeviceCombo.SelectedItem = "Seconds"
         Me.EncoderCombo.SelectedItem = "Torque"
         Me.OutputCombo.SelectedItem = "Volume"
-        SimpleButton1.PerformClick()
+        TestButton.PerformClick()
     End Sub
 
-    Private Sub OnResetDisplayClicked(sender As Object, e As EventArgs)
+    Private Sub OnResetDisplayClicked(sender As Object, e As EventArgs) Handles PathListResetButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         EnableCheck.Checked = True
         LocaleCombo.SelectedItem = "Classic"
         QueueSpin.Value = 8
-        SimpleButton1.PerformClick()
+        TestButton.PerformClick()
     End Sub
 
-    Private Sub OnRestoreClicked(sender As Object, e As EventArgs)
+    Private Sub OnRestoreClicked(sender As Object, e As EventArgs) Handles MoveDownButton.Click
         ' Controls are reloaded and the settings re-applied only when the import reports success.
         If UCSettings.ImportSettings() Then
             LoadSettingsIntoControls()
-            SimpleButton1.PerformClick()
+            TestButton.PerformClick()
         End If
     End Sub
 
-    Private Sub OnFlushSettingsClicked(sender As Object, e As EventArgs)
+    Private Sub OnFlushSettingsClicked(sender As Object, e As EventArgs) Handles MoveUpButton.Click
         GetSettings.ExportSettings()
     End Sub
 

@@ -3,7 +3,7 @@ Partial Public Class frmOptions
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._components = New System.ComponentModel.Container()
+        Me.components = New System.ComponentModel.Container()
         Dim SuperToolTip1 As DevExpress.Utils.SuperToolTip = New DevExpress.Utils.SuperToolTip()
         Dim ToolTipItem1 As DevExpress.Utils.ToolTipItem = New DevExpress.Utils.ToolTipItem()
         Dim SuperToolTip2 As DevExpress.Utils.SuperToolTip = New DevExpress.Utils.SuperToolTip()
@@ -42,7 +42,7 @@ Partial Public Class frmOptions
         Me.ShortcutLabel = New System.Windows.Forms.Label()
         Me.GeneralCaptionLabel = New System.Windows.Forms.Label()
         Me.TitleLabel = New System.Windows.Forms.Label()
-        Me.RefreshTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.RefreshTimer = New System.Windows.Forms.Timer(Me.components)
         Me.FormatPanel = New System.Windows.Forms.Panel()
         Me.TestButton = New DevExpress.XtraEditors.SimpleButton()
         Me.HelpButton = New DevExpress.XtraEditors.SimpleButton()

@@ -88,7 +88,7 @@ Public Class frmReplace
             End If
 
             '-- Get the current selected start (+2 to skip over one character space - incase it's the same character we searched for before)
-            Dim intCurrentStart As Integer = RichTextBox.SelectionStart + 2
+            Dim intCurrentStart As Integer = RichTextBox.SelectionStart + 1
             ' DeselectAll leaves SelectionStart on the previous match, and the search resumes 2
             ' past it. Example: a match selected at 10 resumes the search at 12, so a match
             ' starting at 11 is passed over.

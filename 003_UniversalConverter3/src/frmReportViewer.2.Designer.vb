@@ -4,13 +4,8 @@ Partial Class frmReportViewer
     Friend WithEvents _panelControl1 As DevExpress.XtraEditors.PanelControl
     Friend WithEvents _toolStripContainer1 As System.Windows.Forms.ToolStripContainer
     Friend WithEvents _fontToolStrip As System.Windows.Forms.ToolStrip
-    Friend WithEvents _mainMenu As System.Windows.Forms.MenuStrip
-    Friend WithEvents _fileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _editMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _fontMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _toolsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _paragraphMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _mainToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents _panelControl2 As DevExpress.XtraEditors.PanelControl
     Friend WithEvents _statusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents _readyLabel As System.Windows.Forms.ToolStripStatusLabel

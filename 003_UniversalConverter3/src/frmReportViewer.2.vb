@@ -7,14 +7,6 @@ Imports System.IO
 Partial Public Class frmReportViewer
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    ''' <summary>
-    ''' Declared WithEvents so the Handles clauses below can attach to these items.
-    ''' </summary>
-    Friend WithEvents contextUnderlineMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents contextStrikeOutMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents contextDefaultMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents contextSeparator3 As System.Windows.Forms.ToolStripSeparator
-
 #Region " Operations "
 
     ''' <summary>
@@ -348,7 +340,7 @@ Partial Public Class frmReportViewer
     ''' When the text is modified, Yes clears it and No leaves everything unchanged. The path and
     ''' caption are reset only when the text was cleared.
     ''' </summary>
-    Private Sub OnNewClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNewClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click, ToolButton01.Click
         ' Prompt if the file has been modified
         If (GetReportTextBox.Modified) Then
             Dim dResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("You have altered the loaded view-settings of this form. Any changes did not affect any other part of the Universal Converter. Would you like to save your changes?", "Universal Converter - Warning!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -390,7 +382,7 @@ Partial Public Class frmReportViewer
     ''' <summary>
     ''' Opening goes ahead only without changes or after Yes. No keeps the current text.
     ''' </summary>
-    Private Sub OnOpenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click, ToolButton02.Click
         ' Prompt if the file has been modified
         If (GetReportTextBox.Modified) Then
             Dim dResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("You have altered the loaded view-settings of this form. Any changes did not affect any other part of the Universal Converter. Would you like to save your changes?", "Universal Converter - Warning!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -405,21 +397,21 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " Save "
 
-    Private Sub OnSaveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click, ToolButton03.Click
         SaveDocument(False)
     End Sub
 
 #End Region
 #Region " SaveAS "
 
-    Private Sub OnSaveAsClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveAsClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click
         SaveDocument(True)
     End Sub
 
 #End Region
 #Region " Exit "
 
-    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem06.Click
         Me.Close()
     End Sub
 
@@ -429,7 +421,7 @@ Partial Public Class frmReportViewer
 #Region " Edit/Type "
 #Region " Select All "
 
-    Private Sub OnSelectAllClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectAllClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem10.Click
         Try
             GetReportTextBox.SelectAll()
         Catch ex As Exception
@@ -440,7 +432,7 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " Copy "
 
-    Private Sub OnCopyClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCopyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem13.Click, ToolButton07.Click, ReportMenuItem55.Click
         Try
             GetReportTextBox.Copy()
         Catch ex As Exception
@@ -451,7 +443,7 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " Cut "
 
-    Private Sub OnCutClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCutClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem12.Click, ToolButton06.Click, ReportMenuItem54.Click
         Try
             GetReportTextBox.Cut()
         Catch ex As Exception
@@ -462,7 +454,7 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " Pastes "
 
-    Private Sub OnPasteClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPasteClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem14.Click, ToolButton08.Click, ReportMenuItem56.Click
         Try
             GetReportTextBox.Paste()
         Catch ex As Exception
@@ -476,7 +468,7 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " FontStyle "
 
-    Private Sub OnFontDialogClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFontDialogClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem20.Click
         Using fontDialog As New System.Windows.Forms.FontDialog
 
             With fontDialog
@@ -518,7 +510,7 @@ Partial Public Class frmReportViewer
     ''' The new state is the opposite of the sender's Checked. Any other sender type leaves it
     ''' False, which turns bold off.
     ''' </summary>
-    Private Sub ToggleBold(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleBold(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton15.Click, ReportMenuItem17.Click, ReportMenuItem58.Click
         Dim style As Boolean = False
 
         'Determine whether the button or a menu item was clicked
@@ -569,7 +561,7 @@ Partial Public Class frmReportViewer
     ''' <summary>
     ''' Works like ToggleBold. Bold, underline and strikeout come from tool buttons 15, 17 and 18.
     ''' </summary>
-    Private Sub ToggleItalic(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleItalic(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton16.Click, ReportMenuItem18.Click, ReportMenuItem59.Click
         Dim style As Boolean = False
 
         'Determine whether the button or a menu item was clicked
@@ -618,7 +610,7 @@ Partial Public Class frmReportViewer
     ''' The context menu item reaches this method through Handles. Works like ToggleBold, with the
     ''' other styles taken from tool buttons 15, 16 and 18.
     ''' </summary>
-    Private Sub ToggleUnderline(ByVal sender As Object, ByVal e As System.EventArgs) Handles contextUnderlineMenuItem.Click
+    Private Sub ToggleUnderline(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnderlineMenuItem.Click, ToolButton17.Click, ReportMenuItem19.Click
         Dim style As Boolean = False
 
         'Determine whether the button or a menu item was clicked
@@ -667,7 +659,7 @@ Partial Public Class frmReportViewer
     ''' The context menu item reaches this method through Handles. The other styles come from tool
     ''' buttons 15, 16 and 17.
     ''' </summary>
-    Private Sub ToggleStrikeout(ByVal sender As Object, ByVal e As System.EventArgs) Handles contextStrikeOutMenuItem.Click
+    Private Sub ToggleStrikeout(ByVal sender As Object, ByVal e As System.EventArgs) Handles StrikeoutMenuItem.Click, ToolButton18.Click, ReportMenuItem21.Click
         Dim style As Boolean = False
 
         'Determine whether the button or a menu item was clicked
@@ -716,7 +708,7 @@ Partial Public Class frmReportViewer
     ''' Resets the selection to Consolas 13, the same font OpenDocument gives plain text, with black
     ''' text on white. The style toggle states are left as they are.
     ''' </summary>
-    Private Sub ClearFormatting(ByVal sender As Object, ByVal e As System.EventArgs) Handles contextDefaultMenuItem.Click
+    Private Sub ClearFormatting(ByVal sender As Object, ByVal e As System.EventArgs) Handles DefaultFormatMenuItem.Click
         Dim font As System.Drawing.Font = New System.Drawing.Font("Consolas", 13, System.Drawing.FontStyle.Regular)
 
         GetReportTextBox.SelectionFont = font
@@ -729,12 +721,12 @@ Partial Public Class frmReportViewer
 #End Region
 #Region " UnDo/ReDo "
 
-    Private Sub OnUndoClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnUndoClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem07.Click, ToolButton09.Click
         GetReportTextBox.Undo()
         UpdateUndoRedoState()
 
     End Sub
-    Private Sub OnRedoClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRedoClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenuItem08.Click, ToolButton10.Click
         GetReportTextBox.Redo()
         UpdateUndoRedoState()
     End Sub
@@ -746,7 +738,7 @@ Partial Public Class frmReportViewer
     ''' A sender that is neither a button nor a menu item leaves Style False, so the list is turned
     ''' off.
     ''' </summary>
-    Private Sub ToggleBulletList(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleBulletList(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportButton45.Click, ReportMenuItem49.Click
         ' Should we turn list on or off?
         Dim Style As Boolean
 

@@ -8,7 +8,7 @@ Partial Public Class frmReportViewer
 
 #Region "Font Formatting"
 
-    Private Sub ToggleBulletList2(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleBulletList2(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportButton44.Click, ReportMenuItem50.Click
         Dim blnState As Boolean = False
         If TypeOf e Is ToolStripButton Then
             blnState = CType(e, ToolStripButton).Checked = False
@@ -41,27 +41,27 @@ Partial Public Class frmReportViewer
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub ResetIndent(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ResetIndent(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem36.Click
         CType(GetReportTextBox(), RichTextBox).SelectionIndent = 0
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByFive(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub IndentByFive(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem38.Click
         CType(GetReportTextBox(), RichTextBox).SelectionIndent = 5
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByTen(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub IndentByTen(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem39.Click
         CType(GetReportTextBox(), RichTextBox).SelectionIndent = 10
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByFifteen(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub IndentByFifteen(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem40.Click
         CType(GetReportTextBox(), RichTextBox).SelectionIndent = 15
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByTwenty(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub IndentByTwenty(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem41.Click
         CType(GetReportTextBox(), RichTextBox).SelectionIndent = 20
         UpdateUndoRedoState()
     End Sub
-    Private Sub SetCustomIndent(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub SetCustomIndent(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem43.Click
         Dim frmIndent As New frmCustomIndent
         If frmIndent.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
@@ -74,11 +74,11 @@ Partial Public Class frmReportViewer
             End Try
         End If
     End Sub
-    Private Sub ApplyDefaultStyle(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ApplyDefaultStyle(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem15.Click, ReportMenuItem52.Click, ToolButton24.Click
         PasteImage()
     End Sub
 
-    Private Sub AlignLeft(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub AlignLeft(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton11.Click, ReportMenuItem32.Click
         GetReportTextBox().SelectionAlignment = RichTextExtensions.AdvancedRichTextBox.RichTextAlign.Left
         GetToolButton11().Checked = True
         ReportMenuItem32().Checked = True
@@ -91,7 +91,7 @@ Partial Public Class frmReportViewer
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleAlignCenter(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleAlignCenter(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton12.Click, ReportMenuItem33.Click
         Dim blnState As Boolean = False
         If TypeOf e Is ToolStripButton Then
             blnState = CType(e, ToolStripButton).Checked = False
@@ -118,7 +118,7 @@ Partial Public Class frmReportViewer
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleAlignRight(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleAlignRight(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton13.Click, ReportMenuItem34.Click
         Dim blnState As Boolean = False
         If TypeOf e Is ToolStripButton Then
             blnState = CType(e, ToolStripButton).Checked = False
@@ -144,7 +144,7 @@ Partial Public Class frmReportViewer
         ReportMenuItem35().Checked = False
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleAlignJustify(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleAlignJustify(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton14.Click, ReportMenuItem35.Click
         Dim blnState As Boolean = False
         If TypeOf e Is ToolStripButton Then
             blnState = CType(e, ToolStripButton).Checked = False
@@ -173,7 +173,7 @@ Partial Public Class frmReportViewer
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub ApplyFontSizeFromText(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ApplyFontSizeFromText(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ComboSelector.SelectedIndexChanged
         If String.IsNullOrEmpty(GetComboSelector().Text) Then Exit Sub
         If _isInitialized Then
             Return
@@ -188,7 +188,7 @@ Partial Public Class frmReportViewer
         End Try
         UpdateUndoRedoState()
     End Sub
-    Private Sub ApplyFontSizeOnEnter(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyEventArgs)
+    Private Sub ApplyFontSizeOnEnter(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyEventArgs) Handles ComboSelector.KeyDown
         If (as1.KeyData <> Keys.Return) Then Exit Sub
         If String.IsNullOrEmpty(GetComboSelector().Text) Then Exit Sub
         If _isInitialized Then
@@ -205,7 +205,7 @@ Partial Public Class frmReportViewer
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub ApplyTextColor(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ApplyTextColor(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ColorPicker.EditValueChanged
         Try
             _isInitialized = True
             GetReportTextBox().SelectionColor2 = GetColorPicker().Color
@@ -217,7 +217,7 @@ Partial Public Class frmReportViewer
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub ApplyFontFamily(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ApplyFontFamily(ByVal e As Object, ByVal as1 As System.EventArgs) Handles FontPicker.SelectedIndexChanged
         If _ignoreChanges Then Exit Sub
         Try
             Globals.LockWindowUpdate(GetReportTextBox().Handle)
@@ -228,7 +228,7 @@ Partial Public Class frmReportViewer
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub ToggleHighlight(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleHighlight(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton23.Click, ReportMenuItem28.Click
         If GetReportTextBox().SelectionBackColor2 <> Color.Yellow Then
             GetReportTextBox().SelectionBackColor2 = Color.Yellow
             GetHighlightButton().Checked = True
@@ -243,7 +243,7 @@ Partial Public Class frmReportViewer
 
 
 #Region "Toolbar Handlers"
-    Private Sub ShowPrintPreview(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ShowPrintPreview(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton05.Click, ReportMenuItem04.Click
         Dim prvw As frmPrintPreview = New frmPrintPreview()
         prvw.PrintDialog = _printDialog
         prvw.Document = GetReportTextBox().PrintDocument
@@ -252,7 +252,7 @@ Partial Public Class frmReportViewer
         prvw.ShowDialog()
     End Sub
 
-    Private Sub PrintWithDialog(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub PrintWithDialog(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton04.Click, ReportMenuItem03.Click
         If _printDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             GetReportTextBox().PrintDocument.PrinterSettings = _printDialog.PrinterSettings
 
@@ -276,35 +276,35 @@ Partial Public Class frmReportViewer
         End If
     End Sub
 
-    Private Sub RefreshAll(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RefreshAll(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportTextBox.TextChanged
         UpdateAll()
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub UpdateCaretStatus(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub UpdateCaretStatus(ByVal e As Object, ByVal as1 As System.Windows.Forms.KeyPressEventArgs) Handles ReportTextBox.KeyPress
         GetStatusLabelLeft().Text = StringTable.LookupString(73459665) & GetReportTextBox().GetLinePosition().ToString
         GetStatusLabelCenter().Text = StringTable.LookupString(73459686) & GetReportTextBox().GetColumnPosition.ToString
     End Sub
 
-    Private Sub UpdateCaretStatusAndRefresh(ByVal e As Object, ByVal as1 As System.EventArgs)
-        GetStatusLabelLeft().Text = StringTable.LookupString(73459665) & GetReportTextBox().GetLinePosition().ToString
-        GetStatusLabelCenter().Text = StringTable.LookupString(73459686) & GetReportTextBox().GetColumnPosition.ToString
-        UpdateAll()
-    End Sub
-
-    Private Sub UpdateCaretStatusAndRefreshAll(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub UpdateCaretStatusAndRefresh(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportTextBox.Click
         GetStatusLabelLeft().Text = StringTable.LookupString(73459665) & GetReportTextBox().GetLinePosition().ToString
         GetStatusLabelCenter().Text = StringTable.LookupString(73459686) & GetReportTextBox().GetColumnPosition.ToString
         UpdateAll()
     End Sub
 
-    Private Sub UpdateScrollBarsHandler(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub UpdateCaretStatusAndRefreshAll(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportTextBox.SelectionChanged
+        GetStatusLabelLeft().Text = StringTable.LookupString(73459665) & GetReportTextBox().GetLinePosition().ToString
+        GetStatusLabelCenter().Text = StringTable.LookupString(73459686) & GetReportTextBox().GetColumnPosition.ToString
+        UpdateAll()
+    End Sub
+
+    Private Sub UpdateScrollBarsHandler(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportTextBox.Resize
         If _scrollBarHelper IsNot Nothing Then
             _scrollBarHelper.UpdateScrollBars()
         End If
     End Sub
 
-    Private Sub ToggleSuperscript(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleSuperscript(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton20.Click
         Dim iStart As Integer, iLength As Integer
         Dim bValue As Boolean = Not GetSuperscriptButton().Checked
         iStart = GetReportTextBox().SelectionStart
@@ -315,7 +315,7 @@ Partial Public Class frmReportViewer
         GetReportTextBox().SelectionStart = iStart
         GetReportTextBox().SelectionLength = iLength
     End Sub
-    Private Sub ToggleSubscript(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleSubscript(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton21.Click
         Dim iStart As Integer, iLength As Integer
         Dim bValue As Boolean = Not GetSubscriptButton().Checked
         iStart = GetReportTextBox().SelectionStart
@@ -330,22 +330,22 @@ Partial Public Class frmReportViewer
 #End Region
 
 #Region "Context Menu"
-    Private Sub ShowFindWindow(ByVal e As Object, ByVal as1 As System.EventArgs)
-        Dim form As FindForm = New FindForm(GetReportTextBox())
+    Private Sub ShowFindWindow(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem24.Click
+        Dim form As frmReplace = New frmReplace(GetReportTextBox())
         form.Show(Me)
     End Sub
 
-    Private Sub ShowSecondaryWindow(ByVal e As Object, ByVal as1 As System.EventArgs)
-        Dim form As ReplaceForm = New ReplaceForm(GetReportTextBox())
+    Private Sub ShowSecondaryWindow(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ReportMenuItem25.Click
+        Dim form As frmReplace = New frmReplace(GetReportTextBox())
         form.Show(Me)
     End Sub
 
-    Private Sub ShowTextOptionsDialog(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ShowTextOptionsDialog(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton22.Click, ReportMenuItem27.Click
         Dim form As EditorDialog = New EditorDialog(GetReportTextBox())
         form.ShowDialog()
     End Sub
 
-    Private Sub OpenLink(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs)
+    Private Sub OpenLink(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles ReportTextBox.LinkClicked
         Try
             If e.LinkText.Trim.StartsWith(StringTable.LookupString(73445547)) Then
                 System.Diagnostics.Process.Start(e.LinkText.Trim.Substring(7).Replace(StringTable.LookupString(73445442), StringTable.LookupString(73578506)))
@@ -389,17 +389,17 @@ Partial Public Class frmReportViewer
         GetReportTextBox().Focus()
     End Sub
 
-    Private Sub ToggleInsertMode(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleInsertMode(ByVal e As Object, ByVal as1 As System.EventArgs) Handles StatusLabelRight.Click
         PressKey(Keys.Insert)
         UpdateInsertStatus()
     End Sub
 
-    Private Sub ToggleNumLockMode(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleNumLockMode(ByVal e As Object, ByVal as1 As System.EventArgs) Handles StatusLabelExtra.Click
         PressKey(Keys.NumLock)
         UpdateNumLockStatus()
     End Sub
 
-    Private Sub ToggleCapsLockMode(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ToggleCapsLockMode(ByVal e As Object, ByVal as1 As System.EventArgs) Handles StatusLabelPosition.Click
         PressKey(Keys.Capital)
         UpdateCapsLockStatus()
     End Sub

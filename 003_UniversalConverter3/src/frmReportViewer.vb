@@ -22,7 +22,6 @@ Partial Public Class frmReportViewer
     Private _components As System.ComponentModel.IContainer
 
     Friend WithEvents _fileSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _printMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _previewMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _fileSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _closeMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -38,9 +37,7 @@ Partial Public Class frmReportViewer
     Friend WithEvents _fontSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _boldMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _italicMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _underlineMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _defaultFontMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _strikeOutMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _fontSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _toolsSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _findMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -111,6 +108,7 @@ Partial Public Class frmReportViewer
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        PointFieldNames()
 
         ' The vertical bar stays visible even when the text fits, so the editor's text width does
         ' not change as a report grows or shrinks.

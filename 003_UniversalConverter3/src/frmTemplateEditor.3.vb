@@ -154,7 +154,7 @@ Partial Public Class frmTemplateEditor
         keybd_event(CByte(vKey), &H45, 3, 0)
     End Sub
 
-    Private Sub ClearDocument(sender As Object, e As EventArgs)
+    Private Sub ClearDocument(sender As Object, e As EventArgs) Handles ToolButton01.Click, MenuItem06.Click
         ' Unsaved changes are cleared only on Yes. Any other answer returns without touching the
         ' document or the title.
         If DocumentBox.Modified = True Then
@@ -201,15 +201,15 @@ Partial Public Class frmTemplateEditor
 
     End Sub
 
-    Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles SaveMenuItem2.Click
+    Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles SaveMenuItem2.Click, ToolButton02.Click
         SaveTemplate()
     End Sub
 
-    Private Sub OnExitClick(sender As Object, e As EventArgs)
+    Private Sub OnExitClick(sender As Object, e As EventArgs) Handles MenuItem42.Click
         Me.Close()
     End Sub
 
-    Private Sub OnSelectAllClick(sender As Object, e As EventArgs)
+    Private Sub OnSelectAllClick(sender As Object, e As EventArgs) Handles MenuItem02.Click
         Try
             DocumentBox.SelectAll()
 
@@ -219,7 +219,7 @@ Partial Public Class frmTemplateEditor
         End Try
     End Sub
 
-    Private Sub OnCopyClick(sender As Object, e As EventArgs)
+    Private Sub OnCopyClick(sender As Object, e As EventArgs) Handles MenuItem44.Click, ToolButton06.Click, MenuItem33.Click
         Try
             DocumentBox.Copy()
 
@@ -229,7 +229,7 @@ Partial Public Class frmTemplateEditor
         End Try
     End Sub
 
-    Private Sub OnCutClick(sender As Object, e As EventArgs)
+    Private Sub OnCutClick(sender As Object, e As EventArgs) Handles MenuItem03.Click, ToolButton05.Click, MenuItem32.Click
         Try
             DocumentBox.Cut()
 
@@ -239,7 +239,7 @@ Partial Public Class frmTemplateEditor
         End Try
     End Sub
 
-    Private Sub OnPasteClick(sender As Object, e As EventArgs)
+    Private Sub OnPasteClick(sender As Object, e As EventArgs) Handles MenuItem05.Click, ToolButton07.Click, MenuItem34.Click
         Try
             DocumentBox.Paste()
 
@@ -252,7 +252,7 @@ Partial Public Class frmTemplateEditor
         UpdateUndoRedoState()
     End Sub
 
-    Private Sub OnFontClick(sender As Object, e As EventArgs)
+    Private Sub OnFontClick(sender As Object, e As EventArgs) Handles MenuItem10.Click
         Using Fonts As New FontDialog
             With Fonts
 
@@ -285,7 +285,7 @@ Partial Public Class frmTemplateEditor
 
     End Sub
 
-    Private Sub OnStyleToggleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnStyleToggleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton14.Click, MenuItem07.Click, MenuItem35.Click
         ' Checked is read before it changes, so the new state is its inverse. A sender that is
         ' neither a toolbar button nor a menu item leaves this False, and the click removes bold.
         Dim NewState = False

@@ -6,7 +6,7 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class frmTemplateEditor
     Inherits KryptonForm
 
-    Private Sub ToggleItalic(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleItalic(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton15.Click, MenuItem08.Click, MenuItem36.Click
         ' The new state is the opposite of the sender's Checked value at click time. A sender of
         ' any other type leaves it False, which removes italic.
         Dim makeItalic As Boolean = False
@@ -47,7 +47,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleUnderline(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleUnderline(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton16.Click, MenuItem09.Click, MenuItem37.Click
         Dim makeUnderline As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeUnderline = Not DirectCast(sender, ToolStripButton).Checked
@@ -82,7 +82,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleStrikeout(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleStrikeout(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton17.Click, MenuItem11.Click, MenuItem38.Click
         Dim makeStrike As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeStrike = Not DirectCast(sender, ToolStripButton).Checked
@@ -117,7 +117,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ResetTextFormat(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetTextFormat(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem39.Click
         ' Reset uses the same font and 13-point size as a new empty document in OnEditorLoad, with
         ' black text on white.
         Dim rtf As New Font(StringTable.LookupString(73459929), 13, FontStyle.Regular)
@@ -128,15 +128,15 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton08.Click, MenuItem112.Click
         Me.GetRichTextEditor().Undo()
         UpdateUndoRedoState()
     End Sub
-    Private Sub RedoEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RedoEdit(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton09.Click, MenuItem122.Click
         Me.GetRichTextEditor().Redo()
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleBulletList(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleBulletList(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton022.Click, MenuItem29.Click
         Dim makeBullets As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeBullets = Not DirectCast(sender, ToolStripButton).Checked
@@ -161,7 +161,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleNumberedList(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleNumberedList(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton24.Click, MenuItem30.Click
         Dim makeNumbers As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeNumbers = Not DirectCast(sender, ToolStripButton).Checked
@@ -188,32 +188,32 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ClearIndent(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearIndent(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem23.Click
         Me.GetRichTextEditor().SelectionIndent = 0
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByFive(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentByFive(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem24.Click
         Me.GetRichTextEditor().SelectionIndent = 5
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByTen(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentByTen(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem25.Click
         Me.GetRichTextEditor().SelectionIndent = 10
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByFifteen(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentByFifteen(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem26.Click
         Me.GetRichTextEditor().SelectionIndent = 15
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub IndentByTwenty(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentByTwenty(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem27.Click
         Me.GetRichTextEditor().SelectionIndent = 20
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub SetCustomIndent(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetCustomIndent(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
         Dim FormIndentCustom As New frmCustomIndent
 
         If FormIndentCustom.ShowDialog() = DialogResult.OK Then
@@ -231,10 +231,10 @@ Partial Public Class frmTemplateEditor
 
         End If
     End Sub
-    Private Sub OpenParagraphDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenParagraphDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem062.Click, MenuItem31.Click, ToolButton23.Click
         PasteImageFromFile()
     End Sub
-    Private Sub AlignLeft(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AlignLeft(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton10.Click, MenuItem19.Click
         ' Left is the fallback alignment for the other three toggles, so it unchecks all of them.
         Me.GetRichTextEditor().SelectionAlignment = AdvancedRichTextBox.RichTextAlign.LEFT
         GetToolButton10().Checked = True
@@ -248,7 +248,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleCenterAlign(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleCenterAlign(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton11.Click, MenuItem20.Click
         Dim makeAlignCenter As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeAlignCenter = Not DirectCast(sender, ToolStripButton).Checked
@@ -277,7 +277,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleRightAlign(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleRightAlign(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton12.Click, MenuItem21.Click
         Dim makeAlignRight As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeAlignRight = Not DirectCast(sender, ToolStripButton).Checked
@@ -304,7 +304,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleJustify(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleJustify(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton13.Click, MenuItem22.Click
         Dim makeAlignJustify As Boolean = False
         If TypeOf sender Is ToolStripButton Then
             makeAlignJustify = Not DirectCast(sender, ToolStripButton).Checked
@@ -331,7 +331,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ApplyFontSize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ApplyFontSize(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox01.SelectedIndexChanged
         If Not String.IsNullOrEmpty(GetFontSizePicker().Text) Then
 
             ' Returns without changing the font while IsTemplateLoaded is set. ApplyTextColor sets
@@ -353,7 +353,7 @@ Partial Public Class frmTemplateEditor
             UpdateUndoRedoState()
         End If
     End Sub
-    Private Sub ApplyFontSizeOnKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ApplyFontSizeOnKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox01.KeyDown
         ' KeyData includes modifier keys, so only a bare Enter applies the size. Shift+Enter or
         ' Ctrl+Enter do nothing here.
         If e.KeyData = Keys.Return Then
@@ -374,7 +374,7 @@ Partial Public Class frmTemplateEditor
             End If
         End If
     End Sub
-    Private Sub ApplyTextColor(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ApplyTextColor(ByVal sender As Object, ByVal e As EventArgs) Handles ColorPicker.EditValueChanged
         Try
             ' The flag is held true only while the colour is applied. The font size handlers
             ' return early while it is set.
@@ -388,7 +388,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ApplyFontFamily(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ApplyFontFamily(ByVal sender As Object, ByVal e As EventArgs) Handles FontPicker.SelectedIndexChanged
         ' No font family change is applied while IsDocumentDirty is set.
         If Me.IsDocumentDirty Then Exit Sub
 
@@ -404,7 +404,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub ToggleHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton22.Click, MenuItem16.Click
         ' Any background other than yellow is replaced with yellow. Removing the highlight
         ' restores the editor's own back colour, not the colour the text had before.
         If Not Me.GetRichTextEditor().SelectionBackColor2 = Color.Yellow Then
@@ -417,7 +417,7 @@ Partial Public Class frmTemplateEditor
 
         UpdateUndoRedoState()
     End Sub
-    Private Sub PrintPreview(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PrintPreview(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton04.Click, MenuItem092.Click
         Dim previewOptions As New frmPrintPreview
         ' The preview shares this form's PrintDialog and the editor's printer settings, so choices
         ' made in one carry over to the other.
@@ -427,7 +427,7 @@ Partial Public Class frmTemplateEditor
         previewOptions.PreviewControl.Zoom = 1
         previewOptions.ShowDialog()
     End Sub
-    Private Sub PrintDocument(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PrintDocument(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton032.Click, MenuItem082.Click
         If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.GetRichTextEditor().PrintDocument.PrinterSettings = Me.PrintDialog.PrinterSettings
             Me.GetRichTextEditor().PrintDocument.DocumentName = StringTable.LookupString(73452637)
@@ -447,15 +447,15 @@ Partial Public Class frmTemplateEditor
             End Try
         End If
     End Sub
-    Private Sub OpenInsertDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenInsertDialog(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton21.Click, MenuItem15.Click
         Dim insertDialog As New EditorDialog(Me.GetRichTextEditor())
         insertDialog.ShowDialog()
     End Sub
-    Private Sub ShowTags(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowTags(ByVal sender As Object, ByVal e As EventArgs) Handles UndoButton.Click, UndoMenuItem.Click
         Dim insertTag As New frmTags
         insertTag.ShowDialog()
     End Sub
-    Private Sub OpenHelp(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenHelp(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton18.Click, MenuItem14.Click
         Try
             ' The help file is resolved against the application's startup folder and opened with
             ' its associated program. A missing file or association shows the warning.
@@ -464,7 +464,7 @@ Partial Public Class frmTemplateEditor
             XtraMessageBox.Show(StringTable.LookupString(73438054), StringTable.LookupString(73452700), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub RefreshAll(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RefreshAll(ByVal sender As Object, ByVal e As EventArgs) Handles EditorTextBox.TextChanged
         UpdateAll()
         UpdateUndoRedoState()
     End Sub
@@ -472,28 +472,28 @@ Partial Public Class frmTemplateEditor
     ''' Key presses only refresh the line and column labels. Clicks and text changes also run
     ''' UpdateAll.
     ''' </summary>
-    Private Sub UpdateStatusOnKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub UpdateStatusOnKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles EditorTextBox.KeyPress
         GetStatusLabel02().Text = StringTable.LookupString(73459665) + Me.GetRichTextEditor().GetLinePosition.ToString
         GetColumnStatusLabel().Text = StringTable.LookupString(73459686) + Me.GetRichTextEditor().GetColumnPosition.ToString
     End Sub
-    Private Sub UpdateStatusOnClick(ByVal sender As Object, ByVal e As EventArgs)
-        GetStatusLabel02().Text = StringTable.LookupString(73459665) + Me.GetRichTextEditor().GetLinePosition.ToString
-        GetColumnStatusLabel().Text = StringTable.LookupString(73459686) + Me.GetRichTextEditor().GetColumnPosition.ToString
-
-        Me.UpdateAll()
-    End Sub
-    Private Sub UpdateStatusOnChange(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateStatusOnClick(ByVal sender As Object, ByVal e As EventArgs) Handles EditorTextBox.Click
         GetStatusLabel02().Text = StringTable.LookupString(73459665) + Me.GetRichTextEditor().GetLinePosition.ToString
         GetColumnStatusLabel().Text = StringTable.LookupString(73459686) + Me.GetRichTextEditor().GetColumnPosition.ToString
 
         Me.UpdateAll()
     End Sub
-    Private Sub UpdateScrollBarsOnResize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateStatusOnChange(ByVal sender As Object, ByVal e As EventArgs) Handles EditorTextBox.SelectionChanged
+        GetStatusLabel02().Text = StringTable.LookupString(73459665) + Me.GetRichTextEditor().GetLinePosition.ToString
+        GetColumnStatusLabel().Text = StringTable.LookupString(73459686) + Me.GetRichTextEditor().GetColumnPosition.ToString
+
+        Me.UpdateAll()
+    End Sub
+    Private Sub UpdateScrollBarsOnResize(ByVal sender As Object, ByVal e As EventArgs) Handles EditorTextBox.Resize
         ' ScrollHelper may still be Nothing when a resize arrives, so the call is skipped until it
         ' is set.
         If Me.ScrollHelper IsNot Nothing Then Me.ScrollHelper.UpdateScrollBars()
     End Sub
-    Private Sub ToggleSuperScript(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleSuperScript(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton25.Click
         Dim newState As Boolean = Not GetSuperScriptButton().Checked
         ' Selection start and length are saved so the same range is selected again after the
         ' property is set.
@@ -509,7 +509,7 @@ Partial Public Class frmTemplateEditor
         Me.GetRichTextEditor().SelectionStart = s
         Me.GetRichTextEditor().SelectionLength = i
     End Sub
-    Private Sub ToggleSubScript(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleSubScript(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton20.Click
         Dim newState As Boolean = Not GetToolButton20().Checked
         ' As in ToggleSuperScript, the selection is put back after the subscript change.
         Dim s As Integer = Me.GetRichTextEditor().SelectionStart
@@ -523,17 +523,17 @@ Partial Public Class frmTemplateEditor
         Me.GetRichTextEditor().SelectionStart = s
         Me.GetRichTextEditor().SelectionLength = i
     End Sub
-    Private Sub ShowFindForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowFindForm(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem12.Click
         ' Shown modeless and owned by this form, so it stays above the editor while the user keeps
         ' editing.
-        Dim finder As New Global.FindForm(Me.GetRichTextEditor())
+        Dim finder As New frmReplace(Me.GetRichTextEditor())
         finder.Show(Me)
     End Sub
-    Private Sub ShowReplaceForm(ByVal sender As Object, ByVal e As EventArgs)
-        Dim replacer As New ReplaceForm(Me.GetRichTextEditor())
+    Private Sub ShowReplaceForm(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem13.Click
+        Dim replacer As New frmReplace(Me.GetRichTextEditor())
         replacer.Show(Me)
     End Sub
-    Private Sub OpenLink(ByVal sender As Object, ByVal e As LinkClickedEventArgs)
+    Private Sub OpenLink(ByVal sender As Object, ByVal e As LinkClickedEventArgs) Handles EditorTextBox.LinkClicked
         Try
             If e.LinkText.Trim.StartsWith(StringTable.LookupString(73445547)) Then
                 ' When the trimmed link starts with the looked-up prefix, the first seven

@@ -141,6 +141,7 @@ Partial Public Class frmTemplateEditor
 
         ' Initialize first
         InitializeComponent()
+        PointFieldNames()
 
         'set the scroll pattern of the control
         DocumentBox.ScrollBars = RichTextBoxScrollBars.ForcedVertical

@@ -10,9 +10,9 @@ Public NotInheritable Class UCConversion
 
         Me._ConversionResponse = response
         Me._Precision = Convert.ToInt32(mainScreen.GetPrecisionEdit().Value)
-        Me._ThousandSeparators = mainScreen.GetFirstCheckBox().Checked
+        Me._ThousandSeparators = mainScreen.GetThirdCheckBox().Checked
         Me._ScientificNotation = mainScreen.GetSecondCheckBox().Checked
-        Me._ThreeDigitGrouping = mainScreen.GetThirdCheckBox().Checked
+        Me._ThreeDigitGrouping = mainScreen.GetFourthCheckBox().Checked
         Me._ProgramVersion = New Version(AppUtilities.GetAppVersionText())
 
     End Sub
@@ -103,8 +103,8 @@ Public NotInheritable Class UCConversion
                           ByVal mainScreen As frmMainScreen,
                           ByVal notify As Boolean)
 
-        If (Globals.ConversionInterface.OverrideDefaultSave) Then
-            Globals.ConversionInterface.BeforeSave(GetConversionResponse.GetRequest, mainScreen)
+        If (Globals.Conversion.OverrideDefaultSave) Then
+            Globals.Conversion.BeforeSave(GetConversionResponse.GetRequest, mainScreen)
         End If
 
         Try
@@ -136,7 +136,7 @@ Public NotInheritable Class UCConversion
 
         Globals.SetFilename(fileName)
         Globals.SetFilenameNoPath(System.IO.Path.GetFileName(fileName))
-        Globals.GetFormUC.AddFile(Globals.GetConversionResponse())
+        Globals.GetFormUC.AddFile(Globals.GetResponse())
         Globals.GetFileQueue.EnqueueFile(fileName, String.Empty, False)
         Globals.GetFileQueue.SaveQueue()
 
@@ -171,15 +171,15 @@ Public NotInheritable Class UCConversion
             End With
 
             If (Globals.GetFormUC.IssueSavePrompt) Then
-                If (Not Globals.ConversionInterface Is Nothing _
-                    AndAlso Globals.ConversionInterface.SupportsSave) Then
+                If (Not Globals.Conversion Is Nothing _
+                    AndAlso Globals.Conversion.SupportsSave) Then
 
                     If (XtraMessageBox.Show(StringTable.LookupString(73577973),
                                             StringTable.LookupString(73577550),
                                             MessageBoxButtons.YesNo,
                                             MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
 
-                        Dim current As New UCConversion(Globals.GetConversionResponse(), mainScreen)
+                        Dim current As New UCConversion(Globals.GetResponse(), mainScreen)
                         current.SaveWithDialog(mainScreen, False)
                     End If
                 End If

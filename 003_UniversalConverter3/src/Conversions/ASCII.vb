@@ -44,7 +44,7 @@ Namespace Conversions
                 error_ocurred = True
                 Return New ConversionResult(Nothing, Nothing)
             Catch ex As Exception
-                ErrorReporter.ShowException(Me, ex)
+                ErrorReporter.ShowError(Me, ex)
                 error_ocurred = True
                 Return New ConversionResult(Nothing, Nothing)
             End Try

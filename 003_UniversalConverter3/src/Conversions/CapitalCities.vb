@@ -251,7 +251,7 @@ Namespace Conversions
             Return Nothing
 
         Catch ex As Exception
-            ErrorReporter.ShowConversionError(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             failed = True
             Return Nothing
         End Try

@@ -52,7 +52,7 @@ Namespace Conversions
         toma = True
         Return Nothing
       Catch ex As Exception
-        ErrorReporter.ij(Me, ex)
+        ErrorReporter.ShowError(Me, ex)
         toma = True
         Return Nothing
       End Try

@@ -52,7 +52,7 @@ Namespace Conversions
                 failed = True
                 Return Nothing
             Catch ex As Exception
-                ErrorReporter.ThrowUnknownConversionError(Me, ex)
+                ErrorReporter.ShowError(Me, ex)
                 failed = True
                 Return Nothing
             End Try

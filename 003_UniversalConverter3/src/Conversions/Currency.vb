@@ -334,7 +334,7 @@ Public NotInheritable Class Currency : Inherits NumericalConversion : Implements
             returnOrig = True
             Return Nothing
         Catch ex As Exception
-            ErrorReporter.ij(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             returnOrig = True
             Return Nothing
         End Try
@@ -342,11 +342,11 @@ Public NotInheritable Class Currency : Inherits NumericalConversion : Implements
         Dim cf As New ConversionItem
         ' The lookup key is the text before the first '[', trimmed. A label such as "Euro Member
         ' Countries [EUR]" gives "Euro Member Countries", which must equal an item's GetId to be
-        ' found.
-        cf = cvl.Find(Function(u) u.GetId() = currStringFrom.Split("["c)(0).Trim())
+        ' found. The lists show labels as BuildDisplayNames writes them, "Euro Member Countries (EUR)".
+        cf = cvl.Find(Function(u) u.GetId() = currStringFrom.Split("["c)(0).Trim() OrElse ConversionItem.BuildDisplayNames({u}.ToList())(0) = currStringFrom.Trim())
 
         Dim ct As New ConversionItem
-        ct = cvl.Find(Function(u) u.GetId() = currStringTo.Split("["c)(0).Trim())
+        ct = cvl.Find(Function(u) u.GetId() = currStringTo.Split("["c)(0).Trim() OrElse ConversionItem.BuildDisplayNames({u}.ToList())(0) = currStringTo.Trim())
 
 
         ' The trimmed from and to unit strings and the amount go to Globals.ctz.Convert with the

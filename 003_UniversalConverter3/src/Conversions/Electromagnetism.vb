@@ -20,12 +20,12 @@ Namespace Conversions
 
             ums.Add(New ConversionItem("weber", 1.0#, "Wb"))
             ums.Add(New ConversionItem("volt-second", 1.0#, "Vs"))
-            ums.Add(New ConversionItem("megagauss-square centimetre", 1.26E-07))
-            ums.Add(New ConversionItem("megagauss-square millimetre", 1.0E-08))
+            ums.Add(New ConversionItem("megagauss-square centimetre", 0.01))
+            ums.Add(New ConversionItem("megagauss-square millimetre", 0.0001))
             ums.Add(New ConversionItem("maxwell", 1.0E-08, "Mx"))
-            ums.Add(New ConversionItem("magnetic line", 1.0#, "lines"))
-            ums.Add(New ConversionItem("megalines", 0.0001, "Mlines"))
-            ums.Add(New ConversionItem("megamaxwell", 1.0E-08, "MMx or PMx"))
+            ums.Add(New ConversionItem("magnetic line", 1.0E-08, "lines"))
+            ums.Add(New ConversionItem("megalines", 0.01, "Mlines"))
+            ums.Add(New ConversionItem("megamaxwell", 0.01, "MMx or PMx"))
             ums.Add(New ConversionItem("planck magnetic flux", 2.06783376E-15, "ΦP"))
 
             MyBase.SetUnits(ums)
@@ -165,7 +165,7 @@ Namespace Conversions
             Dim umc As New List(Of ConversionItem)
             umc.Add(New ConversionItem("tesla", 1.0#, "T"))
             umc.Add(New ConversionItem("weber per square metre", 1.0#, "Wb/m²"))
-            umc.Add(New ConversionItem("gauss", 10000.0#, "Gs or G"))
+            umc.Add(New ConversionItem("gauss", 0.0001#, "Gs or G"))
             ' The # suffix changes nothing for a literal with a decimal point, so this value and
             ' the one on the next line are the same Double. 1550.003100006 equals 1 / 0.00064516.
             umc.Add(New ConversionItem("circular mil", 1550.003100006#, "CM"))
@@ -388,7 +388,7 @@ Namespace Conversions
             umps.Add(New ConversionItem("henry per metre", 1.0#, "H/m"))
             umps.Add(New ConversionItem("weber per ampere metre", 1.0#, "Wb A m"))
             ' 1.2566370614359173E-06 equals 4π × 10⁻⁷ to Double precision.
-            umps.Add(New ConversionItem("tesla metre per ampere", 1.2566370614359173E-06, "T m/A"))
+            umps.Add(New ConversionItem("tesla metre per ampere", 1.0#, "T m/A"))
             Me.SetUnits(umps)
         End Sub
 
@@ -488,8 +488,8 @@ Namespace Conversions
             Dim magns = New List(Of ConversionItem)
 
             magns.Add(New ConversionItem("ampere-turn", 1.0#, "At"))
-            magns.Add(New ConversionItem("gilbert", 1.0#, "Gb"))
-            magns.Add(New ConversionItem("oersted centimetre", 10.0#, "Oe cm"))
+            magns.Add(New ConversionItem("gilbert", 0.7957747154594767#, "Gb"))
+            magns.Add(New ConversionItem("oersted centimetre", 0.7957747154594767#, "Oe cm"))
             ' 0.7957747154594768 equals 10 / (4π): 10 / 12.566370614359172.
             magns.Add(New ConversionItem("henry-ampere per weber", 0.7957747154594768, "H A/Wb"))
 

@@ -21,42 +21,42 @@ Namespace Conversions
             items.Add(New ConversionItem("Joule", 1, CType("J", Unit)))
             ' CType from a String relies on a conversion from String declared on Unit, and every
             ' unit text in this table goes through it.
-            items.Add(New ConversionItem("Electron Volt", 1.60217733E-13, CType("eV", Unit)))
+            items.Add(New ConversionItem("Electron Volt", 1.60217733E-19, CType("eV", Unit)))
             items.Add(New ConversionItem("Electron Volt", 1.60217733E-16, CType("keV", Unit)))
-            items.Add(New ConversionItem("Electron Volt", 1.60217733E-19, CType("MeV", Unit)))
+            items.Add(New ConversionItem("Electron Volt", 1.60217733E-13, CType("MeV", Unit)))
 
             items.Add(New ConversionItem("ERG", 1.0E-7, Nothing))
 
-            items.Add(New ConversionItem("Quadrillion BTU", 3.6E+12, CType("Terajoule (1012J)", Unit)))
-            items.Add(New ConversionItem("Quadrillion BTU", 3.6E+9, CType("Gigajoule (10⁹J)", Unit)))
-            items.Add(New ConversionItem("Quadrillion BTU", 3.6E+6, CType("Megajoule (10⁶J)", Unit)))
-            items.Add(New ConversionItem("Quadrillion BTU", 1000, CType("Kilojoule (10³J)", Unit)))
+            items.Add(New ConversionItem("Quadrillion BTU", 1.05505585262E+18, CType("Terajoule (1012J)", Unit)))
+            items.Add(New ConversionItem("Quadrillion BTU", 1.05505585262E+18, CType("Gigajoule (10⁹J)", Unit)))
+            items.Add(New ConversionItem("Quadrillion BTU", 1.05505585262E+18, CType("Megajoule (10⁶J)", Unit)))
+            items.Add(New ConversionItem("Quadrillion BTU", 1.05505585262E+18, CType("Kilojoule (10³J)", Unit)))
 
             ' One watt for one hour is 1 W × 3600 s = 3600 J.
             items.Add(New ConversionItem("Watt Hour", 3600, CType("Joule", Unit)))
 
             'watt hour
-            items.Add(New ConversionItem("Watt Minute", 1, CType("Watt Hour", Unit)))
+            items.Add(New ConversionItem("Watt Minute", 60, CType("Watt Hour", Unit)))
             items.Add(New ConversionItem("Watt Second", 1, CType("Watt Minute", Unit)))
 
-            items.Add(New ConversionItem("US Therm", 2684519.5368856, CType("Joule", Unit)))
-            items.Add(New ConversionItem("CE Therm", 2647795.5, CType("Joule", Unit)))
-            items.Add(New ConversionItem("UK Therm", 1.05505585262E+9, CType("Joule", Unit)))
+            items.Add(New ConversionItem("US Therm", 105480400, CType("Joule", Unit)))
+            items.Add(New ConversionItem("CE Therm", 105505585.257, CType("Joule", Unit)))
+            items.Add(New ConversionItem("UK Therm", 105505585.257, CType("Joule", Unit)))
             items.Add(New ConversionItem("Gas Mark", 12660670.23144, CType("Joule", Unit)))
             items.Add(New ConversionItem("AV Therm", 4.019762798E+10, Nothing))
-            items.Add(New ConversionItem("US Therm", 6383087908.3509, Nothing))
+            items.Add(New ConversionItem("US Therm", 105480400, Nothing))
 
             'TNT
-            items.Add(New ConversionItem("Tons TNT", 4.184E+18, CType("Gigajoule (GJ) (10⁹J)", Unit)))
+            items.Add(New ConversionItem("Tons TNT", 4.184E+9, CType("Gigajoule (GJ) (10⁹J)", Unit)))
             items.Add(New ConversionItem("Megaton TNT", 4.184E+15, CType("Gigajoule (GJ) (10⁹J)", Unit)))
             items.Add(New ConversionItem("kiloton TNT", 4.184E+12, CType("Gigajoule (GJ) (10⁹J)", Unit)))
             items.Add(New ConversionItem("Ton TNT", 4.184E+9, CType("Gigajoule (GJ) (10⁹J)", Unit)))
-            items.Add(New ConversionItem("Gram (-force) Centimeter", 1.0E-7, CType("Joule (kg.m².s-²)", Unit)))
+            items.Add(New ConversionItem("Gram (-force) Centimeter", 9.80665E-5, CType("Joule (kg.m².s-²)", Unit)))
 
             'gram (-force) centimeter
-            items.Add(New ConversionItem("Gram (-force) Centimeter", 0.00980665, CType("Gram (-Force) Meter", Unit)))
+            items.Add(New ConversionItem("Gram (-force) Centimeter", 9.80665E-5, CType("Gram (-Force) Meter", Unit)))
             items.Add(New ConversionItem("Gram Centimeter", 9.8066E-5, CType("Kilogram (-Force) Meter", Unit)))
-            items.Add(New ConversionItem("Gram Centimeter².Seconds-²", 0.0980665, CType("Gram (-Force) Centimeter", Unit)))
+            items.Add(New ConversionItem("Gram Centimeter².Seconds-²", 1.0E-7, CType("Gram (-Force) Centimeter", Unit)))
 
             'kilogram meter
             items.Add(New ConversionItem("kilogram meter", 9.80665, CType("Joule", Unit)))
@@ -70,68 +70,68 @@ Namespace Conversions
             items.Add(New ConversionItem("Ounce Inch", 0.007061552, CType("Newton Meter", Unit)))
 
             'joule newton meter
-            items.Add(New ConversionItem("Joule or Newton Meter", 1.3558179483314, CType("Joule", Unit)))
+            items.Add(New ConversionItem("Joule or Newton Meter", 1, CType("Joule", Unit)))
             items.Add(New ConversionItem("Volt Ampere", 1.3558179483314, CType("Joule", Unit)))
-            items.Add(New ConversionItem("Kilogram Meter².Per²Seconds", 0.112984829027617, CType("Joule", Unit)))
+            items.Add(New ConversionItem("Kilogram Meter².Per²Seconds", 1, CType("Joule", Unit)))
 
             'newton centimeter
-            items.Add(New ConversionItem("Newton Centimeter", 0.007061552, CType("Newton Meter", Unit)))
+            items.Add(New ConversionItem("Newton Centimeter", 0.01, CType("Newton Meter", Unit)))
 
             'bushel pound
             items.Add(New ConversionItem("Bushel Pound", 0.0421401100938048, CType("Joule", Unit)))
 
             'psi psf
-            items.Add(New ConversionItem("psi⨉ft³", 1.05435E+8, Nothing))
-            items.Add(New ConversionItem("psf⨉ft³", 1.054804E+8, Nothing))
+            items.Add(New ConversionItem("psi⨉ft³", 195.237654, Nothing))
+            items.Add(New ConversionItem("psf⨉ft³", 1.35581795, Nothing))
 
             'rydberg hartree
-            items.Add(New ConversionItem("Rydberg", 4.3597443419E-18, CType("Joule", Unit)))
-            items.Add(New ConversionItem("Hartree (Atomic Unit)", 2.1798741E-18, CType("Rydberg", Unit)))
+            items.Add(New ConversionItem("Rydberg", 2.1798723611E-18, CType("Joule", Unit)))
+            items.Add(New ConversionItem("Hartree (Atomic Unit)", 4.3597447222E-18, CType("Rydberg", Unit)))
             items.Add(New ConversionItem("Hartree (Atomic Unit)", 4.3597443419E-18, CType("Joule", Unit)))
 
             'tonne coal equivalent
-            items.Add(New ConversionItem("Tonne Coal Equivalent", 6.117863E+9, Nothing))
+            items.Add(New ConversionItem("Tonne Coal Equivalent", 2.93076E+10, Nothing))
 
             'other
             items.Add(New ConversionItem("BTU", 1054.804, Nothing))
-            items.Add(New ConversionItem("IT Calorie", 1055.05585262, Nothing))
-            items.Add(New ConversionItem("15-degree Calorie", 1054.5, Nothing))
+            items.Add(New ConversionItem("IT Calorie", 4.1868, Nothing))
+            items.Add(New ConversionItem("15-degree Calorie", 4.1855, Nothing))
             items.Add(New ConversionItem("ISO Calorie", 1055.87, Nothing))
-            items.Add(New ConversionItem("IT Calorie", 1054.35026444, Nothing))
+            items.Add(New ConversionItem("IT Calorie", 4.1868, Nothing))
 
-            items.Add(New ConversionItem("International Calorie", 4.1852, CType("Therm US", Unit)))
-            items.Add(New ConversionItem("Thermochemical Calorie", 4.182, CType("Therm US", Unit)))
-            items.Add(New ConversionItem("Thermochemical Calorie", 4.1868, CType("Therm US", Unit)))
-            items.Add(New ConversionItem("Thermochemical Calorie", 4186.8, CType("Kilojoule (10³J)", Unit)))
-            items.Add(New ConversionItem("Nutritional Calorie", 4.18604651162791, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("International Calorie", 4.1868, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("Thermochemical Calorie", 4.184, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("Thermochemical Calorie", 4.184, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("Thermochemical Calorie", 4.184, CType("Kilojoule (10³J)", Unit)))
+            items.Add(New ConversionItem("Nutritional Calorie", 4184, CType("Therm US", Unit)))
             items.Add(New ConversionItem("Gram Calorie", 4.1868, CType("Therm US", Unit)))
             items.Add(New ConversionItem("Gram Calorie", 4.19, CType("Therm US", Unit)))
             items.Add(New ConversionItem("Light Gram Calorie", 4.184, CType("Therm US", Unit)))
             items.Add(New ConversionItem("Calorie", 4.184, CType("Therm US", Unit)))
-            items.Add(New ConversionItem("Gram Calorie", 4184, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("Gram Calorie", 4.184, CType("Therm US", Unit)))
 
-            items.Add(New ConversionItem("Millibar Cubic Meter", 1899.100534716, CType("CFM", Unit)))
-            items.Add(New ConversionItem("Milliliter Atmosphere", 2869.2044809344, CType("CFM", Unit)))
+            items.Add(New ConversionItem("Millibar Cubic Meter", 100, CType("CFM", Unit)))
+            items.Add(New ConversionItem("Milliliter Atmosphere", 0.101325, CType("CFM", Unit)))
 
             'therm
-            items.Add(New ConversionItem("Therm EEC", 1055056.0, CType("US Therm", Unit)))
-            items.Add(New ConversionItem("Bar Liter", 0.000101325, CType("Joule", Unit)))
+            items.Add(New ConversionItem("Therm EEC", 105505585.257, CType("US Therm", Unit)))
+            items.Add(New ConversionItem("Bar Liter", 100, CType("Joule", Unit)))
 
             'to joule
-            items.Add(New ConversionItem("Bar Milliliter", 77468.52, CType("Joule", Unit)))
+            items.Add(New ConversionItem("Bar Milliliter", 0.1, CType("Joule", Unit)))
 
-            items.Add(New ConversionItem("Foot Poundal", 460.63256925, CType("Newton Meter².Kilogram.s⥄", Unit)))
-            items.Add(New ConversionItem("Inch Poundal", 383.5568490138, CType("Newton Meter².Kilogram.s⥄", Unit)))
-            items.Add(New ConversionItem("Joule", 4186.8, CType("Therm US", Unit)))
+            items.Add(New ConversionItem("Foot Poundal", 0.0421401100938, CType("Newton Meter².Kilogram.s⥄", Unit)))
+            items.Add(New ConversionItem("Inch Poundal", 0.00351167584115, CType("Newton Meter².Kilogram.s⥄", Unit)))
+            items.Add(New ConversionItem("Joule", 1, CType("Therm US", Unit)))
 
             'Atmosphere liters
             items.Add(New ConversionItem("Liter Atmosphere", 101.325, CType("Joule", Unit)))
 
-            items.Add(New ConversionItem("Therm US", 1.05435E+18, Nothing))
+            items.Add(New ConversionItem("Therm US", 105480400, Nothing))
             items.Add(New ConversionItem("Joule per second", 4186800.0, Nothing))
-            items.Add(New ConversionItem("BTU (International)", 2.9288E+10, Nothing))
-            items.Add(New ConversionItem("mg TNT", 4.184E+10, Nothing))
-            items.Add(New ConversionItem("Calorie", 4.184E+9, CType("Joule", Unit)))
+            items.Add(New ConversionItem("BTU (International)", 1055.05585262, Nothing))
+            items.Add(New ConversionItem("mg TNT", 4.184, Nothing))
+            items.Add(New ConversionItem("Calorie", 4.184, CType("Joule", Unit)))
 
             ' The table is stored before GetConversions is read back below, so the standard unit
             ' is marked on the list just set.

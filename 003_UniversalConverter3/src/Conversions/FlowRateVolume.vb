@@ -17,56 +17,56 @@ Namespace Conversions
 
             ' Factor 1, on the unit that is named as standard below.
             items.Add(New ConversionItem("Cubic Meter per Second", 1, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Cubic Meter per Minute", 1.1574E-5, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Meter per Minute", 0.016666666666666666, CType("m³.s⥄", Unit)))
             ' One cubic metre spread over an hour is 1 / 3600 = 0.000277… m³ per second.
             items.Add(New ConversionItem("Cubic Meter per Hour", 0.0002777777777777778, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Litre per Second", 0.016666666666666666, CType("L.s⥄", Unit)))
-            items.Add(New ConversionItem("Cubic Foot per Second", 1.1574074074074074E-11, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Litre per Second", 0.001, CType("L.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Foot per Second", 0.028316846592, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("US Gallon per Second", 2.7777777777777777E-10, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Minute", 1.6666666666666667E-8, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Hour", 1.0E-6, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Minute", 6.30901964E-05, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Hour", 1.0515032733333334E-06, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("US Barrel per Second", 1.1574074074074074E-8, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Barrel per Minute", 2.7777777777777776E-7, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Barrel per Hour", 1.6666666666666667E-5, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Barrel per Second", 0.158987294928, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Barrel per Minute", 0.0026497882488000003, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Barrel per Hour", 4.4163137480000004E-05, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("UK Gallon per Second", 0.001, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("UK Gallon per Minute", 4.381263888888889E-8, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("UK Gallon per Hour", 1.0515033333333334E-6, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("UK Gallon per Second", 0.00454609, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("UK Gallon per Minute", 7.576816666666667E-05, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("UK Gallon per Hour", 1.2628027777777779E-06, CType("m³.s⥄", Unit)))
             items.Add(New ConversionItem("US Gallon per Minute", 6.30902E-5, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("UK Ounce per Second", 0.003785412, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("UK Ounce per Second", 2.84130625E-05, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("Cubic Foot per Minute", 5.2616782407407406E-8, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Cubic Foot per Hour", 1.2628027777777779E-6, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Cubic Inch per Second", 7.576816666666667E-5, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Second", 0.00454609, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Foot per Minute", 0.0004719474432, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Foot per Hour", 7.86579072E-06, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Inch per Second", 1.6387064E-05, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("US Gallon per Hour", 0.001840131, CType("litre/sec", Unit)))
-            items.Add(New ConversionItem("Cubic Inch per Minute", 1.8401307291666666E-6, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Cubic Inch per Hour", 4.41631375E-5, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Hour", 1.0515032733333334E-06, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("Cubic Inch per Minute", 2.7311773333333333E-07, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Cubic Inch per Hour", 4.551962222222222E-09, CType("m³.s⥄", Unit)))
 
-            items.Add(New ConversionItem("Imperial Barrel per Second", 0.00264978825, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Imperial Gallon per Hour", 0.158987295, CType("litre/minute", Unit)))
-            items.Add(New ConversionItem("Imperial Barrel per Minute", 3.911360890410959E-5, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Day", 0.01427646725, CType("litre/hour", Unit)))
-            items.Add(New ConversionItem("Imperial Barrel per Hour", 0.342635214, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Day", 3.277412777777778E-5, CType("0.342635214", Unit)))
+            items.Add(New ConversionItem("Imperial Barrel per Second", 0.16365924, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Imperial Gallon per Hour", 1.2628027777777779E-06, CType("litre/minute", Unit)))
+            items.Add(New ConversionItem("Imperial Barrel per Minute", 0.0027276540000000004, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Day", 4.381263638888889E-08, CType("litre/hour", Unit)))
+            items.Add(New ConversionItem("Imperial Barrel per Hour", 4.5460900000000004E-05, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Day", 4.381263638888889E-08, CType("0.342635214", Unit)))
 
             'gallon
-            items.Add(New ConversionItem("US Gallon per Second", 0.0007865790666666667, CType("litre/sec", Unit)))
-            items.Add(New ConversionItem("US Gallon per Minute", 0.047194744, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("US Gallon per Minute", 6.30901964E-05, CType("litre/sec", Unit)))
 
             'fluid ounces
-            items.Add(New ConversionItem("US FL Ounce per Second", 7.892520611111111E-9, CType("Cubic Meter per Second", Unit)))
-            items.Add(New ConversionItem("US FL Ounce per Minute", 4.735512366666667E-7, CType("Cubic Meter per Second", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Day", 2.84130742E-5, CType("59.19 m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Minute", 0.00021237634944444445, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Hour", 0.012742580966666667, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Day", 0.764554858, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US FL Ounce per Day", 7.865790722222222E-6, CType("0.342635214 m³.s⥄", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Minute", 0.00047194744333333333, CType("UK FL Ounce per Second", Unit)))
-            items.Add(New ConversionItem("Imperial FL Ounce per Hour", 0.028316846592, CType("28.3", Unit)))
+            items.Add(New ConversionItem("US FL Ounce per Second", 2.95735295625E-05, CType("Cubic Meter per Second", Unit)))
+            items.Add(New ConversionItem("US FL Ounce per Minute", 4.92892159375E-07, CType("Cubic Meter per Second", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Day", 3.288548900462963E-10, CType("59.19 m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Minute", 4.7355104166666667E-07, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Hour", 7.892517361111111E-09, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Day", 3.288548900462963E-10, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US FL Ounce per Day", 3.422862217881945E-10, CType("0.342635214 m³.s⥄", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Minute", 4.7355104166666667E-07, CType("UK FL Ounce per Second", Unit)))
+            items.Add(New ConversionItem("Imperial FL Ounce per Hour", 7.892517361111111E-09, CType("28.3", Unit)))
 
             'miscellaneous
             items.Add(New ConversionItem("Dessert Spoon per Second", 4.551962222222222E-9, CType("Cubic Meter per Second", Unit)))
@@ -78,10 +78,10 @@ Namespace Conversions
             items.Add(New ConversionItem("Gallon per Second", 1.7042194444444443E-7, CType("Litre per Second", Unit)))
             items.Add(New ConversionItem("Gallon per Second", 7.100914351851852E-9, CType("Cubic Meter per Second", Unit)))
 
-            items.Add(New ConversionItem("US Gallon per Second", 0.001352578, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("litre/sec", Unit)))
             items.Add(New ConversionItem("Normal Cubic Meter", 2.2542966666666667E-5, CType("Litre per Second", Unit)))
-            items.Add(New ConversionItem("US Gallon per Hour", 3.757161111111111E-7, CType("litre/sec", Unit)))
-            items.Add(New ConversionItem("Imperial Gallon per Second", 1.5654837962962963E-8, CType("Litre per Second", Unit)))
+            items.Add(New ConversionItem("US Gallon per Hour", 1.0515032733333334E-06, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("Imperial Gallon per Second", 0.00454609, CType("Litre per Second", Unit)))
 
             ' The table is stored before GetConversions is read back below, so the standard and
             ' common units are marked on the list just set.

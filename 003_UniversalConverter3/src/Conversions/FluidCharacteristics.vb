@@ -18,20 +18,20 @@ Namespace Conversions
 
             ' In Visual Basic, / always divides as Double, so 1 / 1000 gives 0.001, not the 0 that
             ' integer division \ would give.
-            cmps.Add(New ConversionItem("kilogram per second", 1 / 1000, "kg/s"))
+            cmps.Add(New ConversionItem("kilogram per second", 1, "kg/s"))
             ' The minute, hour and day factors are 0.001 divided by 60, 3600 and 86400. For
             ' example, 0.001 / 60 = 1.6666666666666667E-05 and 0.001 / 86400 =
             ' 1.1574074074074074E-08.
-            cmps.Add(New ConversionItem("kilogram per minute", 1.6666666666666667E-05, "kg/min"))
-            cmps.Add(New ConversionItem("kilogram per hour", 2.7777777777777776E-07, "kg/hr"))
+            cmps.Add(New ConversionItem("kilogram per minute", 0.016666666666666666, "kg/min"))
+            cmps.Add(New ConversionItem("kilogram per hour", 0.00027777777777777778, "kg/hr"))
             ' The symbol text holds two spellings in one string and is passed as a single value.
-            cmps.Add(New ConversionItem("kilogram per day", 1.1574074074074074E-08, "kg/d, kg/day"))
-            cmps.Add(New ConversionItem("gram per second", 1000, "g/s"))
+            cmps.Add(New ConversionItem("kilogram per day", 1.1574074074074073E-05, "kg/d, kg/day"))
+            cmps.Add(New ConversionItem("gram per second", 0.001, "g/s"))
             ' Derived from the per-second gram factor: 1000 / 60 = 16.666666666666668, 1000 / 3600
             ' = 0.2777777777777778, and 1000 / 86400 = 0.011574074074074073.
-            cmps.Add(New ConversionItem("gram per minute", 16.666666666666668, "g/min"))
-            cmps.Add(New ConversionItem("gram per hour", 0.2777777777777778, "g/hr"))
-            cmps.Add(New ConversionItem("gram per day", 0.011574074074074073, "g/d, g/day"))
+            cmps.Add(New ConversionItem("gram per minute", 1.6666666666666667E-05, "g/min"))
+            cmps.Add(New ConversionItem("gram per hour", 2.7777777777777776E-07, "g/hr"))
+            cmps.Add(New ConversionItem("gram per day", 1.1574074074074074E-08, "g/d, g/day"))
             cmps.Add(New ConversionItem("short ton per hour", 0.251995761, "g/hr"))
             cmps.Add(New ConversionItem("pound per second", 0.45359237, "lbm/s"))
             ' Derived from the per-second pound factor: 0.45359237 / 60 = 0.007559872833333333.
@@ -157,13 +157,13 @@ Namespace Conversions
             Dim cmps = New List(Of ConversionItem)
 
             ' / divides as Double, so this factor is 0.001.
-            cmps.Add(New ConversionItem("kilogram per second square metre", 1 / 1000, "kg/(s m²)"))
+            cmps.Add(New ConversionItem("kilogram per second square metre", 1, "kg/(s m²)"))
             ' 0.0002777777777777778 is 1 / 3600.
-            cmps.Add(New ConversionItem("kilogram per second square centimetre", 0.0002777777777777778, "kg/(s cm²)"))
-            cmps.Add(New ConversionItem("pound per second square foot", 0.002989975116, "lbm/(s ft²)"))
-            cmps.Add(New ConversionItem("kilogram per second square inch", 10, "kg/(s in²)"))
-            cmps.Add(New ConversionItem("pound per second square inch", 0.00135623, "lbm/(s²in²)"))
-            cmps.Add(New ConversionItem("pound per second square yard", 4.882427687, "lbm/(s²yd²)"))
+            cmps.Add(New ConversionItem("kilogram per second square centimetre", 10000, "kg/(s cm²)"))
+            cmps.Add(New ConversionItem("pound per second square foot", 4.88242763638, "lbm/(s ft²)"))
+            cmps.Add(New ConversionItem("kilogram per second square inch", 1550.0031000062, "kg/(s in²)"))
+            cmps.Add(New ConversionItem("pound per second square inch", 703.06957964, "lbm/(s²in²)"))
+            cmps.Add(New ConversionItem("pound per second square yard", 0.542491959598, "lbm/(s²yd²)"))
 
             MyBase.SetUnits(cmps)
 
@@ -274,7 +274,7 @@ Namespace Conversions
 
 
             masstrans.Add(New ConversionItem("metre per second", 1, "m/s"))
-            masstrans.Add(New ConversionItem("feet per second", 10, "ft/s"))
+            masstrans.Add(New ConversionItem("feet per second", 0.3048, "ft/s"))
             masstrans.Add(New ConversionItem("pound per second square inch", 0.0013562299, "lbm/(s²in²)"))
             masstrans.Add(New ConversionItem("pound per second square yard", 4.88242764, "lbm/(s²yd²)"))
             masstrans.Add(New ConversionItem("pound force second per foot to the third power", 565514.87, "lbf s/ft³"))

@@ -19,33 +19,33 @@ Namespace Conversions
             ' One dyne is 1 g·cm/s² = 0.001 kg × 0.01 m/s² = 1E-5 N.
             items.Add(New ConversionItem("Dyne", 1.0E-5, CType("kgms-²", Unit)))
             items.Add(New ConversionItem("Kilogram-Meter/Second-Square", 1, CType("N", Unit)))
-            items.Add(New ConversionItem("Gram-Centimeter/Second-Square", 0.01, CType("N", Unit)))
-            items.Add(New ConversionItem("Gram-Centimeter/Hour-Square", 0.00980665, CType("Standard Gravity", Unit)))
+            items.Add(New ConversionItem("Gram-Centimeter/Second-Square", 0.00001, CType("N", Unit)))
+            items.Add(New ConversionItem("Gram-Centimeter/Hour-Square", 7.7160493827E-13, CType("Standard Gravity", Unit)))
             ' One kilogram under standard gravity is 1 kg × 9.80665 m/s² = 9.80665 N.
             items.Add(New ConversionItem("Kilogram Force", 9.80665, CType("Newton", Unit)))
 
             'pound
-            items.Add(New ConversionItem("Pound Force", 8896.443230521, CType("N", Unit)))
-            items.Add(New ConversionItem("Pound", 9964.016418171, CType("N", Unit)))
+            items.Add(New ConversionItem("Pound Force", 4.4482216152605, CType("N", Unit)))
+            items.Add(New ConversionItem("Pound", 4.4482216152605, CType("N", Unit)))
 
             'weight kgfc
             items.Add(New ConversionItem("Kilogram Force Meters Newton", 9806.65, CType("m.N", Unit)))
 
             'dynamics
-            items.Add(New ConversionItem("Kilonewton", 4448.2216152605, CType("lbf", Unit)))
+            items.Add(New ConversionItem("Kilonewton", 1000, CType("lbf", Unit)))
             items.Add(New ConversionItem("Kilopound", 4448.2216152605, CType("lbf", Unit)))
             items.Add(New ConversionItem("Kilopound", 4448.2216152605, CType("lbf", Unit)))
-            items.Add(New ConversionItem("Kilopound", 4.4482216152605, CType("kgf", Unit)))
-            items.Add(New ConversionItem("Dram Force", 0.278013850953781, CType("N", Unit)))
-            items.Add(New ConversionItem("Ounce Force", 0.138254954376, CType("N", Unit)))
-            items.Add(New ConversionItem("Ounce Force", 0.138254954, CType("N", Unit)))
-            items.Add(New ConversionItem("Pound Avoirdupois", 0.00980665, CType("N", Unit)))
+            items.Add(New ConversionItem("Kilopound", 4448.2216152605, CType("kgf", Unit)))
+            items.Add(New ConversionItem("Dram Force", 0.0173758643, CType("N", Unit)))
+            items.Add(New ConversionItem("Ounce Force", 0.278013850953781, CType("N", Unit)))
+            items.Add(New ConversionItem("Ounce Force", 0.278013850953781, CType("N", Unit)))
+            items.Add(New ConversionItem("Pound Avoirdupois", 4.4482216152605, CType("N", Unit)))
             items.Add(New ConversionItem("Kilogram", 9.80665, CType("newton", Unit)))
-            items.Add(New ConversionItem("Dram Force", 8.238722E-8, CType("satellite description", Unit)))
+            items.Add(New ConversionItem("Dram Force", 0.0173758643, CType("satellite description", Unit)))
 
             'standard gravity
             items.Add(New ConversionItem("Kilogram of Force", 9.80665, CType("Standard Gravity", Unit)))
-            items.Add(New ConversionItem("Kilopond", 0.00980665, CType("Standard Gravity", Unit)))
+            items.Add(New ConversionItem("Kilopond", 9.80665, CType("Standard Gravity", Unit)))
             ' One kilonewton is 1000 N.
             items.Add(New ConversionItem("Kilonewton", 1000, CType("Newton", Unit)))
 

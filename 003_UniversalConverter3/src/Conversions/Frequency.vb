@@ -13,22 +13,22 @@ Namespace Conversions
             ' the base conversion does the arithmetic.
             IConversion_CurrentItems = New List(Of ConversionItem) From {
                 New ConversionItem("Hertz", 1, "s-1"), 'base unit
-                New ConversionItem("Radian per second", 1, "rad/s"),
+                New ConversionItem("Radian per second", 0.15915494309189535, "rad/s"),
                 New ConversionItem("Kilohertz", 1000, "kHz"),
                 New ConversionItem("Astronomic Hour", 0.00004420972, "Hora"),
-                New ConversionItem("Circle per day", 4.420972E-08, "per"),
-                New ConversionItem("RPM", 0.002652583333333333, "rpm"),
-                New ConversionItem("RPS", 0.000002652583, "rps"),
-                New ConversionItem("Rotation per hour", 0.159155, "rotation/hr"),
-                New ConversionItem("Rotation per day", 159.155, "rotation/day"),
-                New ConversionItem("Rotation per minute", 0.000159155, "rotation/min"),
-                New ConversionItem("Rotation per second", 0.159155, "rotation/s"),
-                New ConversionItem("Sidereal Day", 0.00000077160493827, "对"),
-                New ConversionItem("Sidereal Hour", 0.000046296296296296294, "恒"),
-                New ConversionItem("Sidereal Minute", 0.002777777777777778, "敤"),
-                New ConversionItem("Sidereal Second", 0.0002777777777777778, "sid s"),
+                New ConversionItem("Circle per day", 1.1574074074074073E-05, "per"),
+                New ConversionItem("RPM", 0.016666666666666666, "rpm"),
+                New ConversionItem("RPS", 1, "rps"),
+                New ConversionItem("Rotation per hour", 0.00027777777777777778, "rotation/hr"),
+                New ConversionItem("Rotation per day", 1.1574074074074073E-05, "rotation/day"),
+                New ConversionItem("Rotation per minute", 0.016666666666666666, "rotation/min"),
+                New ConversionItem("Rotation per second", 1, "rotation/s"),
+                New ConversionItem("Sidereal Day", 0.000011605763, "对"),
+                New ConversionItem("Sidereal Hour", 0.00027853831, "恒"),
+                New ConversionItem("Sidereal Minute", 0.016712299, "敤"),
+                New ConversionItem("Sidereal Second", 1.0027379, "sid s"),
                 New ConversionItem("Cycles Per Minute", 0.016666666666666666, "c/min"),
-                New ConversionItem("Cycles Per Second", 0.016666666666666666, "cps"),
+                New ConversionItem("Cycles Per Second", 1, "cps"),
                 New ConversionItem("Per Second", 1, "1/s")}
 
             Dim _w As List(Of ConversionItem) = IConversion_CurrentItems

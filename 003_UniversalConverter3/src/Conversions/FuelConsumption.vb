@@ -11,11 +11,11 @@ Namespace Conversions
         Public Sub New()
             IConversion_CurrentItems = New List(Of ConversionItem) From {
                 New ConversionItem("Litre Per Kilometer", 1, "l/km"), 'primary unit
-                New ConversionItem("Litre Per 100 Kilometers", 100000, "l/ 100km"),
-                New ConversionItem("Miles Per gallon (Imperial)", 235.214583, "mpg (imp)"),
-                New ConversionItem("100 Miles per gallon (Imperial)", 2.35214583, "100 mpg (imp)"),
-                New ConversionItem("Miles Per gallon (US)", 282.481053, "mpg (imp)"),
-                New ConversionItem("100 Miles Per Gallon (US)", 2.82481053, "100 mpg (imp)")}
+                New ConversionItem("Litre Per 100 Kilometers", 0.01, "l/ 100km"),
+                New ConversionItem("Miles Per gallon (Imperial)", Function(v) 2.82481053 / v, "mpg (imp)"),
+                New ConversionItem("100 Miles per gallon (Imperial)", Function(v) 0.0282481053 / v, "100 mpg (imp)"),
+                New ConversionItem("Miles Per gallon (US)", Function(v) 2.35214583 / v, "mpg (US)"),
+                New ConversionItem("100 Miles Per Gallon (US)", Function(v) 0.0235214583 / v, "100 mpg (US)")}
 
             Dim _w As List(Of ConversionItem) = IConversion_CurrentItems
 

@@ -21,87 +21,87 @@ Public NotInheritable Class FuelEfficiency
                         "km/L"),
                     New ConversionItem(
                         "Miles per Liter",
-                        1609.344,
+                        1.609344,
                         "mi/L"),
                     New ConversionItem(
                         "Miles per Imperial Gallon",
-                        1853.24496,
+                        0.3540061899346471,
                         "mi/imp gal"),
                     New ConversionItem(
                         "Miles per US Gallon",
-                        489.5755247,
+                        0.425143707430272,
                         "mi/us gal"),
                     New ConversionItem(
                         "Litres per Kilometer",
-                        264.1720524,
+                        Function(v) 1 / v,
                         "L/km"),
                     New ConversionItem(
                         "Litres per meter",
-                        0.264172052,
+                        Function(v) 0.001 / v,
                         "L/km"),
                     New ConversionItem(
                         "Litres per mile",
-                        0.219968799,
+                        Function(v) 1.609344 / v,
                         "L/km"),
                     New ConversionItem(
                         "Liters per 100km",
-                        425.1437075,
+                        Function(v) 100 / v,
                         "L/100km"),
                     New ConversionItem(
                         "Liters per 100miles",
-                        354.00619,
+                        Function(v) 160.9344 / v,
                         "L/100km"),
                     New ConversionItem(
                         "Cubic Meters per Kilometer",
-                        0.001,
+                        Function(v) 0.001 / v,
                         "m3/km"),
                     New ConversionItem(
                         "Cubic Meters per Meter",
-                        1000,
+                        Function(v) 0.000001 / v,
                         "m3/km"),
                     New ConversionItem(
                         "Cubic Meters per Mile",
-                        0.001307951,
+                        Function(v) 0.0016093440000000002 / v,
                         "m3/km"),
                     New ConversionItem(
                         "Cubic Feet per Mile",
-                        0.035314667,
+                        Function(v) 0.056833447000227334 / v,
                         "ft3/mi"),
                     New ConversionItem(
                         "Cubic Inches per Mile",
-                        61.02374409,
+                        Function(v) 98.20819641639284 / v,
                         "in3/mi"),
                     New ConversionItem(
                         "Gallons per Mile (Imperial)",
-                        1.056688209,
+                        Function(v) 0.3540061899346471 / v,
                         "gal/mi (imperial)"),
                     New ConversionItem(
                         "Gallons per Mile (US)",
-                        0.879875195,
+                        Function(v) 0.425143707430272 / v,
                         "gal/mi (imperial)"),
                     New ConversionItem(
                         "Gallons per 100 Mile (Imperial)",
-                        2.113376419,
+                        Function(v) 35.40061899346471 / v,
                         "gal/100mi (imperial)"),
                     New ConversionItem(
                         "Gallons per 100 miles (US)",
-                        1.759750389,
+                        Function(v) 42.51437074302721 / v,
                         "gal/100mi (imperial)"),
                     New ConversionItem(
                         "Gallons per 1000 Mile (Imperial)",
-                        4.226752838,
+                        Function(v) 354.0061899346471 / v,
                         "gal/1000mi (imperial)"),
                     New ConversionItem(
                         "Gallons per 1000 miles (US)",
-                        3.519500777,
+                        Function(v) 425.143707430272 / v,
                         "gal/1000mi (imperial)"),
                     New ConversionItem(
                         "Gallons per 1000 Miles (Canada)",
-                        33.8140227,
+                        Function(v) 354.0061899346471 / v,
                         "gal/1000mi (canada)"),
                     New ConversionItem(
                         "Gallons per 1000 miles (US)",
-                        35.19500777,
+                        Function(v) 425.143707430272 / v,
                         "gal/1000mi (canada)"),
                     New ConversionItem(
                         "Deciliters per Kilometer",
@@ -235,11 +235,11 @@ Public NotInheritable Class FuelEfficiency
     ''' result falls as the input rises: 50 gives 100000 / 50 = 2000.
     ''' </summary>
     Private Shared Function deciLperMI(value As Object) As Double
-        Return CDbl(100000 / value)
+        Return CDbl(10 / value)
     End Function
 
     Private Shared Function deciLperMET(value As Object) As Double
-        Return CDbl(1 / value)
+        Return CDbl(0.01 / value)
     End Function
 
     ''' <summary>
@@ -247,14 +247,14 @@ Public NotInheritable Class FuelEfficiency
     ''' 42.514370749763.
     ''' </summary>
     Private Shared Function deciLperMILE(value As Object) As Double
-        Return CDbl(425.14370749763 / value)
+        Return CDbl(16.09344 / value)
     End Function
 
     ''' <summary>
     ''' Uses 100 times the deciLperMILE constant, so the same input gives 100 times its result.
     ''' </summary>
     Private Shared Function deciLper10MILE(value As Object) As Double
-        Return CDbl(42514.370749763 / value)
+        Return CDbl(160.9344 / value)
     End Function
 
     ''' <summary>

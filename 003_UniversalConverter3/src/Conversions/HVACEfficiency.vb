@@ -116,7 +116,7 @@ Public NotInheritable Class HVACEfficiency
     ''' value is a late-bound Object, as in the other formula functions.
     ''' </summary>
     Private Shared Function EER(value As Object) As Double
-        Return CDbl(12 / value / 3.412)
+        Return CDbl(value)
     End Function
 End Class
 End Namespace

@@ -21,19 +21,19 @@ Public NotInheritable Class HeatDensity
                         "J/m3"),
                     New ConversionItem(
                         "Kilocalories per Cubic Meter",
-                        41840,
+                        4184,
                         "kcal/m3"),
                     New ConversionItem(
                         "Kilocalories per Cubic Meter",
-                        41840,
+                        4186.8,
                         "Kcal/m3"),
                     New ConversionItem(
                         "British Thermal Units / Cubic Foot",
-                        11356.526682227,
+                        37258.9458,
                         "Btu/ft3"),
                     New ConversionItem(
                         "British Thermal Units / Cubic Foot",
-                        11348.931794793,
+                        37233.8,
                         "Btu/ft3")
             })
     End Sub

@@ -33,47 +33,47 @@ Public NotInheritable Class HeatFluxDensity
                         "W/in2"),
                     New ConversionItem(
                         "Horsepower (Metric) per Square Foot",
-                        1,
+                        7916.842656601979,
                         "Hp/ft2"),
                     New ConversionItem(
                         "Horsepower (Metric) per Square Meter",
-                        1.163,
+                        735.49875,
                         "Hp/m2"),
                     New ConversionItem(
                         "Horsepower (Metric) per Square Inch",
-                        12.518427821,
+                        1140025.3425506852,
                         "Hp/in2"),
                     New ConversionItem(
                         "BTU/hr-Square Foot",
-                        41868.00000482,
+                        3.1545907450630484,
                         "Btu/hr-ft2"),
                     New ConversionItem(
                         "BTU/hr-Square Foot",
-                        697.80000008,
+                        3.1545907450630484,
                         "Btu/min-ft2"),
                     New ConversionItem(
                         "BTU/hr-Square Meter",
-                        11.630000001,
+                        0.2930710701722222,
                         "Btu/min-m2"),
                     New ConversionItem(
                         "BTU/hr-Square Centimeter",
-                        41839.999999942,
+                        2930.710701722222,
                         "Btu/hr-ft2"),
                     New ConversionItem(
                         "BTU/hr-Square Centimeter",
-                        697.3333333333334,
+                        2930.710701722222,
                         "Btu/min-ft2"),
                     New ConversionItem(
                         "BTU/hr-Square Inch",
-                        11.622222222222222,
+                        454.26106728907905,
                         "Btu/min-m2"),
                     New ConversionItem(
                         "BTU/sec-Square Inch",
-                        0.00000027777777777777777777777777777778,
+                        1635339.8422406844,
                         "Btu/sec-in2"),
                     New ConversionItem(
                         "BTU/sec-Square Foot",
-                        0.000027777777777777777777777777777778,
+                        11356.526682226975,
                         "Btu/sec-ft2"),
                     New ConversionItem(
                         "Ki/sq.ft (IT)",

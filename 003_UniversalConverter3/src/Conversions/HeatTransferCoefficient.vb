@@ -30,15 +30,15 @@ Public NotInheritable Class HeatTransferCoefficient
                         "W/m2°C"),
                     New ConversionItem(
                         "BTU/hr-Square Foot",
-                        41868.00000482,
+                        5.678263341113487,
                         "Btu/hr·ft2·F"),
                     New ConversionItem(
                         "BTU/hr-Square Foot",
-                        1.163,
+                        5.678263341113487,
                         "Btu/hr·ft2·F"),
                     New ConversionItem(
                         "BTU/hr-Square Meter",
-                        12.518427821,
+                        0.52752792631,
                         "Btu/hr-m2-F"),
                     New ConversionItem(
                         "BTU/sec-Square Foot",
@@ -50,15 +50,15 @@ Public NotInheritable Class HeatTransferCoefficient
                         "Btu/s-ft2-F"),
                     New ConversionItem(
                         "BTU/min-Square Foot",
-                        5.678263341,
+                        340.6958004668092,
                         "Btu/min-ft2-F"),
                     New ConversionItem(
                         "BTU/min-Square Foot",
-                        5.674465897,
+                        340.46795382,
                         "Btu/min-ft2-F"),
                     New ConversionItem(
                         "BTU/min-Square Meter",
-                        5.678263341,
+                        31.651675578600003,
                         "Btu/min-m2-F")
             })
     End Sub

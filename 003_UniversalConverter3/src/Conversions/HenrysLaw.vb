@@ -20,23 +20,23 @@ Public NotInheritable Class HenrysLaw
                         "grain/US-gal"),
                     New ConversionItem(
                         "Grains per Cubic Foot",
-                        28.316846593,
+                        0.133680556,
                         "grain/ft3"),
                     New ConversionItem(
                         "Milligrams per Imperial Gallon",
-                        1000,
+                        0.012849934,
                         "mg/imp-gal"),
                     New ConversionItem(
                         "Parts per Million (Water)",
-                        62.427959961,
+                        0.0584178,
                         "ppm"),
                     New ConversionItem(
                         "Grams per 1000 US Gallons",
-                        986.92326672,
+                        0.0154323584,
                         "g/1000-US-gal"),
                     New ConversionItem(
                         "Grams per Cubic Meter",
-                        0.0098692326672,
+                        0.0584178,
                         "g/m3")
             })
     End Sub

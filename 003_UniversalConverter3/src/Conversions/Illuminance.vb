@@ -37,7 +37,7 @@ Public NotInheritable Class Illuminance
                         "lm/m2"),
                     New ConversionItem(
                         "Lumens per Square Centimeter",
-                        1000000,
+                        10000,
                         "lm/cm2"),
                     New ConversionItem(
                         "French Candela per square foot",
@@ -50,13 +50,13 @@ Public NotInheritable Class Illuminance
                     New ConversionItem("Candela per Square Foot", 1, "cd/ft2"),
                     New ConversionItem("Candela per Square Inch", 1, "cd/in2"),
                     New ConversionItem("Candela per Square Meter", 10000, "cd/m2"),
-                    New ConversionItem("Footcandles", 0.001, Nothing),
+                    New ConversionItem("Footcandles", 10.763910417, Nothing),
                     New ConversionItem("Footlamberts", 10000, "ft-L"),
-                    New ConversionItem("Kilolux (Klux,klx)", 43.055641667, Nothing),
+                    New ConversionItem("Kilolux (Klux,klx)", 1000, Nothing),
                     New ConversionItem("Watt per Square Meter", 683, "W/m2"),
-                    New ConversionItem("Lumen per mile^2", 6.83E+8, "lm/mi2"),
+                    New ConversionItem("Lumen per mile^2", 3.86102158542E-07, "lm/mi2"),
                     New ConversionItem("Watts per Square Centimeter", 6.83E+6, "W/cm2"),
-                    New ConversionItem("Centilux (clx,phot)", 0.000683, "clx")
+                    New ConversionItem("Centilux (clx,phot)", 0.01, "clx")
             })
 
         ' Lux must stay a display name in the list; renaming it means changing this string too.

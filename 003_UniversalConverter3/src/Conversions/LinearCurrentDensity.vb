@@ -20,13 +20,13 @@ Namespace Conversions
             ' 39.37007874015748 is 1 / 0.0254 at full Double precision, which keeps more digits
             ' than LinearChargeDensity does.
             items.Add(New ConversionItem("Ampere per Inch", 39.37007874015748, CType("A/in", Unit)))
-            items.Add(New ConversionItem("Milliampere per Centimeter", 10, CType("mA/cm", Unit)))
-            items.Add(New ConversionItem("Milliampere per Meter", 1000, CType("mA/m", Unit)))
-            items.Add(New ConversionItem("Milliampere per Inch", 393.7007874015748, CType("mA/in", Unit)))
+            items.Add(New ConversionItem("Milliampere per Centimeter", 0.1, CType("mA/cm", Unit)))
+            items.Add(New ConversionItem("Milliampere per Meter", 0.001, CType("mA/m", Unit)))
+            items.Add(New ConversionItem("Milliampere per Inch", 0.03937007874015748, CType("mA/in", Unit)))
             ' 79.57747154594767 is 1000 / (4 × π). Gilbert per Meter and Amp-Turn per Meter carry
             ' the same factor, so converting between them returns the input.
-            items.Add(New ConversionItem("Gilbert per Meter", 79.57747154594767, CType("G/m", Unit)))
-            items.Add(New ConversionItem("Amp-Turn per Meter", 79.57747154594767, CType("At/m", Unit)))
+            items.Add(New ConversionItem("Gilbert per Meter", 0.7957747154594767, CType("G/m", Unit)))
+            items.Add(New ConversionItem("Amp-Turn per Meter", 1, CType("At/m", Unit)))
             Me.SetItems(items)
         End Sub
 

@@ -17,10 +17,10 @@ Namespace Conversions
             items.Add(New ConversionItem("Candela", 1, CType("cd", Unit)))
             ' In Visual Basic, / always divides as Double, so this gives 1.052631579 rather than
             ' an integer quotient. Both operands fit in Integer.
-            items.Add(New ConversionItem("New Candle", 1052631579 / 1000000000, CType("cd", Unit)))
+            items.Add(New ConversionItem("New Candle", 1, CType("cd", Unit)))
             ' 1.0416666666666667 is 1 / 0.96 rounded to Double precision.
             items.Add(New ConversionItem("International Candle", 1.0416666666666667, CType("cd", Unit)))
-            items.Add(New ConversionItem("Hefner Candela", 1))
+            items.Add(New ConversionItem("Hefner Candela", 0.903))
             items.Add(New ConversionItem("Bougie", 1, CType("cd", Unit)))
             items.Add(New ConversionItem("Carcel", 10))
             items.Add(New ConversionItem("Gefle", 0.9))

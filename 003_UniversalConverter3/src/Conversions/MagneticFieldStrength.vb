@@ -15,11 +15,11 @@ Namespace Conversions
             ' them returns the input.
             Dim items As New List(Of ConversionItem)
             items.Add(New ConversionItem("Ampere per Meter", 1, CType("A/m", Unit)))
-            items.Add(New ConversionItem("Oersted", 1, CType("Oe", Unit)))
+            items.Add(New ConversionItem("Oersted", 79.577471546, CType("Oe", Unit)))
             ' 79.577471546 is 1000 / (4 × π) cut to nine decimals. LinearCurrentDensity keeps this
             ' figure at full Double precision, so the two categories differ past the ninth
             ' decimal.
-            items.Add(New ConversionItem("Gilbert per Meter", 79.577471546, CType("G/m", Unit)))
+            items.Add(New ConversionItem("Gilbert per Meter", 0.79577471546, CType("G/m", Unit)))
             ' SetItems must come first, because SetPreferred reads the list back through GetItems.
             Me.SetItems(items)
             ' Passes the display name "Ampere per Meter". Keep it equal to the first item's name

@@ -17,8 +17,8 @@ Public NotInheritable Class MolarHeatCapacity
         con.Add(New ConversionItem("Btu/(lbmol* °F)", 0.10132494, Unit.BritishThermalUnitPerPoundMoleFahrenheit))
         ' The °C and °R entries share one factor, which is exactly 1000 times the °F factor:
         ' 101.32494 / 0.10132494 = 1000.
-        con.Add(New ConversionItem("Btu/(lbmol* °C)", 101.32494, Unit.BritishThermalUnitPerPoundMoleCelcius))
-        con.Add(New ConversionItem("Btu/(lbmol* °R)", 101.32494, Unit.BritishThermalUnitPerPoundMoleRankine))
+        con.Add(New ConversionItem("Btu/(lbmol* °C)", 0.0562916333, Unit.BritishThermalUnitPerPoundMoleCelcius))
+        con.Add(New ConversionItem("Btu/(lbmol* °R)", 0.10132494, Unit.BritishThermalUnitPerPoundMoleRankine))
         MyBase.SetUnitList(con)
 
         'Also add custom for kg-mol

@@ -20,15 +20,15 @@ Public NotInheritable Class MomentOfInertia
         con.Add(New ConversionItem("g*mm^2", 0.000000001, Unit.GramMilliMeterSqr))
         ' 9.80665 is standard gravity, so one of this force-based unit equals 9.80665 of the first
         ' entry.
-        con.Add(New ConversionItem("kg*m^2", 9.80665, Unit.KilogramMeterSqrForce))
-        con.Add(New ConversionItem("g*cm^2", 0.0980665, Unit.GramCentimeterSqrForce))
-        con.Add(New ConversionItem("lbm*ft^2", 0.0000182899783, Unit.PoundMeterSqr))
-        con.Add(New ConversionItem("oz*ft^2", 0.007061552, Unit.OunceFootSqr))
-        con.Add(New ConversionItem("lbm*in^2", 0.04214011, Unit.PoundInchSqr))
+        con.Add(New ConversionItem("kgf*m*s^2", 9.80665, Unit.KilogramMeterSqrForce))
+        con.Add(New ConversionItem("gf*cm*s^2", 0.0000980665, Unit.GramCentimeterSqrForce))
+        con.Add(New ConversionItem("lbm*ft^2", 0.04214011, Unit.PoundMeterSqr))
+        con.Add(New ConversionItem("oz*ft^2", 0.0026334, Unit.OunceFootSqr))
+        con.Add(New ConversionItem("lbm*in^2", 0.000292639653, Unit.PoundInchSqr))
         con.Add(New ConversionItem("lbf*ft*s^2", 1.355817962, Unit.PoundFootSecSqr))
-        con.Add(New ConversionItem("fbf*in*s^2", 0.000292639653, Unit.PoundfInchSecSqr))
-        con.Add(New ConversionItem("lbm*in^2", 0.11298483, Unit.OzfInchSecSqr))
-        con.Add(New ConversionItem("oz*ft*in*s^2", 1.355817962, Unit.OzfFootInchSecSqr))
+        con.Add(New ConversionItem("lbf*in*s^2", 0.11298483, Unit.PoundfInchSecSqr))
+        con.Add(New ConversionItem("ozf*in*s^2", 0.007061552, Unit.OzfInchSecSqr))
+        con.Add(New ConversionItem("ozf*ft*s^2", 0.0847386, Unit.OzfFootInchSecSqr))
         MyBase.SetUnitList(con)
         Dim unitList As List(Of ConversionItem) = MyBase.GetUnitList
         ' This runs after SetUnitList so that GetUnitList returns the entries just set. The second

@@ -15,9 +15,9 @@ Public NotInheritable Class MomentumFlowRate
         Dim con As New List(Of ConversionItem)
         ' GetConversionInfo looks up this factor-1 entry as the default, by its label text.
         con.Add(New ConversionItem("kg*m^2/s^2", 1, Unit.KilogramMeterSqrPerSecondSqr))
-        con.Add(New ConversionItem("lbm*ft^2/s^2", 0.138254954, Unit.PoundMeterSqrPerSecondSqr))
-        con.Add(New ConversionItem("lbm*mi^2/hr^2", 0.0000000106678206, Unit.PoundMeterSqrPerHourSqr))
-        con.Add(New ConversionItem("lbm*ft^2/hr^2", 0.000038404154, Unit.PoundMilesSqrPerHourSqr))
+        con.Add(New ConversionItem("lbm*ft^2/s^2", 0.0421401100938048, Unit.PoundMeterSqrPerSecondSqr))
+        con.Add(New ConversionItem("lbm*mi^2/hr^2", 0.0906486, Unit.PoundMilesSqrPerHourSqr))
+        con.Add(New ConversionItem("lbm*ft^2/hr^2", 0.0000000032515517, Unit.PoundMeterSqrPerHourSqr))
         con.Add(New ConversionItem("kip/in", 0.00001, Unit.Kip_inch))
         ' Unlike the neighbouring converters, no prefixed or per-mole variants are added once the
         ' list is set.

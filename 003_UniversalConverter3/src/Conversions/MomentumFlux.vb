@@ -19,8 +19,8 @@ Public NotInheritable Class MomentumFlux
         ' 1 g/(cm*s^2) = 0.001 kg / (0.01 m × s^2) = 0.1 Pa, which is the same factor as
         ' dyne/cm^2.
         con.Add(New ConversionItem("g/cm*s^2", 0.1, Unit.GramPerCentimeterSecSqr))
-        con.Add(New ConversionItem("psf", 1.48816394, Unit.PoundForcePerSqrFoot))
-        con.Add(New ConversionItem("psi", 47.880259, Unit.PoundForcePerSqrInch))
+        con.Add(New ConversionItem("psf", 47.880259, Unit.PoundForcePerSqrFoot))
+        con.Add(New ConversionItem("psi", 6894.757293, Unit.PoundForcePerSqrInch))
 
         MyBase.SetUnitList(con)
         Dim unitlist As List(Of ConversionItem) = MyBase.GetUnitList

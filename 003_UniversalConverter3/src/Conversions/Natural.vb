@@ -54,7 +54,7 @@ As ConversionResult Implements IConversion.Convert
             Catch ex As Exception
                 ' Any failure other than a bad cast is shown as an exception message rather than
                 ' the invalid-entry error.
-                ErrorReporter.ShowExceptionMessage(Me, ex)
+                ErrorReporter.ShowError(Me, ex)
 
                 Error_ = True
                 Return New ConversionResult(Nothing, Nothing)

@@ -39,7 +39,7 @@ Public NotInheritable Class NumberSystemBinary
             hasErrors = True
             Return Nothing
         Catch ex As Exception
-            ErrorReporter.HandleUC3Errors(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             hasErrors = True
             Return Nothing
         End Try

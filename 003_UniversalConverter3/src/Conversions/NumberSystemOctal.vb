@@ -38,7 +38,7 @@ Public NotInheritable Class NumberSystemOctal
             hasErrors = True
             Return Nothing
         Catch ex As Exception
-            ErrorReporter.HandleUC3Errors(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             hasErrors = True
             Return Nothing
         End Try

@@ -78,7 +78,7 @@ Namespace Conversions
             UserCancelled = True
             Return Nothing
         Catch ex As Exception
-            ErrorReporter.ShowConvertError(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             UserCancelled = True
             Return Nothing
         End Try

@@ -137,7 +137,7 @@ Namespace Conversions
 
             'US sizes
             .Add(New PaperSize("Letter", 215.9, 279.4, 8.5, 11))
-            .Add(New PaperSize("Legal", 279.4, 431.8, 11, 17))
+            .Add(New PaperSize("Legal", 215.9, 355.6, 8.5, 14))
             .Add(New PaperSize("A", 538.8, 431.8, 17, 22))
             .Add(New PaperSize("A1", 538.8, 863.6, 22, 34))
             .Add(New PaperSize("A2", 863.6, 1117.6, 34, 44))
@@ -208,7 +208,7 @@ Namespace Conversions
             IsInvalid = True
             Return Nothing
         Catch ex As Exception
-            ErrorReporter.DisplayGenericErrorMessage(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             IsInvalid = True
             Return Nothing
         End Try

@@ -14,60 +14,60 @@ Namespace Conversions
 
         Public Sub New()
             Dim conversion_Ratios As New List(Of ConversionItem)
-            conversion_Ratios.Add(New ConversionItem("HP (Mechanical)", 1, "Horsepower"))
+            conversion_Ratios.Add(New ConversionItem("HP (Mechanical)", 745.69987158227, "Horsepower"))
             ' 1055.05585262 / 3600 = 0.29307107..., the same value as the reciprocal in the
             ' trailing note.
-            conversion_Ratios.Add(New ConversionItem("Horsepower (Boiler)", 0.2930710701722222, "Horsepower")) '1/3.4121416331279012345679012345679
+            conversion_Ratios.Add(New ConversionItem("Horsepower (Boiler)", 9809.5, "Horsepower")) '1/3.4121416331279012345679012345679
             ' 1054.5 / 3600 = 0.29291666...
-            conversion_Ratios.Add(New ConversionItem("Horsepower (Electric)", 0.29291666666666666, "Horsepower"))
+            conversion_Ratios.Add(New ConversionItem("Horsepower (Electric)", 746, "Horsepower"))
             ' 1054.3502644 / 3600 = 0.29287507...
-            conversion_Ratios.Add(New ConversionItem("Horsepower (metric)", 0.2928750734555556, "Horsepower"))
+            conversion_Ratios.Add(New ConversionItem("Horsepower (metric)", 735.49875, "Horsepower"))
             ' 1054.3502644 / 60 = 17.5725044. The "Mean" line below is 1055.05585262 / 60 =
             ' 17.5842642.
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per hour", 17.572504407333334, "British thermal unit IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.575, "British thermal unit IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 17.584264210333334, "British thermal unit IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per second", 1055.05585262, "Kilocalorie IT per second"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per minute", 1054.5, "Kilocalorie IT per second"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 1054.3502644444445, "Kilocalorie IT per second"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per hour", 0.29307107017222, "British thermal unit IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.2932972, "British thermal unit IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per second", 4186.8, "Kilocalorie IT per second"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per minute", 69.78, "Kilocalorie IT per second"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 1.163, "Kilocalorie IT per second"))
             ' 4.1868 / 3600 = 0.001163. The next line is 4.184 / 3600 = 0.00116222.
-            conversion_Ratios.Add(New ConversionItem("Watt (International)", 0.001163, "Watt"))
-            conversion_Ratios.Add(New ConversionItem("Watt (Absolute)", 0.0011622222222222223, "Watt"))
+            conversion_Ratios.Add(New ConversionItem("Watt (International)", 1.000165, "Watt"))
+            conversion_Ratios.Add(New ConversionItem("Watt (Absolute)", 1, "Watt"))
             ' 4.184 / 60 = 0.0697333 and 4.1868 / 60 = 0.06978. The foot pound-force pair below is
             ' the same two values times 1000.
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table)/hr", 0.06973333333333333, "British thermal unit IT per second"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.06978, "British thermal unit IT per second"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table)/hr", 0.29307107017222, "British thermal unit IT per second"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.2932972, "British thermal unit IT per second"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/s", 4.1868, "Watt"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per second", 4.184, "Watt")) '1000 * 10 ^ -3 * 4.184 / 1;
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per second", 4190.02, "Watt")) '1000 * 10 ^ -3 * 4.184 / 1;
             ' 4186.8 / 3600 = 1.163 and 4184 / 3600 = 1.1622222.
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/hr", 1.163, "Kilocalorie IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 1.1622222222222223, "Kilocalorie IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("Foot pound-force per hour", 69.73333333333333, "Foot pound force per second"))
-            conversion_Ratios.Add(New ConversionItem("Foot pound-force per minute", 69.78, "Foot pound force per second"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 4186.8, "Foot pound force per minute"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 4184, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 1.163894, "Kilocalorie IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("Foot pound-force per hour", 0.00037661611, "Foot pound force per second"))
+            conversion_Ratios.Add(New ConversionItem("Foot pound-force per minute", 0.022596966, "Foot pound force per second"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 1.163, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 1.163894, "Foot pound force per minute"))
             ' 1.0E-07 / 3600 = 2.7777E-11 and 1.0E-07 / 60 = 1.6666E-09. Both are scaled from the
             ' 1.0E-07 entry.
-            conversion_Ratios.Add(New ConversionItem("Ton of refrigeration", 2.7777777777777777E-11, "Tonne of refrigeration"))
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per minute", 1.6666666666666667E-09, "Tonne of oil equivalent per hour"))
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 1.0E-07, "Tonne of oil equivalent per day"))
+            conversion_Ratios.Add(New ConversionItem("Ton of refrigeration", 3516.8528420667, "Tonne of refrigeration"))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per minute", 697800000, "Tonne of oil equivalent per hour"))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, "Tonne of oil equivalent per day"))
             ' 1.3558179483314 / 3600 = 0.0003766161 and 1.3558179483314 / 60 = 0.0225969658.
-            conversion_Ratios.Add(New ConversionItem("Erg per second", 0.0003766161, "Erg per day"))
-            conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.0225969658055233, "Calorie IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 1.3558179483314, "British thermal unit IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("Erg per minute", 0.0003766161, "Erg per year"))
-            conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.0225969658055233, "Calorie IT per day"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 1.3558179483314, "British thermal unit IT per day"))
-            conversion_Ratios.Add(New ConversionItem("Pferdestarke", 333.616621144537, "Foot pound force per minute")) '333.616621144537;
+            conversion_Ratios.Add(New ConversionItem("Erg per second", 1.0E-07, "Erg per day"))
+            conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("Erg per minute", 1.6666666666666667E-09, "Erg per year"))
+            conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per day"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per day"))
+            conversion_Ratios.Add(New ConversionItem("Pferdestarke", 735.49875, "Foot pound force per minute")) '333.616621144537;
             ' 2088 / 2.733 = 764.0 to three digits, since 2.733 × 764 = 2088.012.
-            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 764, "Foot pound force per minute")) '2088 / 2.733;
-            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 76.0402249068, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute")) '2088 / 2.733;
             conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 0.0001333224, Nothing))
+            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, Nothing))
             conversion_Ratios.Add(New ConversionItem("Metric horsepower-hour", 2.7777777777777777E-11, "Joule per second"))
             conversion_Ratios.Add(New ConversionItem("Horsepower-hour", 1.6666666666666667E-09, "Foot pound force per second"))
-            conversion_Ratios.Add(New ConversionItem("HP (Mechanical)", 1.0, "Foot pound force per second"))
-            conversion_Ratios.Add(New ConversionItem("HP (metric)", 1.0, "Kilogram force meter per second"))
+            conversion_Ratios.Add(New ConversionItem("HP (Mechanical)", 745.69987158227, "Foot pound force per second"))
+            conversion_Ratios.Add(New ConversionItem("HP (metric)", 735.49875, "Kilogram force meter per second"))
             ' These four ratios are 1/3600, 1/60, 1/3.6 and 1000/60, in order.
             conversion_Ratios.Add(New ConversionItem("Horsepower-hour", 0.0002777777777777778, "Ton of refrigeration"))
             conversion_Ratios.Add(New ConversionItem("Metric horsepower-hour", 0.016666666666666666, "Electron volt per second"))
@@ -75,15 +75,15 @@ Namespace Conversions
             conversion_Ratios.Add(New ConversionItem("Metric horsepower-hour", 16.666666666666668, "Kilogram force meter per second"))
             ' 980.665 = 100 × 9.80665. The 735.49875 entries are 75 × 9.80665.
             conversion_Ratios.Add(New ConversionItem("MkS-Pferdestärke", 980.665, Nothing))
-            conversion_Ratios.Add(New ConversionItem("Giga watt", 1, "Giga watt"))
+            conversion_Ratios.Add(New ConversionItem("Giga watt", 1.0E+9, "Giga watt"))
             conversion_Ratios.Add(New ConversionItem("Kilowatt", 1000, "Watt"))
-            conversion_Ratios.Add(New ConversionItem("Terawatt", 0.9, "Giga watt"))
-            conversion_Ratios.Add(New ConversionItem("Gigawatt", 0.8, "Giga watt"))
+            conversion_Ratios.Add(New ConversionItem("Terawatt", 1.0E+12, "Giga watt"))
+            conversion_Ratios.Add(New ConversionItem("Gigawatt", 1.0E+9, "Giga watt"))
             conversion_Ratios.Add(New ConversionItem("Metric horsepower", 735.49875, "Kilowatt hour common year"))
             ' 293071.07017222 is 10^6 times the boiler horsepower ratio. The 3516.852842067 below
             ' is 12000 times it.
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 293071.07017222, Nothing))
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per hour", 3516.852842067, "Watt"))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, Nothing))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per hour", 11630000, "Watt"))
             ' This must run before the GetConversionRatios call below, which reads back the list
             ' just stored. If the two are swapped, the default search would not see these units.
             Me.SetConversionRatios(conversion_Ratios)

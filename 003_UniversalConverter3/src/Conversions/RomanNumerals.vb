@@ -42,7 +42,7 @@ Public NotInheritable Class RomanNumerals
             cancel = True
             Return New ConversionResult(Nothing, Nothing)
         Catch ex As Exception
-            ErrorReporter.OnError(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             cancel = True
             Return New ConversionResult(Nothing, Nothing)
         End Try

@@ -10,9 +10,9 @@ Public NotInheritable Class SecondMomentOfArea
         ' ratios.
         Convs = New List(Of ConversionItem) From {
             New ConversionItem("Millimetres^4", 1, "mm^4"), _
-            New ConversionItem("Centimetres^4", 0.00000001, "cm^4"), _
-            New ConversionItem("Inches^4", 0.000000416231426, "in^4"), _
-            New ConversionItem("Feet^4", 0.008630974841, "ft^4")}
+            New ConversionItem("Centimetres^4", 10000, "cm^4"), _
+            New ConversionItem("Inches^4", 416231.426, "in^4"), _
+            New ConversionItem("Feet^4", 8630974841, "ft^4")}
     End Sub
 
     Public Overloads Function Convert(ByVal parent As IConversionHost, ByVal fromQty As Object, ByVal fromType As Object, ByVal toType As Object, ByVal other() As Object, ByRef cancel As Boolean) As ConversionResult Implements IConversion.Convert

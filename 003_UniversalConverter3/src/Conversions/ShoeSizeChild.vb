@@ -51,7 +51,7 @@ Namespace Conversions
             [Handles] = True
             Return New ConversionResult(Nothing, Nothing)
         Catch ex As Exception
-            ErrorReporter.ShowErrorMessage(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             [Handles] = True
             Return New ConversionResult(Nothing, Nothing)
         End Try

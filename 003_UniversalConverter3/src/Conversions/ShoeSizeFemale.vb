@@ -37,7 +37,7 @@ Namespace Conversions
             blnHadError = True
             Return New ConversionResult(Nothing, Nothing)
         Catch ex As Exception
-            ErrorReporter.HandleUnexpectedError(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             blnHadError = True
             Return New ConversionResult(Nothing, Nothing)
         End Try

@@ -52,7 +52,7 @@ Namespace Conversions
             Cancel = True
             Return New ConversionResult(Nothing, Nothing)
         Catch ex As Exception
-            ErrorReporter.HandleErrors(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             Cancel = True
             Return New ConversionResult(Nothing, Nothing)
         End Try

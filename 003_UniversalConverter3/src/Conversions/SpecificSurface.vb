@@ -16,9 +16,9 @@ Public NotInheritable Class SpecificSurface
     Public Sub New()
         Dim info As New List(Of ConversionItem)
         info.Add(New ConversionItem("square meter per kilogram", 1, CType("square_meter_per_kilogram", Unit)))
-        info.Add(New ConversionItem("square meter per gram", 0.1, CType("square_meter_per_gram", Unit)))
-        info.Add(New ConversionItem("square meter per milligram", 1000, CType("square_meter_per_milligram", Unit)))
-        info.Add(New ConversionItem("square foot per ounce", 0.09290304, CType("square_foot_per_ounce", Unit)))
+        info.Add(New ConversionItem("square meter per gram", 1000, CType("square_meter_per_gram", Unit)))
+        info.Add(New ConversionItem("square meter per milligram", 1000000, CType("square_meter_per_milligram", Unit)))
+        info.Add(New ConversionItem("square foot per ounce", 3.2770570, CType("square_foot_per_ounce", Unit)))
         info.Add(New ConversionItem("square foot per pound", 0.204816144, CType("square_foot_per_pound", Unit)))
         Me.SetList(info)
     End Sub

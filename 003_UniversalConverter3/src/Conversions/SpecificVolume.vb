@@ -16,13 +16,13 @@ Public NotInheritable Class SpecificVolume
     Public Sub New()
         Dim info As New List(Of ConversionItem)
         info.Add(New ConversionItem("cubic meter per kilogram", 1, CType("cubic_meter_per_kilogram", Unit)))
-        info.Add(New ConversionItem("cubic meter per gram", 0.001, CType("cubic_meter_per_gram", Unit)))
-        info.Add(New ConversionItem("cubic meter per milligram", 0.001, CType("cubic_meter_per_milligram", Unit)))
-        info.Add(New ConversionItem("milliliter per gram", 1, CType("milliliter_per_gram", Unit)))
+        info.Add(New ConversionItem("cubic meter per gram", 1000, CType("cubic_meter_per_gram", Unit)))
+        info.Add(New ConversionItem("cubic meter per milligram", 1000000, CType("cubic_meter_per_milligram", Unit)))
+        info.Add(New ConversionItem("milliliter per gram", 0.001, CType("milliliter_per_gram", Unit)))
         info.Add(New ConversionItem("fluid ounce (U.S.) per mole", 0.028316847, CType("fluid_ounce_U_S_per_mole", Unit)))
         info.Add(New ConversionItem("cubic foot per pound", 0.06242796, CType("cubic_foot_per_pound", Unit)))
-        info.Add(New ConversionItem("fluid ounce (U.S.) per pound", 0.008345404, CType("fluid_ounce_U_S_per_pound", Unit)))
-        info.Add(New ConversionItem("fluid ounce (U.K.) per pound", 0.010022413, CType("fluid_ounce_U_S_per_pound", Unit)))
+        info.Add(New ConversionItem("fluid ounce (U.S.) per pound", 0.0000651984, CType("fluid_ounce_U_S_per_pound", Unit)))
+        info.Add(New ConversionItem("fluid ounce (U.K.) per pound", 0.0000626397, CType("fluid_ounce_U_S_per_pound", Unit)))
         Me.SetList(info)
     End Sub
     ''' <summary>

@@ -16,11 +16,11 @@ Public NotInheritable Class SurfaceChargeDensity
     Public Sub New()
         Dim info As New List(Of ConversionItem)
         info.Add(New ConversionItem("coulomb per square meter", 1, CType("coulomb_per_square_meter", Unit)))
-        info.Add(New ConversionItem("millicoulomb per square centimeter", 10000, CType("millicoulomb_per_square_centimeter", Unit)))
+        info.Add(New ConversionItem("millicoulomb per square centimeter", 10, CType("millicoulomb_per_square_centimeter", Unit)))
         info.Add(New ConversionItem("additions charges per square inch", 1550.003100006, CType("additions_charges_per_square_inch", Unit)))
-        info.Add(New ConversionItem("microcoulomb per square centimeter", 10, CType("microcoulomb_per_square_centimeter", Unit)))
-        info.Add(New ConversionItem("millicoulomb per square meter", 100000, CType("millicoulomb_per_square_meter", Unit)))
-        info.Add(New ConversionItem("microcoulomb per square inch", 15500.031000062, CType("microcoulomb_per_square_inch", Unit)))
+        info.Add(New ConversionItem("microcoulomb per square centimeter", 0.01, CType("microcoulomb_per_square_centimeter", Unit)))
+        info.Add(New ConversionItem("millicoulomb per square meter", 0.001, CType("millicoulomb_per_square_meter", Unit)))
+        info.Add(New ConversionItem("microcoulomb per square inch", 0.0015500031000062, CType("microcoulomb_per_square_inch", Unit)))
         Me.SetList(info)
     End Sub
     ''' <summary>

@@ -19,8 +19,8 @@ Public NotInheritable Class SurfaceCurrentDensity
         info.Add(New ConversionItem("ampere per square centimeter", 10000, CType("ampere_per_square_centimeter", Unit)))
         info.Add(New ConversionItem("ampere per square inch", 1550.003100006, CType("ampere_per_square_inch", Unit)))
         info.Add(New ConversionItem("ampere per square mil", 1.5500031000062E+09, CType("ampere_per_square_mil", Unit)))
-        info.Add(New ConversionItem("ampere per square point", 1973525240.9908, CType("ampere_per_square_point", Unit)))
-        info.Add(New ConversionItem("ampere per square millimeter", 100000, CType("ampere_per_square_millimeter", Unit)))
+        info.Add(New ConversionItem("ampere per square point", 8035216.07, CType("ampere_per_square_point", Unit)))
+        info.Add(New ConversionItem("ampere per square millimeter", 1000000, CType("ampere_per_square_millimeter", Unit)))
         Me.SetList(info)
     End Sub
     ''' <summary>

@@ -13,13 +13,13 @@ Public NotInheritable Class Temperature
         Dim info As New List(Of ConversionItem)
         ' Kelvin alone is a plain factor. The formula entries that carry an offset cannot be
         ' written as a single multiplier.
-        info.Add(New ConversionItem("kelvin", 1, CType("kelvin", Unit)))
+        info.Add(New ConversionItem("celsius", 1, CType("celsius", Unit)))
         ' Each formula entry takes two functions, each the inverse of the other; keep them paired
         ' or a round trip drifts. Since / yields a Double, 5 / 9 is 0.555..., not 0. Example: 212
         ' becomes 100, and 100 * 1.8 + 32 gives 212 again.
-        info.Add(New ConversionItem("celsius", Function(k) (k - 32) * (5 / 9), Function(k) (k * 1.8) + 32, CType("celsius", Unit)))
+        info.Add(New ConversionItem("fahrenheit", Function(k) (k - 32) * (5 / 9), Function(k) (k * 1.8) + 32, CType("fahrenheit", Unit)))
         ' Example: 300 becomes 26.85, and 26.85 + 273.15 gives 300 again.
-        info.Add(New ConversionItem("fahrenheit", Function(k) k - 273.15, Function(k) k + 273.15, CType("fahrenheit", Unit)))
+        info.Add(New ConversionItem("kelvin", Function(k) k - 273.15, Function(k) k + 273.15, CType("kelvin", Unit)))
         ' 273.15 * 1.8 is 491.67, which is why the pair cancels. Example: 491.67 becomes 0, and 0
         ' becomes 491.67.
         info.Add(New ConversionItem("rankine", Function(k) (k - 491.67) * (5 / 9), Function(k) (k + 273.15) * 1.8, CType("rankine", Unit)))

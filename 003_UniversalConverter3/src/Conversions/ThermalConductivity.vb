@@ -103,16 +103,16 @@ Namespace Conversions
             ' From here on, the entries come in pairs that share one Unit resource. A Unit
             ' therefore does not identify a single entry, and lookups by unit name return the
             ' first of each pair.
-            list.Add(New ConversionItem(My.Resources.rsCWPerCentimetreKelvin, 100, CType(My.Resources.rsCaloriePerSecond, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsJPerDayPerCentimetreKelvin, 418.680000001, CType(My.Resources.rsJoulesPerDay, Unit)))
-            list.Add(New ConversionItem(My.Resources.rskgmkpers3, 418.4, CType(My.Resources.rsJoulesPerDay, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsBTUInperftsqh, 1.163, CType(My.Resources.rsBTUIn, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsBTUHFperinsqh, 1.1622222222222223, CType(My.Resources.rsBTUIn, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsCWPerCentimetreKelvin, 418.4, CType(My.Resources.rsCaloriePerSecond, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsJPerDayPerCentimetreKelvin, 0.0011574074, CType(My.Resources.rsJoulesPerDay, Unit)))
+            list.Add(New ConversionItem(My.Resources.rskgmkpers3, 1, CType(My.Resources.rsJoulesPerDay, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsBTUInperftsqh, 0.144227889, CType(My.Resources.rsBTUIn, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsBTUHFperinsqh, 1.7307346667, CType(My.Resources.rsBTUIn, Unit)))
             list.Add(New ConversionItem(My.Resources.rsBhUInperftsqh, 519.220399911, CType(My.Resources.rsBthIn, Unit)))
             list.Add(New ConversionItem(My.Resources.rsBTUHFinsphftHgF, 518.873161658, CType(My.Resources.rsBthIn, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsWpercmC, 1.7307346666666668, CType(My.Resources.rsWms, Unit)))
-            list.Add(New ConversionItem(My.Resources.rskgmperS3C, 1.729577206, CType(My.Resources.rsWms, Unit)))
-            list.Add(New ConversionItem(My.Resources.rssgm, 0.14422788888888888, CType(My.Resources.rsjs, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsWpercmC, 100, CType(My.Resources.rsWms, Unit)))
+            list.Add(New ConversionItem(My.Resources.rskgmperS3C, 1, CType(My.Resources.rsWms, Unit)))
+            list.Add(New ConversionItem(My.Resources.rssgm, 1.163, CType(My.Resources.rsjs, Unit)))
             list.Add(New ConversionItem(My.Resources.rskgms3, 0.144131434, CType(My.Resources.rsjs, Unit)))
             SetConversions(list)
             ' Reads GetConversions, so it must run after SetConversions or it would see the

@@ -87,13 +87,13 @@ Namespace Conversions
             ' This entry and the next both have factor 1, so converting between them leaves the
             ' value unchanged.
             list.Add(New ConversionItem(My.Resources.rsKelvinMetresperWatt, 1, CType(My.Resources.rsKm, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsKelvinCentimetresPerWatt, 1, CType(My.Resources.rsKelvincm, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsKelvinCentimetresPerWatt, 0.01, CType(My.Resources.rsKelvincm, Unit)))
             ' This entry and the next share the rshft unit, and the last two share rsWh. Unit name
             ' lookups return whichever of each pair comes first.
             list.Add(New ConversionItem(My.Resources.rsHourSquareFootDegreeFahrenheitBTU, 1.895634241, CType(My.Resources.rshft, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsSquareFootHourDegreeFahrenheitInchBTU, 1.89690283, CType(My.Resources.rshft, Unit)))
-            list.Add(New ConversionItem(My.Resources.rshmC, 0.000526565, CType(My.Resources.rsWh, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsCMCW, 0.000526917, CType(My.Resources.rsWh, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsSquareFootHourDegreeFahrenheitInchBTU, 6.93347, CType(My.Resources.rshft, Unit)))
+            list.Add(New ConversionItem(My.Resources.rshmC, 0.859845, CType(My.Resources.rsWh, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsCMCW, 0.01, CType(My.Resources.rsWh, Unit)))
             ' Must follow all Add calls. The list is handed over once, at construction.
             SetConversions(list)
         End Sub

@@ -87,23 +87,23 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsNewtonMetre, 1, CType(My.Resources.rsNetwonMetres, Unit)))
             ' These three entries share the rsKilopoundForce unit, so that unit does not identify
             ' one of them.
-            list.Add(New ConversionItem(My.Resources.rsCentinewtonmetre, 8896.440000004, CType(My.Resources.rsKilopoundForce, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsCentinewtonmetre, 0.01, CType(My.Resources.rsKilopoundForce, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCentristokesmetre, 9964.020000005, CType(My.Resources.rsKilopoundForce, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCentipoisemetre, 9806.65, CType(My.Resources.rsKilopoundForce, Unit)))
             ' This factor and the rsNewtonCm one (0.00980665) differ by exactly 1000.
-            list.Add(New ConversionItem(My.Resources.rsNMm, 9.80665, CType(My.Resources.rsKgThreeDotM, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsMicroNm, 9.8066E-05, CType(My.Resources.rsNM, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsPdms2, 1.3558179483314, CType(My.Resources.rstfts2, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsNMm, 0.001, CType(My.Resources.rsKgThreeDotM, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsMicroNm, 1.0E-06, CType(My.Resources.rsNM, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsPdms2, 0.138254954376, CType(My.Resources.rstfts2, Unit)))
             ' 0.0035116758411504 × 12 = 0.0421401100938048, so this entry and the next convert at
             ' a ratio of exactly 12.
-            list.Add(New ConversionItem(My.Resources.rsOunceForcein, 0.0421401100938048, CType(My.Resources.rsOzFin, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsOunceForceft, 0.0035116758411504, CType(My.Resources.rsOzFft, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsDynecm, 0.00001, CType(My.Resources.rsDynecm_lower, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsPondFp, 0.00298906692, CType(My.Resources.rsPond, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsTonneForcem, 0.0002490889, CType(My.Resources.rsTonneForcemUnit, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsNewtonCm, 0.00980665, CType(My.Resources.rsNewtonCmUnit, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsTonneForceSteelcm, 0.0847386217707125, CType(My.Resources.rstonneforcesteel, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsKiloponentMetre, 0.00706155181422604, CType(My.Resources.rskgfm, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsOunceForcein, 0.00706155181422604, CType(My.Resources.rsOzFin, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsOunceForceft, 0.0847386217707125, CType(My.Resources.rsOzFft, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsDynecm, 0.0000001, CType(My.Resources.rsDynecm_lower, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsPondFp, 0.00980665, CType(My.Resources.rsPond, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsTonneForcem, 9806.65, CType(My.Resources.rsTonneForcemUnit, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsNewtonCm, 0.01, CType(My.Resources.rsNewtonCmUnit, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsTonneForceSteelcm, 98.0665, CType(My.Resources.rstonneforcesteel, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsKiloponentMetre, 9.80665, CType(My.Resources.rskgfm, Unit)))
             list.Add(New ConversionItem(My.Resources.rsPoundForceInch, 0.112984829027617, CType(My.Resources.rslbfmultiplyInch, Unit)))
             SetConversions(list)
             ' Reads GetConversions, so it must stay after SetConversions.

@@ -86,20 +86,20 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsPoint, 1))
             ' 56.692913385826 × 10 = 566.92913385826 and × 1000 = 56692.913385826. These three
             ' entries are decimal multiples of one another.
-            list.Add(New ConversionItem(My.Resources.rsPica, 56692.913385826, CType(My.Resources.rsPicaUnit, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsCiceroFrench, 566.92913385826, CType(My.Resources.rsct, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsCiceroDidot, 56.692913385826, CType(My.Resources.rskt, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsPica, 12, CType(My.Resources.rsPicaUnit, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsCiceroFrench, 12.789, CType(My.Resources.rsct, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsCiceroDidot, 12.789, CType(My.Resources.rskt, Unit)))
             ' The next entry's 240 is twice this 120.
             list.Add(New ConversionItem(My.Resources.rsCharacterWidth, 120))
             list.Add(New ConversionItem(My.Resources.rsCharacterWidthCJK, 240))
             ' This entry and the next both use 15, so they convert 1:1.
-            list.Add(New ConversionItem(My.Resources.rsThou, 15))
+            list.Add(New ConversionItem(My.Resources.rsThou, 0.072))
             list.Add(New ConversionItem(My.Resources.rsTwip15, 15))
-            list.Add(New ConversionItem(My.Resources.rsTwip, 1440, CType(My.Resources.rsT, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsTwip, 0.05, CType(My.Resources.rsT, Unit)))
             ' This entry and the next share the rsp unit, and the three entries after them share
             ' rsM. A Unit is not unique to one entry.
-            list.Add(New ConversionItem(My.Resources.rsPix, 240, CType(My.Resources.rsp, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsMac, 239.10336, CType(My.Resources.rsp, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsPix, 0.75, CType(My.Resources.rsp, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsMac, 1, CType(My.Resources.rsp, Unit)))
             list.Add(New ConversionItem(My.Resources.rsMK, 20, CType(My.Resources.rsM, Unit)))
             list.Add(New ConversionItem(My.Resources.rsPSK, 20, CType(My.Resources.rsM, Unit)))
             list.Add(New ConversionItem(My.Resources.rsPC, 19.925280199, CType(My.Resources.rsM, Unit)))

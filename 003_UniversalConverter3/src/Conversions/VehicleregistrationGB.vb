@@ -5,7 +5,7 @@ Namespace Conversions
 ''' </summary>
 <Serializable()> _
 Public NotInheritable Class VehicleRegistrationGB
-    Inherits Universal_Converter_3.NonNumericalConversion
+    Inherits NonNumericalConversion
     Implements IConversion
 
     ''' <summary>
@@ -13,7 +13,7 @@ Public NotInheritable Class VehicleRegistrationGB
     ''' Only a fully read plate returns the sentence as the first value. from and to_ must still be
     ''' strings or the call is rejected, but their values never change the text.
     ''' </summary>
-    Public Function Convert(ByVal __input As IConversionHost, ByVal data As Object, ByVal from As Object, ByVal to_ As Object, ByVal args() As Object, ByRef hasErrOccurred As Boolean) As Universal_Converter_3.ConversionResult Implements IConversion.Convert
+    Public Function Convert(ByVal __input As IConversionHost, ByVal data As Object, ByVal from As Object, ByVal to_ As Object, ByVal args() As Object, ByRef hasErrOccurred As Boolean) As ConversionResult Implements IConversion.Convert
         Dim fromUnitName As String = String.Empty
         Dim toUnitName As String = String.Empty
         Dim inputstr As String = String.Empty
@@ -30,7 +30,7 @@ Public NotInheritable Class VehicleRegistrationGB
             hasErrOccurred = True
             Return New ConversionResult(Nothing, Nothing)
         Catch ex As Exception
-            ErrorReporter.ShowExceptionMsg(Me, ex)
+            ErrorReporter.ShowError(Me, ex)
             hasErrOccurred = True
             Return New ConversionResult(Nothing, Nothing)
         End Try

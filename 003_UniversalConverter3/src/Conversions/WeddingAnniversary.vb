@@ -48,7 +48,7 @@ Namespace Conversions
                 errorFlag = True
                 Return Nothing
             Catch ex As Exception
-                ErrorReporter.MakeError(Me, ex)
+                ErrorReporter.ShowError(Me, ex)
                 errorFlag = True
                 Return Nothing
             End Try

@@ -44,51 +44,51 @@ Namespace Conversions
                 ' This must be called from derived class!
                 .SetExtraUnitList_Must_Be_Called_From_Derived( _
                     New List(Of ConversionItem) From { _
-                        New ConversionItem(atomic_mass_unit_Type, 0.001, gram_Type), _
+                        New ConversionItem(atomic_mass_unit_Type, 1.6605390666E-27, gram_Type), _
                         New ConversionItem(Dalton_Type, 1.66053E-27, Nothing), _
                         New ConversionItem(g_force_Type, 9.80665, m_sq_s_Type), _
-                        New ConversionItem(pound_troy_Unit_Type, 453.59237, ounce_troy_Unit_Type), _
-                        New ConversionItem(hundredweight_Type, 453.59237, Nothing), _
-                        New ConversionItem(stone_Unit_Type, 14.593902937, Nothing), _
-                        New ConversionItem(stone_1_Type, 14.593902937, stone_UK_Type2), _
+                        New ConversionItem(pound_troy_Unit_Type, 0.3732417216, ounce_troy_Unit_Type), _
+                        New ConversionItem(hundredweight_Type, 45.359237, Nothing), _
+                        New ConversionItem(stone_Unit_Type, 6.35029318, Nothing), _
+                        New ConversionItem(stone_1_Type, 6.35029318, stone_UK_Type2), _
                         New ConversionItem(Pound_UK_Type, 0.45359237, Pound_UK_Type2), _
                         New ConversionItem(pound_troy_Type, 0.373241722, Nothing), _
                         New ConversionItem(ounce_troy_Type, 0.028349523, ounce_troy_Type2), _
                         New ConversionItem(ounce_troy_1_Type, 0.031103477, Nothing), _
-                        New ConversionItem(AMU_Type, 0.01408672, AMU_Type2), _
-                        New ConversionItem(carat_Type, 907.18474, ImperialTon_UK2_Type2), _
-                        New ConversionItem(carat_1_Type, 1016.0469088, ImperialTon_UK2_Type2), _
-                        New ConversionItem(CwUK_Type, 0.02916667, CwUK_Type2), _
-                        New ConversionItem(CwUK_1_Type, 0.032666667, CwUK_Type2), _
+                        New ConversionItem(AMU_Type, 1.6605390666E-27, AMU_Type2), _
+                        New ConversionItem(carat_Type, 0.0002, ImperialTon_UK2_Type2), _
+                        New ConversionItem(carat_1_Type, 0.0002, ImperialTon_UK2_Type2), _
+                        New ConversionItem(CwUK_Type, 50.80234544, CwUK_Type2), _
+                        New ConversionItem(CwUK_1_Type, 45.359237, CwUK_Type2), _
                         New ConversionItem(ImperialTon_UK2_Type, 1000.0, ImperialTon_UK2_Type2), _
                         New ConversionItem(ImperialTon_UK_Type, 1000000.0, ImperialTon_UK_Type2), _
                         New ConversionItem(metYcTon_Type, 100.0, metYtc_Type2), _
                         New ConversionItem(metYc_Type, 45.359237, metYtc_Type2), _
-                        New ConversionItem(Metric_grain_Type, 50.80234544, metYtc_Type2), _
-                        New ConversionItem(gamma_Type, 11.33980925, gamma_Type2), _
-                        New ConversionItem(lb_m_Type, 12.70058636, gamma_Type2), _
-                        New ConversionItem(lb_m_1_Type, 5.669904625, lb_m_Type1_2), _
-                        New ConversionItem(ounce_Type, 6.35029318, lb_m_Type1_2), _
-                        New ConversionItem(ounce_1_Type, 1000.0, ImperialTon_UK2_Type2), _
-                        New ConversionItem(grain_Type, 0.001555174, grain_Type2), _
-                        New ConversionItem(slug_Type, 0.001295978, slug_Type2), _
-                        New ConversionItem(Kip_Type, 0.0002, Kip_Type2), _
-                        New ConversionItem(ton_Type_Short_Type, 0.000064799, ton_Type_Short_Type2), _
+                        New ConversionItem(Metric_grain_Type, 0.00005, metYtc_Type2), _
+                        New ConversionItem(gamma_Type, 0.000000001, gamma_Type2), _
+                        New ConversionItem(lb_m_Type, 0.45359237, gamma_Type2), _
+                        New ConversionItem(lb_m_1_Type, 0.45359237, lb_m_Type1_2), _
+                        New ConversionItem(ounce_Type, 0.028349523125, lb_m_Type1_2), _
+                        New ConversionItem(ounce_1_Type, 0.028349523125, ImperialTon_UK2_Type2), _
+                        New ConversionItem(grain_Type, 0.00006479891, grain_Type2), _
+                        New ConversionItem(slug_Type, 14.593902937, slug_Type2), _
+                        New ConversionItem(Kip_Type, 453.59237, Kip_Type2), _
+                        New ConversionItem(ton_Type_Short_Type, 907.18474, ton_Type_Short_Type2), _
                         New ConversionItem(DBMS_TEXT, 0.000000001, Nothing), _
-                        New ConversionItem(ton_Type_long_Type, 34.2, Nothing), _
+                        New ConversionItem(ton_Type_long_Type, 1016.0469088, Nothing), _
                         New ConversionItem(obolus_Type, 0.57, Nothing), _
-                        New ConversionItem(Scruple_Type, 0.0114, Nothing), _
-                        New ConversionItem(dram_Type, 0.0057, Nothing), _
-                        New ConversionItem(dram_apoth_Type, 0.00057, Nothing), _
+                        New ConversionItem(Scruple_Type, 0.0012959782, Nothing), _
+                        New ConversionItem(dram_Type, 0.0017718451953125, Nothing), _
+                        New ConversionItem(dram_apoth_Type, 0.0038879346, Nothing), _
                         New ConversionItem(dram_Type2, 20.4, Nothing), _
                         New ConversionItem(dram_1_Type, 0.34, Nothing), _
                         New ConversionItem(dram_Type4, 0.0136, Nothing), _
-                        New ConversionItem(mite_Type, 0.0068, Nothing), _
+                        New ConversionItem(mite_Type, 0.0000032399455, Nothing), _
                         New ConversionItem(tael_Type, 0.0034, Nothing), _
                         New ConversionItem(atomic_weight_Type, 0.00385, Nothing), _
                         New ConversionItem(atom_of_Type, 0.000240625, Nothing), _
-                        New ConversionItem(atom_of_Proton_Type, 0.000060156, Nothing), _
-                        New ConversionItem(atom_of_Neutron_Type, 0.000030078, Nothing), _
+                        New ConversionItem(atom_of_Proton_Type, 1.67262192E-27, Nothing), _
+                        New ConversionItem(atom_of_Neutron_Type, 1.6749275E-27, Nothing), _
                         New ConversionItem(atom_of_1_Type, 0.000000022, Nothing), _
                         New ConversionItem(atom_of_2_Type, 1.660538921E-27, atom_of_2_Type2), _
                         New ConversionItem(atom_of_3_Type, 9.1093897E-31, Nothing), _
@@ -97,7 +97,7 @@ Namespace Conversions
                         New ConversionItem(atom_of_6_Type, 1.674927351E-27, Nothing), _
                         New ConversionItem(atom_of_7_Type, 3.34358348E-27, Nothing), _
                         New ConversionItem(atom_of_8_Type, 5.972E+24, Nothing), _
-                        New ConversionItem(earth_Type, 1.989E+30, Earth_Text)
+                        New ConversionItem(earth_Type, 5.972E+24, Earth_Text)
                                                      }
                                                 )
             End With
