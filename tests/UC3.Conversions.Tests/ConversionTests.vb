@@ -52,12 +52,12 @@ Public Class ConversionTests
     <InlineData("Torque", "100", "newton centimetre (N·cm)", "Newton Metre (Newton Metres)", 1.0)>
     <InlineData("MomentOfInertia", "1", "lbm*ft^2", "kg*m^2", 0.04214011)>
     <InlineData("Time", "1", "fortnight (14 days) (fortnight)", "day (d)", 14.0)>
-    <InlineData("DataStorage", "1", "byte (Bytes)", "bit (bits)", 8.0)>
+    <InlineData("DataStorage", "1", "kibibyte (byte)", "byte (Bytes)", 1024.0)>
     <InlineData("DataTransferRate", "1", "kBps  (bps von si)", "bps (bits/second)", 8000.0)>
     <InlineData("ConcentrationMolar", "1000", "mole per cubic meter (mmol/m3)", "gram molecules per liter; moles per liter (M)", 1.0)>
     <InlineData("MagneticFlux", "100000000", "maxwell (Mx)", "weber (Wb)", 1.0)>
     <InlineData("MagneticFluxDensity", "10000", "gauss (Gs or G)", "tesla (T)", 1.0)>
-    <InlineData("MagneticMoment", "1", "joule per tesla (J/T)", "ampere square metre (A m²)", 1.0)>
+    <InlineData("MagneticMoment", "1", "dyne centimetre per gauss (dyn cm/Gs)", "joule per tesla (J/T)", 0.001)>
     <InlineData("MagneticPermeability", "1", "weber per ampere metre (Wb A m)", "henry per metre (H/m)", 1.0)>
     <InlineData("MagnetomotiveForce", "1", "gilbert (Gb)", "ampere-turn (At)", 0.795774715)>
     <InlineData("FlowRateVolume", "1", "US FL Ounce per Second (Cubic Meter per Second)", "Cubic Meter per Second (m³.s⥄)", 2.95735295625E-05)>
@@ -142,9 +142,10 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub TimeZoneShowsTheTimeInTheChosenZone()
-        Dim zone = TimeZoneInfo.GetSystemTimeZones().First()
+        ' A zone one hour ahead of local time: the offset part reads 1 hour.
+        Dim zone = TimeZoneInfo.GetSystemTimeZones().First(Function(z) z.GetUtcOffset(Date.UtcNow) - TimeZoneInfo.Local.GetUtcOffset(Date.Now) = TimeSpan.FromHours(1))
         Dim result = CStr(Run("TimeZone", "", "Tick (20 minutes)", zone.DisplayName))
-        Assert.EndsWith("hour", result)
+        Assert.EndsWith(" 1..0 hour", result)
     End Sub
 
     <Fact>

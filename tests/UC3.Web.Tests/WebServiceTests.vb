@@ -1,7 +1,6 @@
 Imports System.Configuration
 Imports System.IO
 Imports System.Threading
-Imports System.Xml.Linq
 Imports Universal_Converter_3
 
 ''' <summary>

@@ -3,9 +3,6 @@
 ' applicationSettings/LorroNex.My.MySettings.
 '------------------------------------------------------------------------------
 
-Option Strict On
-Option Explicit On
-
 Namespace My
 
     <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),

@@ -40,7 +40,7 @@ Namespace Conversions
             items.Add(New ConversionItem("Cubic Foot per Minute", 0.0004719474432, CType("m³.s⥄", Unit)))
             items.Add(New ConversionItem("Cubic Foot per Hour", 7.86579072E-06, CType("m³.s⥄", Unit)))
             items.Add(New ConversionItem("Cubic Inch per Second", 1.6387064E-05, CType("m³.s⥄", Unit)))
-            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("m³.s⥄", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.00454609, CType("m³.s⥄", Unit)))
 
             items.Add(New ConversionItem("US Gallon per Hour", 1.0515032733333334E-06, CType("litre/sec", Unit)))
             items.Add(New ConversionItem("Cubic Inch per Minute", 2.7311773333333333E-07, CType("m³.s⥄", Unit)))
@@ -78,9 +78,9 @@ Namespace Conversions
             items.Add(New ConversionItem("Gallon per Second", 1.7042194444444443E-7, CType("Litre per Second", Unit)))
             items.Add(New ConversionItem("Gallon per Second", 7.100914351851852E-9, CType("Cubic Meter per Second", Unit)))
 
-            items.Add(New ConversionItem("US Gallon per Second", 0.003785411784, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("US Gallon per Second", 0.001352578, CType("litre/sec", Unit)))
             items.Add(New ConversionItem("Normal Cubic Meter", 2.2542966666666667E-5, CType("Litre per Second", Unit)))
-            items.Add(New ConversionItem("US Gallon per Hour", 1.0515032733333334E-06, CType("litre/sec", Unit)))
+            items.Add(New ConversionItem("US Gallon per Hour", 3.757161111111111E-7, CType("litre/sec", Unit)))
             items.Add(New ConversionItem("Imperial Gallon per Second", 0.00454609, CType("Litre per Second", Unit)))
 
             ' The table is stored before GetConversions is read back below, so the standard and

@@ -38,7 +38,7 @@ Namespace Conversions
             items.Add(New ConversionItem("Kilopound", 4448.2216152605, CType("kgf", Unit)))
             items.Add(New ConversionItem("Dram Force", 0.0173758643, CType("N", Unit)))
             items.Add(New ConversionItem("Ounce Force", 0.278013850953781, CType("N", Unit)))
-            items.Add(New ConversionItem("Ounce Force", 0.278013850953781, CType("N", Unit)))
+            items.Add(New ConversionItem("Ounce Force", 0.138254954, CType("N", Unit)))
             items.Add(New ConversionItem("Pound Avoirdupois", 4.4482216152605, CType("N", Unit)))
             items.Add(New ConversionItem("Kilogram", 9.80665, CType("newton", Unit)))
             items.Add(New ConversionItem("Dram Force", 0.0173758643, CType("satellite description", Unit)))

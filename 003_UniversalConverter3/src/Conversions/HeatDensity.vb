@@ -33,7 +33,7 @@ Public NotInheritable Class HeatDensity
                         "Btu/ft3"),
                     New ConversionItem(
                         "British Thermal Units / Cubic Foot",
-                        37233.8,
+                        11348.931794793,
                         "Btu/ft3")
             })
     End Sub

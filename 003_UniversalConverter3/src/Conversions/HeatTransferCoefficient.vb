@@ -34,7 +34,7 @@ Public NotInheritable Class HeatTransferCoefficient
                         "Btu/hr·ft2·F"),
                     New ConversionItem(
                         "BTU/hr-Square Foot",
-                        5.678263341113487,
+                        1.163,
                         "Btu/hr·ft2·F"),
                     New ConversionItem(
                         "BTU/hr-Square Meter",
@@ -54,7 +54,7 @@ Public NotInheritable Class HeatTransferCoefficient
                         "Btu/min-ft2-F"),
                     New ConversionItem(
                         "BTU/min-Square Foot",
-                        340.46795382,
+                        5.674465897,
                         "Btu/min-ft2-F"),
                     New ConversionItem(
                         "BTU/min-Square Meter",

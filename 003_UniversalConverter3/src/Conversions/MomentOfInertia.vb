@@ -23,7 +23,7 @@ Public NotInheritable Class MomentOfInertia
         con.Add(New ConversionItem("kgf*m*s^2", 9.80665, Unit.KilogramMeterSqrForce))
         con.Add(New ConversionItem("gf*cm*s^2", 0.0000980665, Unit.GramCentimeterSqrForce))
         con.Add(New ConversionItem("lbm*ft^2", 0.04214011, Unit.PoundMeterSqr))
-        con.Add(New ConversionItem("oz*ft^2", 0.0026334, Unit.OunceFootSqr))
+        con.Add(New ConversionItem("oz*ft^2", 0.00263375689, Unit.OunceFootSqr))
         con.Add(New ConversionItem("lbm*in^2", 0.000292639653, Unit.PoundInchSqr))
         con.Add(New ConversionItem("lbf*ft*s^2", 1.355817962, Unit.PoundFootSecSqr))
         con.Add(New ConversionItem("lbf*in*s^2", 0.11298483, Unit.PoundfInchSecSqr))

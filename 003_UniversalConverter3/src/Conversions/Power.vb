@@ -37,7 +37,7 @@ Namespace Conversions
             ' the same two values times 1000.
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table)/hr", 0.29307107017222, "British thermal unit IT per second"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.2932972, "British thermal unit IT per second"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/s", 4.1868, "Watt"))
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/s", 4186.8, "Watt"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per second", 4190.02, "Watt")) '1000 * 10 ^ -3 * 4.184 / 1;
             ' 4186.8 / 3600 = 1.163 and 4184 / 3600 = 1.1622222.
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/hr", 1.163, "Kilocalorie IT per hour"))
@@ -54,14 +54,14 @@ Namespace Conversions
             ' 1.3558179483314 / 3600 = 0.0003766161 and 1.3558179483314 / 60 = 0.0225969658.
             conversion_Ratios.Add(New ConversionItem("Erg per second", 1.0E-07, "Erg per day"))
             conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per hour"))
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per hour"))
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 1.3558179483314, "British thermal unit IT per hour"))
             conversion_Ratios.Add(New ConversionItem("Erg per minute", 1.6666666666666667E-09, "Erg per year"))
             conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per day"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per day"))
             conversion_Ratios.Add(New ConversionItem("Pferdestarke", 735.49875, "Foot pound force per minute")) '333.616621144537;
             ' 2088 / 2.733 = 764.0 to three digits, since 2.733 × 764 = 2088.012.
             conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute")) '2088 / 2.733;
-            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 76.0402249068, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, Nothing))
             conversion_Ratios.Add(New ConversionItem("Metric horsepower-hour", 2.7777777777777777E-11, "Joule per second"))
@@ -82,7 +82,7 @@ Namespace Conversions
             conversion_Ratios.Add(New ConversionItem("Metric horsepower", 735.49875, "Kilowatt hour common year"))
             ' 293071.07017222 is 10^6 times the boiler horsepower ratio. The 3516.852842067 below
             ' is 12000 times it.
-            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, Nothing))
+            conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 293071.07017222, Nothing))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per hour", 11630000, "Watt"))
             ' This must run before the GetConversionRatios call below, which reads back the list
             ' just stored. If the two are swapped, the default search would not see these units.

@@ -22,7 +22,7 @@ Namespace Conversions
             ' The trailing note works out to 10.35 / 8.9 = 1.16292, stored rounded as 1.163.
             conversion_Ratios.Add(New ConversionItem("British thermal unit (IT)/(hr ft^2)", 3.15459075, "Kilocalorie IT per hour")) '10.35/8.9
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 41.071, "Dyne per square centimeter"))
-            conversion_Ratios.Add(New ConversionItem("Langley per minute", 697.33333333333333, "Erg"))
+            conversion_Ratios.Add(New ConversionItem("Langley per minute", 4186800000, "Erg"))
 
             ' Stored before it is read back on the next lines, so the default lookup sees this
             ' table.

@@ -97,7 +97,7 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsDegreeReaumer, 0.8, CType(My.Resources.rsDegReaumer, Unit)))
             list.Add(New ConversionItem(My.Resources.rsDegreeRomer, 0.525, CType(My.Resources.rsRm, Unit)))
             list.Add(New ConversionItem(My.Resources.rsDegreeNewton, 0.33, CType(My.Resources.rsNn, Unit)))
-            list.Add(New ConversionItem(My.Resources.rsDegreeLeiden, 0.525, CType(My.Resources.rsLd_lower, Unit)))
+            list.Add(New ConversionItem(My.Resources.rsDegreeLeiden, 1, CType(My.Resources.rsLd_lower, Unit)))
             ' The list is complete only after this call. Entries added later would need another
             ' SetConversions.
             SetConversions(list)

@@ -107,7 +107,7 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsPlanck, 5.391247E-44))
             list.Add(New ConversionItem(My.Resources.rsJulianMillennium, 3.15576E+10))
             list.Add(New ConversionItem(My.Resources.rsIndianYear, 365 * 3600 * 24 * 5))
-            list.Add(New ConversionItem(My.Resources.rsTropicalYear70BC, 3.1536E+10))
+            list.Add(New ConversionItem(My.Resources.rsTropicalYear70BC, 31556925))
             list.Add(New ConversionItem(My.Resources.rsAverageGregorianYear, 31556952, CType(My.Resources.rsAverageGregorianYearUnit, Unit)))
             list.Add(New ConversionItem(My.Resources.rsSynodicMonth, 2551442.9))
             ' 28 × 86,400 = 2,419,200. The next three lines step by 86,400 each.
