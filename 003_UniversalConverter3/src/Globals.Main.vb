@@ -66,10 +66,6 @@ Partial Public Module Globals
         m_fileName = value
     End Sub
 
-    Public Function GetFilenameNoPath() As String
-        Return m_fileNameNoPath
-    End Function
-
     Public Sub SetFilenameNoPath(ByVal value As String)
         m_fileNameNoPath = value
     End Sub

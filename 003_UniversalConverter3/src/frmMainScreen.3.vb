@@ -12,7 +12,7 @@ Partial Public Class frmMainScreen
 
 #Region "FIELDS"
 
-    Private Sub RefreshButtonVisibility(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RefreshButtonVisibility(ByVal sender As Object, ByVal e As EventArgs) Handles InputButtonEdit.TextChanged
         If Globals.Conversion Is Nothing Then
             Return
         End If
@@ -42,7 +42,7 @@ Partial Public Class frmMainScreen
         End If
     End Sub
 
-    Private Sub HandleButtonPressed(ByVal sender As Object, ByVal e As ButtonPressedEventArgs)
+    Private Sub HandleButtonPressed(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles InputButtonEdit.ButtonPressed
         If e.Button.Tag = My.Resources.AlphaReductionPostFix Then
             Try
                 'Reduce the Phrase
@@ -56,7 +56,7 @@ Partial Public Class frmMainScreen
         End If
     End Sub
 
-    Private Sub OpenHelpFile(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenHelpFile(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButtonSeven.Click, MenuItemThirtyThree.Click
         Try
             ' Starts the help file with its associated program. A missing file or a start failure
             ' shows the message instead.
@@ -66,7 +66,7 @@ Partial Public Class frmMainScreen
         End Try
     End Sub
 
-    Private Sub ShowOptions(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowOptions(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFour.Click, MenuItemEighteen.Click
         Dim frmOp As New frmOptions
         frmOp.ShowDialog()
     End Sub
@@ -79,7 +79,7 @@ Partial Public Class frmMainScreen
         _engine = value
     End Sub
 
-    Private Sub OnDropDownOpening(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub OnDropDownOpening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles OutputComboBox.QueryPopUp
         TemplateHelper.RefreshTemplateList(GetOutputComboBox())
         ' Added after the template refresh, so this entry comes after whatever the refresh puts in
         ' the list.
@@ -88,7 +88,7 @@ Partial Public Class frmMainScreen
         e.Cancel = False
     End Sub
 
-    Private Sub ShowReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowReport(ByVal sender As Object, ByVal e As EventArgs) Handles cmdTitlePlayerSave.Click, ThirdMenuFirstItem.Click
 
         If Globals.Conversion Is Nothing Then
             XtraMessageBox.Show(My.Resources.ErrorNoConverterSelected, My.Resources.GenericErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)

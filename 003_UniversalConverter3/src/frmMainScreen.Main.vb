@@ -1,6 +1,4 @@
-Imports System.ComponentModel
 Imports DevExpress.XtraEditors
-Imports DevExpress.XtraEditors.Controls
 Imports Universal_Converter_3.BusinessLevel
 
 ''' <summary>
@@ -281,30 +279,6 @@ Partial Public Class frmMainScreen
 
     Private Sub UpdateStep(ByVal sender As Object, ByVal e As EventArgs) Handles TargetComboBox.SelectedIndexChanged, SourceComboBox.SelectedIndexChanged, InputButtonEdit.TextChanged
         AppUtilities.UpdateWizardStep(Me)
-    End Sub
-
-    Private Sub JoinInputButtons(ByVal sender As Object, ByVal e As EventArgs) Handles InputButtonEdit.TextChanged
-        RefreshButtonVisibility(sender, e)
-    End Sub
-
-    Private Sub PressInputButton(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles InputButtonEdit.ButtonPressed
-        HandleButtonPressed(sender, e)
-    End Sub
-
-    Private Sub OpenTemplateList(ByVal sender As Object, ByVal e As CancelEventArgs) Handles OutputComboBox.QueryPopUp
-        OnDropDownOpening(sender, e)
-    End Sub
-
-    Private Sub GenerateReport(ByVal sender As Object, ByVal e As EventArgs) Handles cmdTitlePlayerSave.Click, ThirdMenuFirstItem.Click
-        ShowReport(sender, e)
-    End Sub
-
-    Private Sub OpenHelp(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButtonSeven.Click, MenuItemThirtyThree.Click
-        OpenHelpFile(sender, e)
-    End Sub
-
-    Private Sub OpenOptions(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwentyFour.Click, MenuItemEighteen.Click
-        ShowOptions(sender, e)
     End Sub
 
     Private Sub ShowConversionInformation(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButtonSix.Click, MenuItemTwentySeven.Click

@@ -39,7 +39,7 @@ Partial Public Class frmOptions
         FavouriteConversions(11) = GetSettings.GetConversion12
     End Sub
 
-    Private Sub OnSaveClicked(sender As Object, e As EventArgs) Handles TestButton.Click
+    Private Sub OnSaveClicked(sender As Object, e As EventArgs) Handles MoveDownButton.Click
         ' LockWindowUpdate freezes redrawing of this window while many controls and settings
         ' change. The unlock with IntPtr.Zero below must run at the end of every path through this
         ' handler.
@@ -90,7 +90,7 @@ Partial Public Class frmOptions
         RefreshTimer.Enabled = True
     End Sub
 
-    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles HelpButton.Click
+    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles MoveUpButton.Click
         ' The box offers only Yes and No, so anything but No goes ahead with the reset.
         If XtraMessageBox.Show("Are you sure you want to reset your Universal Converter settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ResetSettings()
@@ -224,15 +224,15 @@ Partial Public Class frmOptions
         Me.ThresholdSpin.Value = 4
         Me.RoundingTypeCombo.SelectedIndex = 1
         Me.UnitDisplayStyleCombo.SelectedIndex = 0
-        ' PerformClick raises TestButton's Click handlers, so the reset values go through the
+        ' PerformClick raises MoveDownButton's Click handlers, so the reset values go through the
         ' same path as a user click.
-        TestButton.PerformClick()
+        MoveDownButton.PerformClick()
     End Sub
 
     Private Sub OnResetFontClicked(sender As Object, e As EventArgs) Handles SaveButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ApplyButton.Font = New Font("Segoe UI", 11.25F, FontStyle.Bold)
-        TestButton.PerformClick()
+        MoveDownButton.PerformClick()
     End Sub
 
     Private Sub OnResetUnitNamesClicked(sender As Object, e As EventArgs) Handles OpenFolderButton.Click
@@ -249,7 +249,7 @@ Partial Public Class frmOptions
         Me.DeviceCombo.SelectedItem = "Seconds"
         Me.EncoderCombo.SelectedItem = "Torque"
         Me.OutputCombo.SelectedItem = "Volume"
-        TestButton.PerformClick()
+        MoveDownButton.PerformClick()
     End Sub
 
     Private Sub OnResetDisplayClicked(sender As Object, e As EventArgs) Handles PathListResetButton.Click
@@ -257,18 +257,18 @@ Partial Public Class frmOptions
         EnableCheck.Checked = True
         LocaleCombo.SelectedItem = "Classic"
         QueueSpin.Value = 8
-        TestButton.PerformClick()
+        MoveDownButton.PerformClick()
     End Sub
 
-    Private Sub OnRestoreClicked(sender As Object, e As EventArgs) Handles MoveDownButton.Click
+    Private Sub OnRestoreClicked(sender As Object, e As EventArgs) Handles HelpButton.Click
         ' Controls are reloaded and the settings re-applied only when the import reports success.
         If UCSettings.ImportSettings() Then
             LoadSettingsIntoControls()
-            TestButton.PerformClick()
+            MoveDownButton.PerformClick()
         End If
     End Sub
 
-    Private Sub OnFlushSettingsClicked(sender As Object, e As EventArgs) Handles MoveUpButton.Click
+    Private Sub OnFlushSettingsClicked(sender As Object, e As EventArgs) Handles TestButton.Click
         GetSettings.ExportSettings()
     End Sub
 

@@ -13,8 +13,6 @@ Namespace My
         Friend Const EvaluationFile As String = "UC3Evaluation.dat"
 
         Protected Overrides Function OnInitialize(ByVal commandLineArgs As System.Collections.ObjectModel.ReadOnlyCollection(Of String)) As Boolean
-            AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf OnDomainException
-            AddHandler System.Windows.Forms.Application.ThreadException, AddressOf OnThreadException
             ' Counts this start as a use; ends the program once the evaluation has expired or the
             ' clock was set back before its start.
             Using trial As New EncryptedEvaluationStore(EvaluationFile, True, True)
@@ -28,18 +26,11 @@ Namespace My
 
         ''' <summary>
         ''' Raised for an exception that nothing caught while the main form is built or the message
-        ''' loop runs.
+        ''' loop runs (the application model joins Application.ThreadException to it; the main form
+        ''' joins the domain's UnhandledException itself).
         ''' </summary>
         Private Sub OnUnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             ShowException(e.Exception)
-        End Sub
-
-        Private Sub OnThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
-            ShowException(e.Exception)
-        End Sub
-
-        Private Sub OnDomainException(ByVal sender As Object, ByVal e As System.UnhandledExceptionEventArgs)
-            ShowException(CType(e.ExceptionObject, Exception))
         End Sub
 
         Private Shared Sub ShowException(ByVal ex As Exception)
