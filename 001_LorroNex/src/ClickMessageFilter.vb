@@ -23,7 +23,7 @@ Class ClickMessageFilter
                 ' A handle that belongs to no managed control gives Nothing here, and the call
                 ' on it throws into the Catch below.
                 Dim frm As Form = Windows.Forms.Control.FromHandle(m.HWnd).FindForm()
-                If frm Is Nothing Then Exit Function
+                If frm Is Nothing Then IdiotProofed = False : Exit Function
                 If Globals.IsFormEligible(frm) Then
                     'get top control
                     Dim c As Control = Control.FromHandle(m.HWnd)
@@ -45,8 +45,8 @@ Class ClickMessageFilter
                     AddControl(cinfo)
                     clickevent.Control = cinfo
                     AddClickEvent(clickevent)
-                    IdiotProofed = False
                 End If
+                IdiotProofed = False
             Catch ex As Exception
                 IdiotProofed = False
                 Exit Function

@@ -108,8 +108,11 @@ Public Class LorroNexTests
         Dim frm As New Form With {.Name = "frmClicks", .Size = New Drawing.Size(300, 200)}
         Dim btn As New Button With {.Name = "btnGo", .Location = New Drawing.Point(20, 30)}
         frm.Controls.Add(btn)
-        ' Two left-button-down messages pass through the message loop, then the form closes.
+        ' A control on no form (as a context menu's item is) is clicked first.
+        Dim loose As New Panel With {.Name = "loose"}
+        ' Then two left-button-down messages pass through the message loop, and the form closes.
         AddHandler frm.Shown, Sub()
+                                  PostMessage(loose.Handle, 513)
                                   PostMessage(btn.Handle, 513)
                                   PostMessage(btn.Handle, 513)
                                   Dim closer As New Timer With {.Interval = 500, .Enabled = True}
