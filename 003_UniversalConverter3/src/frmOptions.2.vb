@@ -98,11 +98,11 @@ Partial Public Class frmOptions
     End Sub
 
     Public Sub ResetSettings()
-        ' The final True overwrites the user's settings.xml with the copy shipped under
-        ' StartupPath\Settings. GetParentPath drops the last folder of the per-user application
-        ' data path, so the file sits one level above it.
-        My.Computer.FileSystem.CopyFile(Application.StartupPath + "\Settings\settings.xml",
-                            My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData) + "\settings.xml", True)
+        ' The final True overwrites the user's UserSettings.cfg with the DefaultSettings.cfg
+        ' shipped in StartupPath. GetParentPath drops the last folder of the per-user application
+        ' data path, so the Universal Converter 3 folder sits one level above it.
+        My.Computer.FileSystem.CopyFile(Application.StartupPath + "\DefaultSettings.cfg",
+                            My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData) + "\Universal Converter 3\UserSettings.cfg", True)
         ' Settings are read back from the copied file before the controls are filled from them.
         UCSettings.LoadSettings(My.Forms.frmMainScreen)
         PreviewPicture.Visible = True

@@ -78,7 +78,7 @@ Partial Public Class frmTemplateEditor
 
     '/// ADDITIONAL CODE FOR LABELS
     'This code allows for real-time status updates to the status labels
-    Private Sub UpdateStatusIndicators()
+    Private Sub UpdateStatusIndicators() Handles Me.KeyUp
         UpdateInsertIndicator()
         UpdateNumLockIndicator()
         UpdateCapsLockIndicator()

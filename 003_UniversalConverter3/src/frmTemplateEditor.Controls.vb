@@ -389,16 +389,6 @@ Partial Public Class frmTemplateEditor
         ToolbarPanel.Visible = True
     End Sub
 
-    Private Sub OnKeyUpIndicators(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
-        If e.KeyCode = Keys.Insert Then
-            UpdateInsertIndicator()
-        ElseIf e.KeyCode = Keys.NumLock Then
-            UpdateNumLockIndicator()
-        ElseIf e.KeyCode = Keys.Capital Then
-            UpdateCapsLockIndicator()
-        End If
-    End Sub
-
     ''' <summary>
     ''' The file in the templates folder of the template picked in the list; empty when none is.
     ''' </summary>
