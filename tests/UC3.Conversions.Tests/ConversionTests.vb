@@ -142,10 +142,11 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub TimeZoneShowsTheTimeInTheChosenZone()
-        ' A zone one hour ahead of local time: the offset part reads 1 hour.
+        ' A zone one hour ahead of local time: the time there, then the offset, 1.0 hour.
         Dim zone = TimeZoneInfo.GetSystemTimeZones().First(Function(z) z.GetUtcOffset(Date.UtcNow) - TimeZoneInfo.Local.GetUtcOffset(Date.Now) = TimeSpan.FromHours(1))
         Dim result = CStr(Run("TimeZone", "", "Tick (20 minutes)", zone.DisplayName))
-        Assert.EndsWith(" 1..0 hour", result)
+        Dim there = TimeZoneInfo.ConvertTime(DateTimeOffset.Now, zone)
+        Assert.Equal(there.ToString("hh:mm tt,").TrimStart("0"c) & " 1.0 hour", result)
     End Sub
 
     <Fact>
