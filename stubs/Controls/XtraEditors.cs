@@ -51,6 +51,20 @@ namespace DevExpress.XtraEditors
         public ToolTipIconType ToolTipIconType { get; set; }
         public void ResetSuperTip() { SuperTip = null; }
         public bool IsModified { get { return Modified; } set { Modified = value; } }
+        private string accepted = "";
+        // A RegEx mask refuses text that does not match it whole: the last accepted text comes back.
+        protected override void OnTextChanged(EventArgs e)
+        {
+            var mask = Properties == null ? null : Properties.Mask;
+            if (mask != null && mask.MaskType == Mask.MaskType.RegEx && Text.Length > 0
+                && !System.Text.RegularExpressions.Regex.IsMatch(Text, "^(?:" + mask.EditMask + ")$"))
+            {
+                Text = accepted;
+                return;
+            }
+            accepted = Text;
+            base.OnTextChanged(e);
+        }
     }
 
     public partial class MemoEdit : TextEdit
