@@ -87,11 +87,11 @@ Public Class frmReplace
                 oCompMethod = StringComparison.OrdinalIgnoreCase
             End If
 
-            '-- Get the current selected start (+2 to skip over one character space - incase it's the same character we searched for before)
+            '-- Get the current selected start (+1 to skip over one character space - incase it's the same character we searched for before)
             Dim intCurrentStart As Integer = RichTextBox.SelectionStart + 1
-            ' DeselectAll leaves SelectionStart on the previous match, and the search resumes 2
-            ' past it. Example: a match selected at 10 resumes the search at 12, so a match
-            ' starting at 11 is passed over.
+            ' DeselectAll leaves SelectionStart on the previous match, and the search resumes 1
+            ' past it. Example: a match selected at 10 resumes the search at 11, so a match
+            ' starting at 11 is found.
             Dim intPosition As Integer = RichTextBox.Text.IndexOf(tbSearchTerm.Text, intCurrentStart, oCompMethod)
 
             '-- Check to see if we have any results

@@ -167,11 +167,6 @@ Partial Public Class frmReportViewer
         Return ToolButton18
     End Function
 
-    ''' <summary>
-    ''' Names that the toggles use for the Num Lock and Caps Lock labels and the menu mirrors of
-    ''' italic, underline and strikeout.
-    ''' </summary>
-
     Private ReadOnly Property cOverTypeLbl As ToolStripStatusLabel
         Get
             Return StatusLabelExtra

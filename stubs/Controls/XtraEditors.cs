@@ -79,10 +79,6 @@ namespace DevExpress.XtraEditors
         public event ButtonPressedEventHandler ButtonPressed;
         protected override RepositoryItemTextEdit CreateProperties() { return new RepositoryItemCalcEdit(this); }
         public new RepositoryItemCalcEdit Properties { get { return (RepositoryItemCalcEdit)base.Properties; } }
-        public void PerformClick(EditorButton button)
-        {
-            if (ButtonPressed != null) ButtonPressed(this, new ButtonPressedEventArgs(button));
-        }
         public virtual decimal Value
         {
             get { decimal d; return decimal.TryParse(Text, out d) ? d : 0m; }

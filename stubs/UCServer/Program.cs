@@ -1,5 +1,5 @@
 // Stand-in for the four web services Universal Converter 3 talks to: error reporting (ASMX:
-// SendErrorReport, SendBugReport), feedback (SendFeedback), requests (PerformRequest) and currency
+// SendErrorReport), feedback (SendFeedback), requests (PerformRequest) and currency
 // conversion (Convert). It answers SOAP 1.1 on loopback with a plain HttpListener, keeps each report,
 // feedback and request it receives as a file in the folder it is given and answers True, and
 // converts amounts from its own table of rates. Not the real services.
@@ -94,7 +94,6 @@ namespace UCServer
             switch (op)
             {
                 case "SendErrorReport":
-                case "SendBugReport":
                 case "SendFeedback":
                 case "PerformRequest":
                     string file = Path.Combine(folder, string.Format("{0}-{1:yyyyMMdd-HHmmss}-{2}.xml", op, DateTime.Now, Interlocked.Increment(ref count)));

@@ -8,7 +8,8 @@ Public Class NotesTests
     Implements IDisposable
 
     Private ReadOnly m_folder As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes")
-    Private ReadOnly m_name As String = "test " & Guid.NewGuid().ToString("N").Substring(0, 8)
+    ' The name box's mask asks for a name that begins with "!".
+    Private ReadOnly m_name As String = "!test " & Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly m_notes As New frmMyNotes
 
     Public Sub New()

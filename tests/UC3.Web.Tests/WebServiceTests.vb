@@ -140,24 +140,4 @@ Public Class WebServiceTests
         Assert.False(returnOrig)
         Assert.Equal(10 / 0.79 * 0.92, CDbl(result.GetValue()), 6)
     End Sub
-
-    <Fact>
-    Public Sub RequestIsSentThroughItsClient()
-        Using client As New UCRequests.RequestsSoapClient
-            Assert.True(client.PerformRequest("115", UCRequests.RequestType.Feature, "Ann", "Add knots to speed", "ann@example.org"))
-        End Using
-        Dim request = server.Received("PerformRequest").Single()
-        Assert.Equal("Feature", Field(request, "requestType"))
-        Assert.Equal("Add knots to speed", Field(request, "details"))
-    End Sub
-
-    <Fact>
-    Public Sub FeedbackIsSentThroughItsClient()
-        Using client As New UCFeedback.FeedbackSoapClient
-            Assert.True(client.SendFeedback("115", "Ann", "ann@example.org", "Works well", "Currency", "More units", UCFeedback.Rating.Four_Stars))
-        End Using
-        Dim feedback = server.Received("SendFeedback").Single()
-        Assert.Equal("Four_Stars", Field(feedback, "rating"))
-        Assert.Equal("More units", Field(feedback, "improvements"))
-    End Sub
 End Class

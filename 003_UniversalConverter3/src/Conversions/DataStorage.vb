@@ -25,11 +25,11 @@ Public NotInheritable Class DataStorage
 		list.Add(New ConversionItem("double word", 32, Nothing))
 		list.Add(New ConversionItem("quad word", 64, Nothing))
 		list.Add(New ConversionItem("page", 4096, Nothing))
-		' Math.Pow returns a Double. 2^80 is about 1.2E+24, far past Long, and powers of two stay
+		' Math.Pow returns a Double. 2^83 is about 9.7E+24, far past Long, and powers of two stay
 		' exact in a Double.
 		list.Add(New ConversionItem("kibibyte", Math.Pow(2, 13), CType("byte", Unit)))
-        ' Each binary and decimal pair differs only by its base: 8192 = 8 × 1024 against 8000 = 8
-        ' × 1000, and 8388608 = 8 × 2^20 against 8000000.
+        ' Each binary and decimal pair differs only by its base: 1024 = 2^10 against 1000 = 10^3,
+        ' and 1048576 = 2^20 against 1000000.
         list.Add(New ConversionItem("kilobit", 1024, CType("byte", Unit)))
         list.Add(New ConversionItem("data kilobit", 1000, CType("byte", Unit)))
 		list.Add(New ConversionItem("mebibyte", Math.Pow(2, 23), CType("kibibyte", Unit)))
@@ -45,8 +45,8 @@ Public NotInheritable Class DataStorage
         list.Add(New ConversionItem("petabit", 1125899906842624, CType("tebibit", Unit)))
         list.Add(New ConversionItem("data petabit", 1000000000000000, CType("tebibit", Unit)))
 		list.Add(New ConversionItem("exbibyte", Math.Pow(2, 63), CType("pebibyte", Unit)))
-        ' This value lies just above Long.MaxValue (9223372036854775807), so it must be written as
-        ' a Double literal. The decimal partner at 8000000000000000000 still fits in a Long.
+        ' This value is 2^60 (1152921504606846976), written as a Double literal. The decimal
+        ' partner at 1000000000000000000 fits in a Long.
         list.Add(New ConversionItem("exabit", 1.152921504606847E+18, CType("pebibit", Unit)))
         list.Add(New ConversionItem("data exabit", 1000000000000000000, CType("pebibit", Unit)))
 		list.Add(New ConversionItem("zebibyte", Math.Pow(2, 73), CType("exbibyte", Unit)))

@@ -387,7 +387,6 @@ Namespace Conversions
             Dim umps As New List(Of ConversionItem)
             umps.Add(New ConversionItem("henry per metre", 1.0#, "H/m"))
             umps.Add(New ConversionItem("weber per ampere metre", 1.0#, "Wb A m"))
-            ' 1.2566370614359173E-06 equals 4π × 10⁻⁷ to Double precision.
             umps.Add(New ConversionItem("tesla metre per ampere", 1.0#, "T m/A"))
             Me.SetUnits(umps)
         End Sub

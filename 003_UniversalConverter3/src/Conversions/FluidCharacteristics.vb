@@ -16,19 +16,17 @@ Namespace Conversions
         Public Sub New()
             Dim cmps = New List(Of ConversionItem)
 
-            ' In Visual Basic, / always divides as Double, so 1 / 1000 gives 0.001, not the 0 that
-            ' integer division \ would give.
             cmps.Add(New ConversionItem("kilogram per second", 1, "kg/s"))
-            ' The minute, hour and day factors are 0.001 divided by 60, 3600 and 86400. For
-            ' example, 0.001 / 60 = 1.6666666666666667E-05 and 0.001 / 86400 =
-            ' 1.1574074074074074E-08.
+            ' The minute, hour and day factors are 1 divided by 60, 3600 and 86400. For
+            ' example, 1 / 60 = 0.016666666666666666 and 1 / 86400 =
+            ' 1.1574074074074073E-05.
             cmps.Add(New ConversionItem("kilogram per minute", 0.016666666666666666, "kg/min"))
             cmps.Add(New ConversionItem("kilogram per hour", 0.00027777777777777778, "kg/hr"))
             ' The symbol text holds two spellings in one string and is passed as a single value.
             cmps.Add(New ConversionItem("kilogram per day", 1.1574074074074073E-05, "kg/d, kg/day"))
             cmps.Add(New ConversionItem("gram per second", 0.001, "g/s"))
-            ' Derived from the per-second gram factor: 1000 / 60 = 16.666666666666668, 1000 / 3600
-            ' = 0.2777777777777778, and 1000 / 86400 = 0.011574074074074073.
+            ' Derived from the per-second gram factor: 0.001 / 60 = 1.6666666666666667E-05,
+            ' 0.001 / 3600 = 2.7777777777777776E-07, and 0.001 / 86400 = 1.1574074074074074E-08.
             cmps.Add(New ConversionItem("gram per minute", 1.6666666666666667E-05, "g/min"))
             cmps.Add(New ConversionItem("gram per hour", 2.7777777777777776E-07, "g/hr"))
             cmps.Add(New ConversionItem("gram per day", 1.1574074074074074E-08, "g/d, g/day"))
@@ -156,9 +154,8 @@ Namespace Conversions
 
             Dim cmps = New List(Of ConversionItem)
 
-            ' / divides as Double, so this factor is 0.001.
             cmps.Add(New ConversionItem("kilogram per second square metre", 1, "kg/(s m²)"))
-            ' 0.0002777777777777778 is 1 / 3600.
+            ' 10000 is 1 / 0.0001, as a square centimetre is 0.0001 m².
             cmps.Add(New ConversionItem("kilogram per second square centimetre", 10000, "kg/(s cm²)"))
             cmps.Add(New ConversionItem("pound per second square foot", 4.88242763638, "lbm/(s ft²)"))
             cmps.Add(New ConversionItem("kilogram per second square inch", 1550.0031000062, "kg/(s in²)"))

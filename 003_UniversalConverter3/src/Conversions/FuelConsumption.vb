@@ -1,7 +1,7 @@
 Namespace Conversions
     ''' <summary>
-    ''' Fuel-consumption units scaled by fixed factors through NumericalConversion. Litre per
-    ''' kilometer, with factor 1, is the primary unit.
+    ''' Fuel-consumption units scaled through NumericalConversion, by fixed factors or, for the mpg
+    ''' units, by reciprocal functions. Litre per kilometer, with factor 1, is the primary unit.
     ''' </summary>
     <Serializable()> Public NotInheritable Class FuelConsumption
         Inherits NumericalConversion

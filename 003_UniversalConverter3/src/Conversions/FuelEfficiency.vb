@@ -9,8 +9,8 @@ Public NotInheritable Class FuelEfficiency
     Implements IConversion
 
     ''' <summary>
-    ''' Builds the unit list once per instance. The first twenty-two entries pass a constant factor.
-    ''' The last six pass AddressOf a Shared function of the input value.
+    ''' Builds the unit list once per instance. The first four entries pass a constant factor, the
+    ''' next eighteen a lambda, and the last six AddressOf a Shared function of the input value.
     ''' </summary>
     Public Sub New()
         SetConversionItems(
@@ -232,7 +232,7 @@ Public NotInheritable Class FuelEfficiency
 
     ''' <summary>
     ''' value is Object, so the division is late-bound and the file needs Option Strict Off. The
-    ''' result falls as the input rises: 50 gives 100000 / 50 = 2000.
+    ''' result falls as the input rises: 50 gives 10 / 50 = 0.2.
     ''' </summary>
     Private Shared Function deciLperMI(value As Object) As Double
         Return CDbl(10 / value)
@@ -243,15 +243,15 @@ Public NotInheritable Class FuelEfficiency
     End Function
 
     ''' <summary>
-    ''' 425.14370749763 is the Liters per 100km factor above at full precision. An input of 10 gives
-    ''' 42.514370749763.
+    ''' 16.09344 is ten times the Litres per mile constant above, a litre being ten decilitres. An
+    ''' input of 10 gives 1.609344.
     ''' </summary>
     Private Shared Function deciLperMILE(value As Object) As Double
         Return CDbl(16.09344 / value)
     End Function
 
     ''' <summary>
-    ''' Uses 100 times the deciLperMILE constant, so the same input gives 100 times its result.
+    ''' Uses 10 times the deciLperMILE constant, so the same input gives 10 times its result.
     ''' </summary>
     Private Shared Function deciLper10MILE(value As Object) As Double
         Return CDbl(160.9344 / value)

@@ -8,7 +8,7 @@ Public NotInheritable Class HVACEfficiency
     Implements IConversion
 
     ''' <summary>
-    ''' 0.29308323563892147 equals 1 / 3.412, the same divisor EER applies. The EER entry passes
+    ''' 0.29308323563892147 equals 1 / 3.412. The EER entry passes
     ''' AddressOf a Shared function instead of a constant.
     ''' </summary>
     Public Sub New()
@@ -112,7 +112,7 @@ Public NotInheritable Class HVACEfficiency
     End Sub
 
     ''' <summary>
-    ''' Division runs left to right: (12 / value) / 3.412. An input of 2 gives 6 / 3.412 ≈ 1.7585.
+    ''' Returns the input unchanged: an input of 2 gives 2.
     ''' value is a late-bound Object, as in the other formula functions.
     ''' </summary>
     Private Shared Function EER(value As Object) As Double

@@ -8,7 +8,7 @@ Public NotInheritable Class HeatDensity
     Implements IConversion
 
     ''' <summary>
-    ''' Kilocalories per Cubic Meter appears twice with the same factor; only the case of the
+    ''' Kilocalories per Cubic Meter appears twice with different factors, and the case of the
     ''' abbreviation differs. British Thermal Units / Cubic Foot appears twice with the same
     ''' abbreviation and different factors.
     ''' </summary>
@@ -59,7 +59,7 @@ Public NotInheritable Class HeatDensity
         info.SetOptions(GetConvertFromList().ToList)
 
         ' Find returns the first match in list order. Of the two Btu/ft3 entries, the one with
-        ' factor 11356.526682227 is chosen, so reordering them changes the selected item. With no
+        ' factor 37258.9458 is chosen, so reordering them changes the selected item. With no
         ' match, Find returns Nothing and SetItem receives it.
         info.SetItem(GetConversionItems().Find(
             Function (i as ConversionItem)

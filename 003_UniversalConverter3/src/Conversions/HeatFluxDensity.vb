@@ -9,12 +9,9 @@ Public NotInheritable Class HeatFluxDensity
 
     ''' <summary>
     ''' Display names repeat with different abbreviations and factors, so lookups in this file go by
-    ''' abbreviation. The BTU triples step down by 60: 41868.00000482 → 697.80000008 → 11.630000001,
-    ''' and 41839.999999942 → 697.3333333333334 → 11.622222222222222. 1634246.1784508 is 144 times
-    ''' 11348.93179479. The Btu/Square Foot and Btu/Square Inch rows then step down by 60 twice, for
-    ''' example 11356.526682221 → 189.275446548 → 3.154590745. 0.00000027777… is 1/3,600,000, and
-    ''' the next factor is 100 times it. A Double keeps about 15 to 17 significant digits, so the
-    ''' trailing 7s beyond that are dropped when compiled.
+    ''' abbreviation. 1634246.1784508 is 144 times 11348.93179479. The Btu/Square Foot and Btu/Square
+    ''' Inch rows then step down by 60 twice, for example 11356.526682221 → 189.275446548 →
+    ''' 3.154590745.
     ''' </summary>
     Public Sub New()
         SetConversionItems(

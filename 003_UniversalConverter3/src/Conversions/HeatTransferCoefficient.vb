@@ -10,8 +10,7 @@ Public NotInheritable Class HeatTransferCoefficient
     ''' <summary>
     ''' Three entries carry factor 1: W/m2K, J/s*m2*K and W/m2°C. Abbreviations use the middle dot
     ''' and the degree sign, so the source file's encoding must keep those characters for
-    ''' abbreviation matches to hold. BTU/min-Square Foot 5.678263341 and BTU/min-Square Meter share
-    ''' a factor.
+    ''' abbreviation matches to hold.
     ''' </summary>
     Public Sub New()
         SetConversionItems(

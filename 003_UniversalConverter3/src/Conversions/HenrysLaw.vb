@@ -8,8 +8,8 @@ Public NotInheritable Class HenrysLaw
     Implements IConversion
 
     ''' <summary>
-    ''' The Grams per Cubic Meter factor 0.0098692326672 is the Grams per 1000 US Gallons factor
-    ''' 986.92326672 divided by 100000.
+    ''' The Grams per Cubic Meter factor 0.0584178 is the Grams per 1000 US Gallons factor
+    ''' 0.0154323584 times 3.785411784, the cubic metres in 1000 US gallons, rounded.
     ''' </summary>
     Public Sub New()
         SetConversionItems(

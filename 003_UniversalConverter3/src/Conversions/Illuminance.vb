@@ -9,8 +9,8 @@ Public NotInheritable Class Illuminance
 
     ''' <summary>
     ''' Lux and Lumens per Square Meter both carry factor 1. Lumens per Square Foot is listed twice,
-    ''' under lm/ft2 and lm/sqft, with the same factor. 683, 6.83E+6, 6.83E+8 and 0.000683 are 683
-    ''' times 1, 10^4, 10^6 and 10^-6. Footcandles and Kilolux pass Nothing as their abbreviation.
+    ''' under lm/ft2 and lm/sqft, with the same factor. 683 and 6.83E+6 are 683 times 1 and 10^4.
+    ''' Footcandles and Kilolux pass Nothing as their abbreviation.
     ''' </summary>
     Public Sub New()
         SetConversionItems(

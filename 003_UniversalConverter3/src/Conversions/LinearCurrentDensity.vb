@@ -23,8 +23,7 @@ Namespace Conversions
             items.Add(New ConversionItem("Milliampere per Centimeter", 0.1, CType("mA/cm", Unit)))
             items.Add(New ConversionItem("Milliampere per Meter", 0.001, CType("mA/m", Unit)))
             items.Add(New ConversionItem("Milliampere per Inch", 0.03937007874015748, CType("mA/in", Unit)))
-            ' 79.57747154594767 is 1000 / (4 × π). Gilbert per Meter and Amp-Turn per Meter carry
-            ' the same factor, so converting between them returns the input.
+            ' 0.7957747154594767 is 10 / (4 × π), the ampere-turns in one gilbert.
             items.Add(New ConversionItem("Gilbert per Meter", 0.7957747154594767, CType("G/m", Unit)))
             items.Add(New ConversionItem("Amp-Turn per Meter", 1, CType("At/m", Unit)))
             Me.SetItems(items)

@@ -15,8 +15,6 @@ Namespace Conversions
             ' lookup that stops at the first match always finds Candela.
             Dim items As New List(Of ConversionItem)
             items.Add(New ConversionItem("Candela", 1, CType("cd", Unit)))
-            ' In Visual Basic, / always divides as Double, so this gives 1.052631579 rather than
-            ' an integer quotient. Both operands fit in Integer.
             items.Add(New ConversionItem("New Candle", 1, CType("cd", Unit)))
             ' 1.0416666666666667 is 1 / 0.96 rounded to Double precision.
             items.Add(New ConversionItem("International Candle", 1.0416666666666667, CType("cd", Unit)))

@@ -11,13 +11,11 @@ Namespace Conversions
         '''Creates a new Number Conversion with a Numerical value
         ''' </summary>
         Public Sub New()
-            ' Oersted carries factor 1 here, the same as Ampere per Meter, so converting between
-            ' them returns the input.
             Dim items As New List(Of ConversionItem)
             items.Add(New ConversionItem("Ampere per Meter", 1, CType("A/m", Unit)))
             items.Add(New ConversionItem("Oersted", 79.577471546, CType("Oe", Unit)))
-            ' 79.577471546 is 1000 / (4 × π) cut to nine decimals. LinearCurrentDensity keeps this
-            ' figure at full Double precision, so the two categories differ past the ninth
+            ' 0.79577471546 is 10 / (4 × π) cut to eleven decimals. LinearCurrentDensity keeps this
+            ' figure at full Double precision, so the two categories differ past the eleventh
             ' decimal.
             items.Add(New ConversionItem("Gilbert per Meter", 0.79577471546, CType("G/m", Unit)))
             ' SetItems must come first, because SetPreferred reads the list back through GetItems.

@@ -15,8 +15,8 @@ Public NotInheritable Class MolarHeatCapacity
         Dim con As New List(Of ConversionItem)
         con.Add(New ConversionItem("J/(kg*K)", 1, Unit.JoulePerKgKelvin))
         con.Add(New ConversionItem("Btu/(lbmol* °F)", 0.10132494, Unit.BritishThermalUnitPerPoundMoleFahrenheit))
-        ' The °C and °R entries share one factor, which is exactly 1000 times the °F factor:
-        ' 101.32494 / 0.10132494 = 1000.
+        ' The °R entry shares the °F factor, and the °C factor is the °F factor divided by 1.8:
+        ' 0.10132494 / 1.8 = 0.0562916333.
         con.Add(New ConversionItem("Btu/(lbmol* °C)", 0.0562916333, Unit.BritishThermalUnitPerPoundMoleCelcius))
         con.Add(New ConversionItem("Btu/(lbmol* °R)", 0.10132494, Unit.BritishThermalUnitPerPoundMoleRankine))
         MyBase.SetUnitList(con)

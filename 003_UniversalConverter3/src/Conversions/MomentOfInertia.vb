@@ -54,8 +54,8 @@ Public NotInheritable Class MomentOfInertia
         res.SetSourceName(Name)
         res.SetTargetName(info)
         res.SetOptions(GetConvertFromList.ToList)
-        ' List.Find returns the first match. With two entries labelled "kg*m^2", this always picks
-        ' the factor-1 entry listed first.
+        ' List.Find returns the first match. Only the factor-1 entry listed first is labelled
+        ' "kg*m^2", so this always picks it.
         Dim def As ConversionItem = MyBase.GetUnitList.Find( _
             Function(i As ConversionItem) i.GetUnit.ToUnitString.Trim = "kg*m^2")
         res.SetItem(def)

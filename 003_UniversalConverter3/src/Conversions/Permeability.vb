@@ -8,7 +8,7 @@ Namespace Conversions
 <System.Serializable> Public NotInheritable Class Permeability : Inherits NumericalConversion : Implements IConversion
 
     Public Sub New()
-        ' Darcy carries factor 1. 9.869233E-13 is the number of square metres in one darcy, and
+        ' Darcy carries 9.869233E-13, the number of square metres in one darcy, and
         ' 0.09290304 is the exact number of square metres in one square foot (0.3048^2).
         Me.SetConversionItems(New List(Of ConversionItem) From {New ConversionItem("Darcy", 9.869233E-13 _
         , CType("Darcy", Unit)), _

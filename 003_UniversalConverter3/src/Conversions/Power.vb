@@ -15,52 +15,46 @@ Namespace Conversions
         Public Sub New()
             Dim conversion_Ratios As New List(Of ConversionItem)
             conversion_Ratios.Add(New ConversionItem("HP (Mechanical)", 745.69987158227, "Horsepower"))
-            ' 1055.05585262 / 3600 = 0.29307107..., the same value as the reciprocal in the
-            ' trailing note.
-            conversion_Ratios.Add(New ConversionItem("Horsepower (Boiler)", 9809.5, "Horsepower")) '1/3.4121416331279012345679012345679
-            ' 1054.5 / 3600 = 0.29291666...
+            conversion_Ratios.Add(New ConversionItem("Horsepower (Boiler)", 9809.5, "Horsepower"))
             conversion_Ratios.Add(New ConversionItem("Horsepower (Electric)", 746, "Horsepower"))
-            ' 1054.3502644 / 3600 = 0.29287507...
             conversion_Ratios.Add(New ConversionItem("Horsepower (metric)", 735.49875, "Horsepower"))
-            ' 1054.3502644 / 60 = 17.5725044. The "Mean" line below is 1055.05585262 / 60 =
-            ' 17.5842642.
+            ' 1055.05585262 / 3600 = 0.29307107 and 1055.05585262 / 60 = 17.5842642. The "Mean" line
+            ' below is 1055.87 / 3600 = 0.2932972.
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per hour", 0.29307107017222, "British thermal unit IT per hour"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per hour"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.2932972, "British thermal unit IT per hour"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per second", 4186.8, "Kilocalorie IT per second"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per minute", 69.78, "Kilocalorie IT per second"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 1.163, "Kilocalorie IT per second"))
-            ' 4.1868 / 3600 = 0.001163. The next line is 4.184 / 3600 = 0.00116222.
             conversion_Ratios.Add(New ConversionItem("Watt (International)", 1.000165, "Watt"))
             conversion_Ratios.Add(New ConversionItem("Watt (Absolute)", 1, "Watt"))
-            ' 4.184 / 60 = 0.0697333 and 4.1868 / 60 = 0.06978. The foot pound-force pair below is
-            ' the same two values times 1000.
+            ' 1055.05585262 / 3600 = 0.29307107 and 1055.87 / 3600 = 0.2932972. The foot pound-force
+            ' pair below is 1.3558179483314 divided by 3600 and by 60.
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table)/hr", 0.29307107017222, "British thermal unit IT per second"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 0.2932972, "British thermal unit IT per second"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/s", 4186.8, "Watt"))
-            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per second", 4190.02, "Watt")) '1000 * 10 ^ -3 * 4.184 / 1;
-            ' 4186.8 / 3600 = 1.163 and 4184 / 3600 = 1.1622222.
+            conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per second", 4190.02, "Watt"))
+            ' 4186.8 / 3600 = 1.163 and 4190.02 / 3600 = 1.1638944.
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table)/hr", 1.163, "Kilocalorie IT per hour"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 1.163894, "Kilocalorie IT per hour"))
             conversion_Ratios.Add(New ConversionItem("Foot pound-force per hour", 0.00037661611, "Foot pound force per second"))
             conversion_Ratios.Add(New ConversionItem("Foot pound-force per minute", 0.022596966, "Foot pound force per second"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (International Table) per hour", 1.163, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("Kilocalorie (Mean) per hour", 1.163894, "Foot pound force per minute"))
-            ' 1.0E-07 / 3600 = 2.7777E-11 and 1.0E-07 / 60 = 1.6666E-09. Both are scaled from the
-            ' 1.0E-07 entry.
+            ' 12000 × 0.29307107017222 = 3516.8528420667 and 4.1868E+10 / 60 = 697800000, the
+            ' latter scaled from the 4.1868E+10 entry.
             conversion_Ratios.Add(New ConversionItem("Ton of refrigeration", 3516.8528420667, "Tonne of refrigeration"))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per minute", 697800000, "Tonne of oil equivalent per hour"))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, "Tonne of oil equivalent per day"))
-            ' 1.3558179483314 / 3600 = 0.0003766161 and 1.3558179483314 / 60 = 0.0225969658.
+            ' 4.1868 / 60 = 0.06978.
             conversion_Ratios.Add(New ConversionItem("Erg per second", 1.0E-07, "Erg per day"))
             conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per hour"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 1.3558179483314, "British thermal unit IT per hour"))
             conversion_Ratios.Add(New ConversionItem("Erg per minute", 1.6666666666666667E-09, "Erg per year"))
             conversion_Ratios.Add(New ConversionItem("Calorie (International Table) per minute", 0.06978, "Calorie IT per day"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (International Table) per minute", 17.584264210333, "British thermal unit IT per day"))
-            conversion_Ratios.Add(New ConversionItem("Pferdestarke", 735.49875, "Foot pound force per minute")) '333.616621144537;
-            ' 2088 / 2.733 = 764.0 to three digits, since 2.733 × 764 = 2088.012.
-            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute")) '2088 / 2.733;
+            conversion_Ratios.Add(New ConversionItem("Pferdestarke", 735.49875, "Foot pound force per minute"))
+            conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 76.0402249068, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("CV (Cheval-Vapeur)", 735.49875, "Foot pound force per minute"))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 4.1868E+10, Nothing))
@@ -80,8 +74,8 @@ Namespace Conversions
             conversion_Ratios.Add(New ConversionItem("Terawatt", 1.0E+12, "Giga watt"))
             conversion_Ratios.Add(New ConversionItem("Gigawatt", 1.0E+9, "Giga watt"))
             conversion_Ratios.Add(New ConversionItem("Metric horsepower", 735.49875, "Kilowatt hour common year"))
-            ' 293071.07017222 is 10^6 times the boiler horsepower ratio. The 3516.852842067 below
-            ' is 12000 times it.
+            ' 293071.07017222 is 10^6 times the British thermal unit (International Table) per hour
+            ' ratio. The 11630000 below is 4.1868E+10 / 3600.
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per second", 293071.07017222, Nothing))
             conversion_Ratios.Add(New ConversionItem("Ton of oil equivalent per hour", 11630000, "Watt"))
             ' This must run before the GetConversionRatios call below, which reads back the list

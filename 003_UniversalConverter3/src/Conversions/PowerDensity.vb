@@ -15,12 +15,11 @@ Namespace Conversions
             Dim conversion_Ratios As New List(Of ConversionItem)
             conversion_Ratios.Add(New ConversionItem("Watt per square meter", 1, "Watt"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (IT) per second square foot", 11356.5267, "foot pound-force"))
-            ' The R suffix makes the literal a Double. 4186800 = 4.1868 × 10^6, and the second
-            ' "Langley per minute" entry below is 1000 times larger.
+            ' The R suffix makes the literal a Double. 697.33333333333333 = 4.184 × 10^4 / 60.
             conversion_Ratios.Add(New ConversionItem("Langley per minute", 697.33333333333333R, "Erg"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour per square foot", 3.15703, "Watt"))
-            ' The trailing note works out to 10.35 / 8.9 = 1.16292, stored rounded as 1.163.
-            conversion_Ratios.Add(New ConversionItem("British thermal unit (IT)/(hr ft^2)", 3.15459075, "Kilocalorie IT per hour")) '10.35/8.9
+            ' 0.29307107017222 / 0.09290304 = 3.15459075, one Btu (IT) per hour over a square foot.
+            conversion_Ratios.Add(New ConversionItem("British thermal unit (IT)/(hr ft^2)", 3.15459075, "Kilocalorie IT per hour"))
             conversion_Ratios.Add(New ConversionItem("British thermal unit (Mean) per hour", 41.071, "Dyne per square centimeter"))
             conversion_Ratios.Add(New ConversionItem("Langley per minute", 4186800000, "Erg"))
 

@@ -11,7 +11,7 @@ Public NotInheritable Class Temperature
     Implements IConversion
     Public Sub New()
         Dim info As New List(Of ConversionItem)
-        ' Kelvin alone is a plain factor. The formula entries that carry an offset cannot be
+        ' Celsius alone is a plain factor. The formula entries that carry an offset cannot be
         ' written as a single multiplier.
         info.Add(New ConversionItem("celsius", 1, CType("celsius", Unit)))
         ' Each formula entry takes two functions, each the inverse of the other; keep them paired

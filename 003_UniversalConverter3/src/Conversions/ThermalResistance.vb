@@ -84,8 +84,6 @@ Namespace Conversions
         End Sub
         Public Sub New()
             Dim list As New List(Of Conversions.ConversionItem)
-            ' This entry and the next both have factor 1, so converting between them leaves the
-            ' value unchanged.
             list.Add(New ConversionItem(My.Resources.rsKelvinMetresperWatt, 1, CType(My.Resources.rsKm, Unit)))
             list.Add(New ConversionItem(My.Resources.rsKelvinCentimetresPerWatt, 0.01, CType(My.Resources.rsKelvincm, Unit)))
             ' This entry and the next share the rshft unit, and the last two share rsWh. Unit name

@@ -86,21 +86,19 @@ Namespace Conversions
         Public Sub New()
             Dim list As New List(Of Conversions.ConversionItem)
             list.Add(New ConversionItem(My.Resources.rsSecond, 1, CType(My.Resources.rss, Unit)))
-            ' 3.1536E+9 = 100 × 31,536,000, where 31,536,000 = 365 × 86,400. The E+8 and E+10
-            ' literals below are ×10 and ×1000 of the same base.
+            ' 3.15576E+9 = 100 × 31,557,600, where 31,557,600 = 365.25 × 86,400. The
+            ' 3.15576E+8 and 3.15576E+10 literals below are ×10 and ×1000 of the same base.
             list.Add(New ConversionItem(My.Resources.rsJulianCentury, 3.15576E+9))
             list.Add(New ConversionItem(My.Resources.rsDayrd, 86400, CType(My.Resources.rsd, Unit)))
             list.Add(New ConversionItem(My.Resources.rsJulianDecade, 3.15576E+8))
             list.Add(New ConversionItem(My.Resources.rsScaphe, 7200))
             list.Add(New ConversionItem(My.Resources.rsSaros, 568971743))
             list.Add(New ConversionItem(My.Resources.rsMetonCycle, 599594400))
-            ' In VB, "/" is always floating-point division. So 20 / 6 stays 3.333… and 1 / 60
-            ' stays 0.01666… instead of truncating to 0.
             list.Add(New ConversionItem(My.Resources.rsMicrofortnight, 1.2096))
             list.Add(New ConversionItem(My.Resources.rsHourhWord, 3600, CType(My.Resources.rsHourhWordUnit, Unit)))
             ' Products of Integer literals are evaluated as Integer constants. The largest here,
-            ' 365*3600*24*50 = 1,576,800,000, is close to the Int32 maximum of 2,147,483,647. A
-            ' larger multiplier is a compile-time overflow unless a literal is made Long or
+            ' 365*3600*24*15 = 473,040,000, is well under the Int32 maximum of 2,147,483,647. A
+            ' multiplier above 68 is a compile-time overflow unless a literal is made Long or
             ' Double.
             list.Add(New ConversionItem(My.Resources.rsGalacticYear, 7.258248E+15))
             list.Add(New ConversionItem(My.Resources.rsShake, 1.0E-8))
@@ -119,7 +117,7 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsChineseElectionInterval, 90 * 24 * 60 * 60))
             list.Add(New ConversionItem(My.Resources.rsLeapYear, 366 * 24 * 3600))
             list.Add(New ConversionItem(My.Resources.rsLuniSolarYear, 7 * 24 * 3600))
-            ' 365*7*24*3600 = 220,752,000, and dividing by 7 gives 31,536,000 as a Double.
+            ' 7*24*3600 = 604,800.
             list.Add(New ConversionItem(My.Resources.rsJulianweek7DaysYear, 7 * 24 * 3600))
             list.Add(New ConversionItem(My.Resources.rsFortnight14days, 14 * 24 * 3600))
             list.Add(New ConversionItem(My.Resources.rsQuarter, 31556930))

@@ -90,12 +90,12 @@ Namespace Conversions
             list.Add(New ConversionItem(My.Resources.rsCentinewtonmetre, 0.01, CType(My.Resources.rsKilopoundForce, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCentristokesmetre, 9964.020000005, CType(My.Resources.rsKilopoundForce, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCentipoisemetre, 9806.65, CType(My.Resources.rsKilopoundForce, Unit)))
-            ' This factor and the rsNewtonCm one (0.00980665) differ by exactly 1000.
+            ' This factor and the rsNewtonCm one (0.01) differ by exactly 10.
             list.Add(New ConversionItem(My.Resources.rsNMm, 0.001, CType(My.Resources.rsKgThreeDotM, Unit)))
             list.Add(New ConversionItem(My.Resources.rsMicroNm, 1.0E-06, CType(My.Resources.rsNM, Unit)))
             list.Add(New ConversionItem(My.Resources.rsPdms2, 0.138254954376, CType(My.Resources.rstfts2, Unit)))
-            ' 0.0035116758411504 × 12 = 0.0421401100938048, so this entry and the next convert at
-            ' a ratio of exactly 12.
+            ' 0.00706155181422604 × 12 ≈ 0.0847386217707125, so this entry and the next convert at
+            ' a ratio of 12.
             list.Add(New ConversionItem(My.Resources.rsOunceForcein, 0.00706155181422604, CType(My.Resources.rsOzFin, Unit)))
             list.Add(New ConversionItem(My.Resources.rsOunceForceft, 0.0847386217707125, CType(My.Resources.rsOzFft, Unit)))
             list.Add(New ConversionItem(My.Resources.rsDynecm, 0.0000001, CType(My.Resources.rsDynecm_lower, Unit)))

@@ -84,15 +84,12 @@ Namespace Conversions
         Public Sub New()
             Dim list As New List(Of Conversions.ConversionItem)
             list.Add(New ConversionItem(My.Resources.rsPoint, 1))
-            ' 56.692913385826 × 10 = 566.92913385826 and × 1000 = 56692.913385826. These three
-            ' entries are decimal multiples of one another.
             list.Add(New ConversionItem(My.Resources.rsPica, 12, CType(My.Resources.rsPicaUnit, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCiceroFrench, 12.789, CType(My.Resources.rsct, Unit)))
             list.Add(New ConversionItem(My.Resources.rsCiceroDidot, 12.789, CType(My.Resources.rskt, Unit)))
             ' The next entry's 240 is twice this 120.
             list.Add(New ConversionItem(My.Resources.rsCharacterWidth, 120))
             list.Add(New ConversionItem(My.Resources.rsCharacterWidthCJK, 240))
-            ' This entry and the next both use 15, so they convert 1:1.
             list.Add(New ConversionItem(My.Resources.rsThou, 0.072))
             list.Add(New ConversionItem(My.Resources.rsTwip15, 15))
             list.Add(New ConversionItem(My.Resources.rsTwip, 0.05, CType(My.Resources.rsT, Unit)))

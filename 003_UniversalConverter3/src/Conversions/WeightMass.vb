@@ -32,7 +32,7 @@ Namespace Conversions
 
         ''' <summary>
         ''' Each ConversionItem takes a unit text, a fixed Double factor and a third argument that
-        ''' is Nothing where absent. Factors run from 9.1093897E-31 to 1.989E+30, about 61 orders of
+        ''' is Nothing where absent. Factors run from 9.1093897E-31 to 5.972E+24, about 55 orders of
         ''' magnitude, which fits in a Double since its range passes 1E+308.
         ''' </summary>
         Public Sub New()

@@ -17,8 +17,6 @@ Namespace UCErrorReporting
         
         Private SendErrorReportOperationCompleted As System.Threading.SendOrPostCallback
         
-        Private SendBugReportOperationCompleted As System.Threading.SendOrPostCallback
-        
         Public Sub New()
             MyBase.New
             Me.Url = System.Configuration.ConfigurationManager.AppSettings("UCErrorReporting.ErrorReporting")
@@ -26,8 +24,10 @@ Namespace UCErrorReporting
         
         Public Event SendErrorReportCompleted As SendErrorReportCompletedEventHandler
         
-        Public Event SendBugReportCompleted As SendBugReportCompletedEventHandler
-        
+        ''' <summary>
+        ''' SendErrorReportAsync reaches the service through this method: InvokeAsync finds it by
+        ''' name and reads its SOAP attributes.
+        ''' </summary>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.api.toolsite.example/SendErrorReport", RequestNamespace:="http://www.api.toolsite.example/", ResponseNamespace:="http://www.api.toolsite.example/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SendErrorReport(ByVal applicationName As String, ByVal errorText As String, ByVal appArea As String, ByVal name As String, ByVal email As String) As Boolean
             Dim results() As Object = Me.Invoke("SendErrorReport", New Object() {applicationName, errorText, appArea, name, email})
@@ -48,24 +48,6 @@ Namespace UCErrorReporting
         Private Sub OnSendErrorReportOperationCompleted(ByVal arg As Object)
             Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
             RaiseEvent SendErrorReportCompleted(Me, New SendErrorReportCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-        End Sub
-        
-        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.api.toolsite.example/SendBugReport", RequestNamespace:="http://www.api.toolsite.example/", ResponseNamespace:="http://www.api.toolsite.example/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
-        Public Function SendBugReport(ByVal applicationName As String, ByVal bugType As BugTypes, ByVal details As String, ByVal name As String, ByVal email As String) As Boolean
-            Dim results() As Object = Me.Invoke("SendBugReport", New Object() {applicationName, bugType, details, name, email})
-            Return CType(results(0),Boolean)
-        End Function
-        
-        Public Overloads Sub SendBugReportAsync(ByVal applicationName As String, ByVal bugType As BugTypes, ByVal details As String, ByVal name As String, ByVal email As String, ByVal userState As Object)
-            If (Me.SendBugReportOperationCompleted Is Nothing) Then
-                Me.SendBugReportOperationCompleted = AddressOf Me.OnSendBugReportOperationCompleted
-            End If
-            Me.InvokeAsync("SendBugReport", New Object() {applicationName, bugType, details, name, email}, Me.SendBugReportOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnSendBugReportOperationCompleted(ByVal arg As Object)
-            Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-            RaiseEvent SendBugReportCompleted(Me, New SendBugReportCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
         End Sub
     End Class
     

@@ -163,35 +163,4 @@ Namespace UCFeedback
         End Sub
     End Class
     
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
-    Partial Public Class FeedbackSoapClient
-        Inherits System.ServiceModel.ClientBase(Of Universal_Converter_3.UCFeedback.FeedbackSoap)
-        Implements Universal_Converter_3.UCFeedback.FeedbackSoap
-        
-        Public Sub New()
-            MyBase.New
-        End Sub
-        
-        Public Sub New(ByVal endpointConfigurationName As String)
-            MyBase.New(endpointConfigurationName)
-        End Sub
-        
-        Public Sub New(ByVal binding As System.ServiceModel.Channels.Binding, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
-            MyBase.New(binding, remoteAddress)
-        End Sub
-        
-        <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function SendFeedback(ByVal request As Universal_Converter_3.UCFeedback.SendFeedbackRequest) As Universal_Converter_3.UCFeedback.SendFeedbackResponse Implements Universal_Converter_3.UCFeedback.FeedbackSoap.SendFeedback
-            Return MyBase.Channel.SendFeedback(request)
-        End Function
-        
-        Public Function SendFeedback(ByVal securityCode As String, ByVal name As String, ByVal email As String, ByVal comments As String, ByVal bestfeatures As String, ByVal improvements As String, ByVal rating As Universal_Converter_3.UCFeedback.Rating) As Boolean
-            Dim inValue As Universal_Converter_3.UCFeedback.SendFeedbackRequest = New Universal_Converter_3.UCFeedback.SendFeedbackRequest
-            inValue.Body = New Universal_Converter_3.UCFeedback.SendFeedbackRequestBody(securityCode, name, email, comments, bestfeatures, improvements, rating)
-            Dim retVal As Universal_Converter_3.UCFeedback.SendFeedbackResponse = CType(Me,Universal_Converter_3.UCFeedback.FeedbackSoap).SendFeedback(inValue)
-            Return retVal.Body.SendFeedbackResult
-        End Function
-    End Class
-    
 End Namespace
