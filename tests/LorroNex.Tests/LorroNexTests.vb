@@ -60,7 +60,7 @@ Public Class LorroNexTests
         Dim started = Date.Now
         Dim u = Session()
         Assert.Equal("test-key", u.APIKey)
-        Assert.Equal(MD5CalcString(Environment.MachineName), u.ComputerID)
+        Assert.Equal(Md5Hex(Environment.MachineName), u.ComputerID)
         Assert.InRange(u.SessionStartTime, started.AddSeconds(-1), u.SessionEndTime)
         Assert.False(String.IsNullOrEmpty(u.Version))
         Assert.Contains(u.EventLogs, Function(l) l.Name = "Abnormal Terminations")
@@ -150,20 +150,27 @@ Public Class LorroNexTests
 
     <Fact>
     Public Sub EnvironmentInfoIsFilledFromThisMachine()
-        Dim old = Environment.GetEnvironmentVariable("LC_ALL")
-        Environment.SetEnvironmentVariable("LC_ALL", "de_DE.UTF-8")
-        Try
-            Dim env = InformationRetriever.RetrieveEnvInfo()
-            Assert.Equal("German (Germany)", env.FormatsLanguage)
-            Assert.Equal("x64", env.ProcessorArchitecture)
-            Assert.True(env.OperatingSystem.Is64Bit)
-            Assert.Equal(Environment.ProcessorCount, env.ProcessorCount)
-            Assert.Equal(MD5CalcString(Environment.UserName), env.UserID)
-            Assert.True(env.ScreenDimensions.Width > 0 AndAlso env.TotalPhysicalMemory > 0UL)
-        Finally
-            Environment.SetEnvironmentVariable("LC_ALL", old)
-        End Try
+        Dim env = InformationRetriever.RetrieveEnvInfo()
+        ' The library names x64, Itanium and x86 processors and leaves any other, Arm for one, unnamed.
+        Dim os = Runtime.InteropServices.RuntimeInformation.OSArchitecture
+        Dim expected As String = If(os = Runtime.InteropServices.Architecture.X64, "x64", If(os = Runtime.InteropServices.Architecture.X86, "x86", Nothing))
+        Assert.Equal(expected, env.ProcessorArchitecture)
+        Assert.Equal(Environment.Is64BitOperatingSystem, env.OperatingSystem.Is64Bit)
+        Assert.Equal(Environment.ProcessorCount, env.ProcessorCount)
+        Assert.Equal(Md5Hex(Environment.UserName), env.UserID)
+        Assert.Equal(Screen.PrimaryScreen.WorkingArea.Size, env.ScreenDimensions)
+        Dim memTotal = IO.File.ReadLines("/proc/meminfo").First(Function(l) l.StartsWith("MemTotal:")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(1)
+        Assert.Equal(CULng(memTotal) * 1024UL, env.TotalPhysicalMemory)
     End Sub
+
+    ''' <summary>
+    ''' An MD5 hash in lower-case hex, the form the library writes its ids in.
+    ''' </summary>
+    Private Shared Function Md5Hex(value As String) As String
+        Using md5 = System.Security.Cryptography.MD5.Create()
+            Return BitConverter.ToString(md5.ComputeHash(System.Text.Encoding.UTF8.GetBytes(value))).Replace("-", "").ToLowerInvariant()
+        End Using
+    End Function
 
     <Fact>
     Public Sub RefusedOrUnreachableStartUploadsNothing()

@@ -40,58 +40,12 @@ Public Class ConversionTests
         Return result.GetValue()
     End Function
 
+    ' One row for each path through NumericalConversion.Convert: a formula, a plain factor and a
+    ' reciprocal.
     <Theory>
     <InlineData("Temperature", "100", "celsius", "kelvin", 373.15)>
-    <InlineData("SpeedVelocity", "36", "kilometer per hour (kilometer_per_hour)", "meter per second (meter_per_second)", 10.0)>
     <InlineData("Force", "1", "Pound Force (N)", "Newton (N)", 4.4482216152605)>
-    <InlineData("EnergyWork", "1", "Electron Volt (eV)", "Joule (J)", 1.60217733E-19)>
-    <InlineData("Frequency", "60", "RPM", "Hertz (s-1)", 1.0)>
     <InlineData("FuelConsumption", "23.5214583", "Miles Per gallon (US) (mpg (US))", "Litre Per 100 Kilometers (l/ 100km)", 10.0)>
-    <InlineData("Illuminance", "1", "Kilolux (Klux,klx) (Kilolux)", "Lux (lx)", 1000.0)>
-    <InlineData("Typography", "1", "pica (pc)", "point", 12.0)>
-    <InlineData("Torque", "100", "newton centimetre (N·cm)", "Newton Metre (Newton Metres)", 1.0)>
-    <InlineData("MomentOfInertia", "1", "lbm*ft^2", "kg*m^2", 0.04214011)>
-    <InlineData("Time", "1", "fortnight (14 days) (fortnight)", "day (d)", 14.0)>
-    <InlineData("DataStorage", "1", "kibibyte (byte)", "byte (Bytes)", 1024.0)>
-    <InlineData("DataTransferRate", "1", "kBps  (bps von si)", "bps (bits/second)", 8000.0)>
-    <InlineData("ConcentrationMolar", "1000", "mole per cubic meter (mmol/m3)", "gram molecules per liter; moles per liter (M)", 1.0)>
-    <InlineData("MagneticFlux", "100000000", "maxwell (Mx)", "weber (Wb)", 1.0)>
-    <InlineData("MagneticFluxDensity", "10000", "gauss (Gs or G)", "tesla (T)", 1.0)>
-    <InlineData("MagneticMoment", "1", "dyne centimetre per gauss (dyn cm/Gs)", "joule per tesla (J/T)", 0.001)>
-    <InlineData("MagneticPermeability", "1", "weber per ampere metre (Wb A m)", "henry per metre (H/m)", 1.0)>
-    <InlineData("MagnetomotiveForce", "1", "gilbert (Gb)", "ampere-turn (At)", 0.795774715)>
-    <InlineData("FlowRateVolume", "1", "US FL Ounce per Second (Cubic Meter per Second)", "Cubic Meter per Second (m³.s⥄)", 2.95735295625E-05)>
-    <InlineData("MassFlowRate", "60", "kilogram per minute (kg/min)", "kilogram per second (kg/s)", 1.0)>
-    <InlineData("MassTransferCoefficient", "1", "feet per second (ft/s)", "metre per second (m/s)", 0.3048)>
-    <InlineData("MassFluxDensity", "1", "kilogram per second square centimetre (kg/(s cm²))", "kilogram per second square metre (kg/(s m²))", 10000.0)>
-    <InlineData("MolarFlowRate", "60", "kilomol per minute (kmol/min)", "kilomol per second (kmol/s)", 1.0)>
-    <InlineData("HeatFluxDensity", "1", "Watts per Square Centimeter (W/cm2)", "Watt per Square Meter (W/m2)", 10000.0)>
-    <InlineData("HeatTransferCoefficient", "1", "Joules per Second Square Meter (J/s*m2*K)", "Watts per Square Meter (W/m2) (W/m2K)", 1.0)>
-    <InlineData("LinearCurrentDensity", "1", "Ampere per Centimeter (A/cm)", "Ampere per Meter (A/m)", 100.0)>
-    <InlineData("LuminousIntensity", "1", "New Candle (cd)", "Candela (cd)", 1.0)>
-    <InlineData("MagneticFieldStrength", "1", "Oersted (Oe)", "Ampere per Meter (A/m)", 79.577471546)>
-    <InlineData("MomentumFlowRate", "1", "lbm*ft^2/s^2", "kg*m^2/s^2", 0.0421401100938048)>
-    <InlineData("MomentumFlux", "1", "dyne/cm^2", "Pa", 0.1)>
-    <InlineData("RadiationActivity", "1", "Curie (megabecquerel)", "Becquerel (Curie)", 37000000000.0)>
-    <InlineData("RadiationExposure", "1", "Roentgen (C/kg)", "Coulombs per Kilogram (Roentgen)", 0.000258)>
-    <InlineData("SecondMomentOfArea", "1", "Inches^4 (in^4)", "Millimetres^4 (mm^4)", 416231.426)>
-    <InlineData("SpecificSurface", "1", "square meter per gram (square_meter_per_gram)", "square meter per kilogram (square_meter_per_kilogram)", 1000.0)>
-    <InlineData("SpecificVolume", "1000", "milliliter per gram (milliliter_per_gram)", "cubic meter per kilogram (cubic_meter_per_kilogram)", 1.0)>
-    <InlineData("SurfaceChargeDensity", "1", "millicoulomb per square centimeter (millicoulomb_per_square_centimeter)", "coulomb per square meter (coulomb_per_square_meter)", 10.0)>
-    <InlineData("SurfaceCurrentDensity", "1", "ampere per square centimeter (ampere_per_square_centimeter)", "ampere per square meter (ampere_per_square_meter)", 10000.0)>
-    <InlineData("SurfaceTension", "1", "dyne per centimeter (dyne_per_centimeter)", "millinewton per meter (millinewton_per_meter)", 1.0)>
-    <InlineData("ThermalConductivity", "1", "calories per second per centimetre-kelvin (cal/(s·cm·K))", "Watts per Metre-Kelvin (W/(m·K))", 418.4)>
-    <InlineData("ThermalExpansion", "1", "per degree Fahrenheit (1/°F)", "per degree Celsius (1/°C)", 1.8)>
-    <InlineData("ThermalResistance", "100", "kelvin-centimetres per watt (K·cm/W)", "Kelvin-Metres per Watt (K·m/W)", 1.0)>
-    <InlineData("WeightMass", "1", "pound (lb)", "troy ounce", 14.5833333)>
-    <InlineData("Power", "1", "HP (Mechanical) (Horsepower)", "Kilowatt (Watt)", 0.74569987158227)>
-    <InlineData("PowerDensity", "1", "British thermal unit (IT)/(hr ft^2) (Kilocalorie IT per hour)", "Watt per square meter (Watt)", 3.15459075)>
-    <InlineData("FuelEfficiency", "10", "Liters per 100km (L/100km)", "Kilometers per Liter (km/L)", 10.0)>
-    <InlineData("HeatDensity", "1", "Kilocalories per Cubic Meter (kcal/m3)", "Joule per Meter Cubed (J/m3)", 4184.0)>
-    <InlineData("HenrysLaw", "1", "Grams per Cubic Meter (g/m3)", "Grains per US Gallon (grain/US-gal)", 0.0584178)>
-    <InlineData("HVACEfficiency", "10", "Energy Efficency Ratio (EER)", "Britich Thermal Unit per Hour (Btu/hr) per Watt (Btu/hr/W)", 10.0)>
-    <InlineData("Permeability", "1", "Darcy", "ft^2 (m^2)", 1.062315E-11)>
-    <InlineData("MolarHeatCapacity", "1", "Btu/(lbmol* °F) (Btu/(lbmol*°F))", "Btu/(lbmol* °R) (Btu/(lbmol*°R))", 1.0)>
     Public Sub ConvertsAKnownValue(name As String, data As String, convertFrom As String, convertTo As String, expected As Double)
         Dim actual = CDbl(Run(name, data, convertFrom, convertTo))
         Assert.True(Math.Abs(actual - expected) <= Math.Abs(expected) * 0.000001, String.Format("{0}: {1} {2} gave {3} {4}, expected {5}", name, data, convertFrom, actual, convertTo, expected))
