@@ -40,7 +40,9 @@ Public Class DataTracker
     Public Sub New(ByVal name As String, Optional type As TrackerType = TrackerType.Once)
         ' The ID comes from rng.Next(1, 10000). AddStatistic uses it to find this tracker in
         ' DataStore, so it must not change after registration.
-        m_id = rng.Next(1, 10000)
+        Do
+            m_id = rng.Next(1, 10000)
+        Loop While DataStore IsNot Nothing AndAlso DataStore.DataTrackers.Exists(Function(t As DataTracker) t.ID = m_id)
         Me.Name = name
         Me.Items = Me.Items
         ' Type is Once unless the caller passes another value.
