@@ -17,6 +17,9 @@ Friend Class ScreenCapture
 
     Public Function CaptureWindowToByteArray(ByVal frm As Form, ByVal format As ImageFormat) As Byte()
         Dim image As Image = CaptureWindow(frm)
+        If image Is Nothing Then
+            Return Nothing
+        End If
         Dim ms As New MemoryStream()
         image.Save(ms, format)
         ' The bitmap is disposed once encoded, so only the bytes leave this method.
@@ -26,10 +29,10 @@ Friend Class ScreenCapture
 
 
     Private Function Capture_hWndToBitmap(ByVal WindowHandle As IntPtr) As Bitmap
+        Dim Window_Bitmap As Bitmap = Nothing
         Try
             Dim window_rectangle As New RECT()
             Dim hDC As IntPtr
-            Dim Window_Bitmap As Bitmap
             Dim hDest As Graphics
             Dim PrintWindow_Res As Integer
 
@@ -50,13 +53,18 @@ Friend Class ScreenCapture
 
             ' Released before the result check so both paths free the device context.
             hDest.ReleaseHdc(hDC)
+            hDest.Dispose()
 
             If PrintWindow_Res = 0 Then
+                Window_Bitmap.Dispose()
                 Return Nothing
             End If
 
             Return Window_Bitmap
         Catch
+            If Window_Bitmap IsNot Nothing Then
+                Window_Bitmap.Dispose()
+            End If
             Return Nothing
         End Try
     End Function
