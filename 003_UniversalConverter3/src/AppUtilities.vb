@@ -664,8 +664,8 @@ Module AppUtilities
         Dim sel_start, sel_length As Long
 
         ' Save the current selection.
-        sel_start = 0
-        sel_length = rbx.TextLength
+        sel_start = rbx.SelectionStart
+        sel_length = rbx.SelectionLength
 
         ' Start with the first character.
         rbx.Select(0, 1)
@@ -684,7 +684,7 @@ Module AppUtilities
         If prev_italic Then program_text &= StringTable.LookupString(73624416)
 
         ' Add the first character to the result string.
-        program_text = program_text & rbx.Text.Substring(0, 1)
+        program_text = program_text & EscapeMarkupChar(rbx.Text.Substring(0, 1))
 
         ' Process the rest of the characters.
         For I = 2 To rbx.Text.Length
@@ -708,7 +708,7 @@ Module AppUtilities
             End If
 
             ' Insert the character.
-            program_text = program_text & Mid(rbx.Text, I, 1)
+            program_text = program_text & EscapeMarkupChar(Mid(rbx.Text, I, 1))
             ' Update the previous character's appearance.
             prev_color = rbx.SelectionColor.ToKnownColor.ToString()
             prev_bold = rbx.SelectionFont.Bold
@@ -730,6 +730,11 @@ Module AppUtilities
         ' Allow the box to update again.
         Globals.LockWindowUpdate(IntPtr.Zero)
         Return program_text
+    End Function
+    Private Function EscapeMarkupChar(ByVal ch As String) As String
+        ' Backslash and braces are control characters in the markup and are written with a leading backslash.
+        If ch = "\" OrElse ch = "{" OrElse ch = "}" Then Return "\" & ch
+        Return ch
     End Function
     Public Sub SetSelectionFontFamily(ByVal rbx As AdvancedRichTextBox, ByVal style As String)
         Globals.LockWindowUpdate(rbx.Handle)
