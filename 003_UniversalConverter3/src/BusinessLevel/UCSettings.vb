@@ -357,9 +357,10 @@ Namespace BusinessLevel
         End Sub
         Public Shared Sub InitializeConversions(ByVal form As frmMainScreen, ByVal settings As UCSettings)
             Dim randInt As Integer
+            Dim rand As New Random()
             For i As Integer = 0 To Globals.Favorites.Length - 1
                 If Globals.Favorites(i) Is Nothing Then
-                    randInt = New Random().Next(0, ConversionHelper.LoadConversions(True).Count - 1)
+                    randInt = rand.Next(0, ConversionHelper.LoadConversions(True).Count)
                     Globals.Favorites(i) = ConversionHelper.LoadConversions(True).Item(randInt)
                 End If
             Next
