@@ -39,7 +39,7 @@ Public NotInheritable Class CalcFunctions
 
   ' floor - returns the largest integer less than or equal to the specified value (double)
   Public Function floor(x As Double) As Double
-    Return CDbl(Math.Floor(CDec(x)))
+    Return Math.Floor(x)
   End Function
 
   Public Function remainder(x As Double, y As Double) As Double
