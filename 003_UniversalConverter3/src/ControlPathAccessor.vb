@@ -23,6 +23,9 @@ Public Class ControlPathAccessor
         ' parsePropertyString must run after it. For "Panel.Items[2]", o becomes Panel and pName
         ' becomes "Items[2]".
         Dim o As [Object] = doParseControlProperties(c, pName)
+        If o Is Nothing Then
+            Return Nothing
+        End If
         Dim p As PropertyPathSegment = parsePropertyString(pName)
 
         o = getPropertyValue(o, p.PropertyName)
@@ -54,6 +57,9 @@ Public Class ControlPathAccessor
         End If
 
         Dim o As [Object] = doParseControlProperties(c, pName)
+        If o Is Nothing Then
+            Return
+        End If
         Dim p As PropertyPathSegment = parsePropertyString(pName)
 
         If p.IndexValue IsNot Nothing Then
@@ -86,6 +92,9 @@ Public Class ControlPathAccessor
         End If
 
         Dim o As [Object] = doParseControlProperties(c, val)
+        If o Is Nothing Then
+            Return
+        End If
         Dim p As PropertyPathSegment = parsePropertyString(val)
 
         ' A final segment carrying an integer index is never invoked.
