@@ -70,7 +70,7 @@ Public Module ConversionHelper
           Dim bRemove As Boolean = False
           If Not t.IsSerializable AndAlso tmp.SupportsSave Then
             bRemove = True
-          ElseIf bCanIncludeInternetConversions AndAlso tmp.NeedsInternet Then
+          ElseIf Not bCanIncludeInternetConversions AndAlso tmp.NeedsInternet Then
             bRemove = True
           End If
 
