@@ -73,7 +73,7 @@ Namespace Conversions
             End If
 
             ' Every source other than "2char" arrives here and is decoded from byte codes.
-            If toDimension1.ToLower = "16char" Then
+            If toDimension1.ToLower = "ascii" Then
                 host.ShowFeedback("Input is already in 16-char format.", "Error", IConversionHost.FeedbackCallback.msgError)
                 error_ocurred = True
                 Return New ConversionResult(Nothing, Nothing)
