@@ -37,10 +37,10 @@ Public NotInheritable Class AngularSpeed
         items.Add(New ConversionItem(StringTable.LookupString(73571016), 0.1047197551196598, CType(StringTable.LookupString(73571040), Unit)))
         items.Add(New ConversionItem(StringTable.LookupString(73571061), 6.28318530717959, CType(StringTable.LookupString(73570829), Unit)))
         items.Add(New ConversionItem(StringTable.LookupString(73570832), 6283.18530717959, CType(StringTable.LookupString(73570869), Unit)))
-        ' 1.1574074074074074E-06 is 1 / 864000. The next factor, 2.0200570833333334E-07, is π /
+        ' 1.1574074074074074E-06 is 1 / 864000. The next factor, 2.0200570046230665E-07, is π /
         ' 180 divided by 86400.
         items.Add(New ConversionItem(StringTable.LookupString(73570873), 1.1574074074074074E-06, CType(StringTable.LookupString(73570890), Unit)))
-        items.Add(New ConversionItem(StringTable.LookupString(73570905), 2.0200570833333334E-07, CType(StringTable.LookupString(73570922), Unit)))
+        items.Add(New ConversionItem(StringTable.LookupString(73570905), 2.0200570046230665E-07, CType(StringTable.LookupString(73570922), Unit)))
         ' 7.272205216642918E-05 is 2π / 86400. This entry and the last entry share that factor.
         items.Add(New ConversionItem(StringTable.LookupString(73570943), 7.272205216642918E-05, CType(StringTable.LookupString(73571220), Unit)))
         items.Add(New ConversionItem(StringTable.LookupString(73571225), 7.272205216642918E-05, CType(StringTable.LookupString(73571241), Unit)))
