@@ -12,9 +12,9 @@ Public NotInheritable Class Astronomical
 
         Sub New()
             Dim convlist = New List(Of ConversionItem)
-            convlist.Add(New ConversionItem("AU", 1, StringTable.LookupString(73567741)))
+            convlist.Add(New ConversionItem("AU", 149597870700, StringTable.LookupString(73567741)))
             convlist.Add(New ConversionItem("astronomical unit", 149597870700, StringTable.LookupString(73567518)))
-            convlist.Add(New ConversionItem("kilo_au", 1000, StringTable.LookupString(73567536)))
+            convlist.Add(New ConversionItem("kilo_au", 149597870700000, StringTable.LookupString(73567536)))
             ' 299792458 is the number of meters light travels in one second. The light-time
             ' factors that follow scale up from it.
             convlist.Add(New ConversionItem("lightspeed", 299792458, StringTable.LookupString(73567573)))
@@ -27,8 +27,8 @@ Public NotInheritable Class Astronomical
             ' 25902068371200 × 365.25 = 9460730472580800. It is stored rounded as
             ' 9460730472600000.
             convlist.Add(New ConversionItem("light_yr", 9460730472600000, StringTable.LookupString(73566926)))
-            convlist.Add(New ConversionItem("light_yr_jul", 9.4605284049E+15, StringTable.LookupString(73566926)))
-            convlist.Add(New ConversionItem("light_yr_trop", 9.4542549555E+15, StringTable.LookupString(73566926)))
+            convlist.Add(New ConversionItem("light_yr_jul", 9460730472580800, StringTable.LookupString(73566926)))
+            convlist.Add(New ConversionItem("light_yr_trop", 9.4605284049E+15, StringTable.LookupString(73566926)))
             convlist.Add(New ConversionItem("parsec", 3.0856774879E+16, StringTable.LookupString(73566744)))
             ' Registers the list with the base class. GetConvertFromList reads it back through
             ' CVL.
