@@ -62,10 +62,19 @@ Namespace Conversions
             sizeValue = sizeValue.Replace(StringTable.LookupString(73591687), StringTable.LookupString(73591405))
             sizeValue = sizeValue.Replace(StringTable.LookupString(73578506), String.Empty)
 
+            Dim sizeNumber As Single
+            Try
+                sizeNumber = CSng(sizeValue)
+            Catch ex As InvalidCastException
+                host.ShowInvalidEntryError(Me)
+                failed = True
+                Return Nothing
+            End Try
+
             ' Exact Single equality works for this table because every entry is a multiple of 0.25
             ' and so is exact in binary. GetMeasure returns 0 for an unrecognised name, and no row
             ' holds 0, so a bad source name ends in the caution below rather than a wrong size.
-            Dim matchingSizes = From it In sizeList Select it Where it.GetMeasure(sizeName) = CSng(sizeValue)
+            Dim matchingSizes = From it In sizeList Select it Where it.GetMeasure(sizeName) = sizeNumber
             If matchingSizes.Count = 0 Then
                 host.ShowFeedback(StringTable.LookupString(73592568), StringTable.LookupString(73568125), IConversionHost.FeedbackCallback.Caution)
                 failed = True
