@@ -120,7 +120,9 @@ Namespace Conversions
             ' result.
             If IsNumeric(_valueAsText) Then
                 Try
-                    Dim _answer As ConversionResult = New ConversionResult(DecimalToFraction(_valueAsText, _extra_output).TrimStart("0").Trim(), Nothing)
+                    Dim _fraction As String = DecimalToFraction(_valueAsText, _extra_output).TrimStart("0").Trim()
+                    If _fraction.StartsWith("/") Then _fraction = "0"
+                    Dim _answer As ConversionResult = New ConversionResult(_fraction, Nothing)
                     Return _answer
                 Catch _ex As OverflowException
                     _calledFrom.ShowFeedback("invalid input!", ActivityReporter.FEEDBACK_TYPE.INFO, 1)
