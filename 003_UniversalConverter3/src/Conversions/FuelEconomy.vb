@@ -15,10 +15,10 @@ Namespace Conversions
             IConversion_CurrentItems = New List(Of ConversionItem) From {
                 New ConversionItem("Mile Per Gallon (Imperial)", 1, "mpg (imp)"), 'primary unit
                 New ConversionItem("Meter Per Gallon (Imperial)", 1609.344, "m/gal (imp)"),
-                New ConversionItem("Mile Per Gallon (US)", 1853.24496, "mpg (US)"),
+                New ConversionItem("Mile Per Gallon (US)", 0.832674185, "mpg (US)"),
                 New ConversionItem("Yard Per Gallon (US)", 489.5755247, "yd/gal"),
                 New ConversionItem("Mile Per Gallon (Metric)", 264.1720524, "mpg (metric)"),
-                New ConversionItem("Kilometers Per Litre", 0.264172052, "km/l"),
+                New ConversionItem("Kilometers Per Litre", 0.35400619, "km/l"),
                 New ConversionItem(StringTable.LookupString(73560900), 0.219968799, "km/l"),
                 New ConversionItem(StringTable.LookupString(73560924), 425.1437075, StringTable.LookupString(73560939)),
                 New ConversionItem(StringTable.LookupString(73560953), 354.00619, StringTable.LookupString(73560939)),
