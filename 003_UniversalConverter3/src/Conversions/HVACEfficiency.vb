@@ -41,9 +41,9 @@ Public NotInheritable Class HVACEfficiency
 
     Public Function GetConversionInfo() As ConversionPair Implements IConversion.GetConversionInfo
         Dim info As New ConversionPair
-        ' The fragment carries its own Category and Name values; they are not taken from the Name
+        ' The fragment carries its own Category value; its Name value is taken from the Name
         ' property.
-        Dim xmlContents As String = "<Conversion Category=""Power and Electricity"" Name=""Power Inductance (SI)"" Populate=""SingleVariable"" Metric=""True""/>"
+        Dim xmlContents As String = "<Conversion Category=""Power and Electricity"" Name=""" & Name & """ Populate=""SingleVariable"" Metric=""True""/>"
 
         info.SetSourceName(Name)
         info.SetTargetName(xmlContents)
