@@ -12,8 +12,8 @@ Namespace Conversions
 
         ''' <summary>
         ''' This class only supplies the item list and texts for inductance, and NumericalConversion
-        ''' does the arithmetic. Several entries share a factor: two use 1 / (10 ^ 9), two use
-        ''' 8.987552 * (10 ^ 11), and two use 1000.
+        ''' does the arithmetic. Several entries share a factor: three use 1 / (10 ^ 9), two use
+        ''' 8.987552 * (10 ^ 11), and two use 0.001.
         ''' </summary>
         Sub New() 'Create the item
             Dim Items = New List(Of ConversionItem)
@@ -22,7 +22,7 @@ Namespace Conversions
             Items.Add _
 (New ConversionItem("Henry", 1, StringTable.LookupString(73553403)))
             Items.Add _
-(New ConversionItem("abhenry", 1, StringTable.LookupString(73553183)))
+(New ConversionItem("abhenry", 1 / (10 ^ 9), StringTable.LookupString(73553183)))
             ' 1 / (10 ^ 9) evaluates to 1E-09 as a Double, since ^ always yields Double in Visual
             ' Basic.
             Items.Add _
@@ -35,7 +35,7 @@ Namespace Conversions
             Items.Add _
 (New ConversionItem("stathenry", 8.987552 * (10 ^ 11), StringTable.LookupString(73541176)))
             Items.Add _
-(New ConversionItem("millihenry", 1000, StringTable.LookupString(73552551)))
+(New ConversionItem("millihenry", 0.001, StringTable.LookupString(73552551)))
             Items.Add _
 (New ConversionItem(StringTable.LookupString(73552564), 0.001, StringTable.LookupString(73552579)))
             Items.Add _
