@@ -19,9 +19,9 @@ Namespace Conversions
             ' Items built with only two arguments carry no symbol at all.
             items.Add(New ConversionItem("Meters", 1, CType("m", Unit)))
             items.Add(New ConversionItem("Micrometers", 0.000001, CType("mcm", Unit)))
-            items.Add(New ConversionItem("Parsecs", 3.085677581E+22, CType("pc", Unit)))
+            items.Add(New ConversionItem("Parsecs", 3.085677581E+16, CType("pc", Unit)))
             items.Add(New ConversionItem("Kiloparsecs", 3.085677581E+19, CType("kpc", Unit)))
-            items.Add(New ConversionItem("Megaparsecs", 3.085677581E+16, CType("Mpc", Unit)))
+            items.Add(New ConversionItem("Megaparsecs", 3.085677581E+22, CType("Mpc", Unit)))
             items.Add(New ConversionItem("Light Years", 9.460730473E+15, CType(StringTable.LookupString(73566926), Unit)))
             ' Uses the exact figure of 149597870700 m. The later "Astronomical Units of Length"
             ' entry uses a rounded 149600000000 m, which is 2,129,300 m larger, so the two give
@@ -34,13 +34,13 @@ Namespace Conversions
             items.Add(New ConversionItem("Terrestrial Yards", 5559.552, CType("yd.t", Unit)))
             items.Add(New ConversionItem("Terrestrial Feet", 5556, CType("yd.t", Unit)))
             items.Add(New ConversionItem("International Miles", 4828.041656083, CType(StringTable.LookupString(73551018), Unit)))
-            items.Add(New ConversionItem("UK Nautical Miles", 1609.344, CType("mi.u", Unit)))
+            items.Add(New ConversionItem("UK Nautical Miles", 1853.184, CType("mi.u", Unit)))
             items.Add(New ConversionItem("UK Yards", 1853.184, CType("yd.u", Unit)))
             items.Add(New ConversionItem("UK Feet", 1852, CType("yd.u", Unit)))
             items.Add(New ConversionItem("International Miles (France)", 1609.347218694, CType("mi.u", Unit)))
             items.Add(New ConversionItem("International Miles (NASA Rover)", 1609.347218694, CType("mi.u", Unit)))
             items.Add(New ConversionItem("Legal Miles", 1479.804, CType("mi.u", Unit)))
-            items.Add(New ConversionItem("U.S. Yards", 914.4, CType("yd.i", Unit)))
+            items.Add(New ConversionItem("U.S. Yards", 0.9144, CType("yd.i", Unit)))
             ' Names read from StringTable are fetched once, here in the constructor, and stay
             ' fixed for the life of this instance.
             items.Add(New ConversionItem(StringTable.LookupString(73550972), 201.168, CType(StringTable.LookupString(73551234), Unit)))
@@ -72,7 +72,7 @@ Namespace Conversions
             ' 0.008466666666666667 is 0.0254 / 3 written out to Double precision, one third of the
             ' Inches factor.
             items.Add(New ConversionItem(StringTable.LookupString(73550731), 0.008466666666666667))
-            items.Add(New ConversionItem("Micro-inches", 0.0000254))
+            items.Add(New ConversionItem("Micro-inches", 0.0000000254))
             items.Add(New ConversionItem("Angstroms", 0.0000000254, CType(StringTable.LookupString(73550782), Unit)))
             items.Add(New ConversionItem("Stoney (Natural Unit of Length)", 0.0000000001, CType(StringTable.LookupString(73539548), Unit)))
             items.Add(New ConversionItem("Siegbahn Units of Length (X Units)", 0.0000000000529177249, CType("xu.Siegbahn", Unit)))
