@@ -18,9 +18,9 @@ Namespace Conversions
             items.Add(New ConversionItem("Coulomb per centimeter", 100, CType("C/cm", Unit)))
             ' 39.37007874 is 1 / 0.0254, the number of inches in a meter, cut to eight decimals.
             items.Add(New ConversionItem("Coulomb per inch", 39.37007874, CType(StringTable.LookupString(73549810), Unit)))
-            items.Add(New ConversionItem("Millicoulomb per meter", 10, CType("mC/m", Unit)))
-            items.Add(New ConversionItem("Millicoulomb per centimeter", 1000, CType("mC/cm", Unit)))
-            items.Add(New ConversionItem("Millicoulomb per inch", 393.700787402, CType(StringTable.LookupString(73549671), Unit)))
+            items.Add(New ConversionItem("Millicoulomb per meter", 0.001, CType("mC/m", Unit)))
+            items.Add(New ConversionItem("Millicoulomb per centimeter", 0.1, CType("mC/cm", Unit)))
+            items.Add(New ConversionItem("Millicoulomb per inch", 0.0393700787402, CType(StringTable.LookupString(73549671), Unit)))
             ' Unlike LengthDistance, this category sets no preferred unit after SetItems.
             Me.SetItems(items)
         End Sub
