@@ -18,11 +18,11 @@ Namespace Conversions
             ' One dyne is 0.00001 newton, so 1 dyn·s = 0.00001 N·s.
             items.Add(New ConversionItem("Dyne seconds", 0.00001, CType("dyn.s", Unit)))
             'lbm·in/s
-            items.Add(New ConversionItem("Pound inches per second", 0.000038404154, CType(StringTable.LookupString(73548679), Unit)))
+            items.Add(New ConversionItem("Pound inches per second", 0.011521246198, CType(StringTable.LookupString(73548679), Unit)))
             'lbm·ft/s
-            items.Add(New ConversionItem("Pound feet per second", 0.00230424924, CType(StringTable.LookupString(73548715), Unit)))
+            items.Add(New ConversionItem("Pound feet per second", 0.138254954376, CType(StringTable.LookupString(73548715), Unit)))
             'slug·ft/s
-            items.Add(New ConversionItem("Slug feet per second", 0.138254954, CType(StringTable.LookupString(73548774), Unit)))
+            items.Add(New ConversionItem("Slug feet per second", 4.44822161526, CType(StringTable.LookupString(73548774), Unit)))
             ' No preferred unit is set, unlike LengthDistance and MagneticFieldStrength.
             Me.SetItems(items)
         End Sub
