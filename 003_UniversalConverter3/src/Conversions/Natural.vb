@@ -95,7 +95,7 @@ LanguageItems.CannotReadFile, IConversionHost.FeedbackCallback.Error_)
             SaveDialog.AddExtension = True
             ' The suggested name keeps only the text before the first dot of the source name, so
             ' "holiday.2.png" starts the suggestion with "holiday".
-            SaveDialog.FileName = TheFile.Name.Split(".")(0) & LanguageItems.ConvertedExtension & ToItem_.Split(".")(1).Trim(")")
+            SaveDialog.FileName = TheFile.Name.Split(".")(0) & LanguageItems.ConvertedExtension & ToItem_.Split(".").Last.Trim(")")
 
             SaveDialog.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyPictures
             SaveDialog.OverwritePrompt = True
@@ -144,6 +144,7 @@ LanguageItems.CannotReadFile, IConversionHost.FeedbackCallback.Error_)
             ' it like a failed conversion.
             If SaveDialog.ShowDialog <> DialogResult.OK Then
                 'this means that the user cancelled the operation
+                Result.Dispose()
                 Error_ = True
                 Return New ConversionResult(Nothing, Nothing)
             End If
@@ -180,6 +181,8 @@ LanguageItems.CannotReadFile, IConversionHost.FeedbackCallback.Error_)
                 TheHost.ShowFeedback(LanguageItems.ThisFileCantBeRead, LanguageItems.CannotReadFile, IConversionHost.FeedbackCallback.Error_)
                 Error_ = True
                 Return New ConversionResult(Nothing, Nothing)
+            Finally
+                Result.Dispose()
             End Try
 
         End Function
