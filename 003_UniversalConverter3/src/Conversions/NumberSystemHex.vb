@@ -48,8 +48,9 @@ Public NotInheritable Class NumberSystemHex
             ' When both sides name the same system, the input comes back unchanged and unchecked.
             Return New ConversionResult(dat, Nothing)
         ElseIf from1.StartsWith("decimal") AndAlso to1.StartsWith("hexadecimal") Then
-            ' Input containing "." is refused here, so fractions never reach CInt.
-            If IsNumeric(dat) AndAlso Not dat.Contains(".") Then
+            ' Input containing "." or the current culture's decimal separator is refused here, so
+            ' fractions never reach CInt.
+            If IsNumeric(dat) AndAlso Not dat.Contains(".") AndAlso Not dat.Contains(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then
                 Try
                     ' Convert.ToString gives lowercase hex digits, and ToUpper turns 255 into
                     ' "FF". CInt bounds input to Int32, and -1 comes out as "FFFFFFFF" in two's
