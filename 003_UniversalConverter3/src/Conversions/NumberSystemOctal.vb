@@ -48,8 +48,9 @@ Public NotInheritable Class NumberSystemOctal
             ' When both sides name the same system, the input comes back unchanged and unchecked.
             Return New ConversionResult(dat, Nothing)
         ElseIf from1.StartsWith("decimal") AndAlso to1.StartsWith("octal") Then
-            ' Input containing "." is refused here, so fractions never reach CInt.
-            If IsNumeric(dat) AndAlso Not dat.Contains(".") Then
+            ' Input containing "." or the current culture's decimal separator is refused here, so
+            ' fractions never reach CInt.
+            If IsNumeric(dat) AndAlso Not dat.Contains(".") AndAlso Not dat.Contains(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then
                 Try
                     ' CInt limits input to the Int32 range, and larger values throw
                     ' OverflowException. For example, 8 gives "10", and -1 gives "37777777777" in
