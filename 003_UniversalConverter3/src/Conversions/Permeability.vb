@@ -16,7 +16,7 @@ Namespace Conversions
          , CType("Gravel", Unit)), _
         New ConversionItem("su", 9.869233E-13, CType("su", Unit)), _
         New ConversionItem("ft^2", 0.09290304 _
-        , CType("m^2", Unit))
+        , CType("ft^2", Unit))
         })
 
         ' Reads back the list set just above, so it must stay after SetConversionItems.
