@@ -41,11 +41,11 @@ Namespace Conversions
             conversion_Ratios.Add(New ConversionItem("Kilogram-force per square centimeter", 0.00980665, StringTable.LookupString(73660732)))
             conversion_Ratios.Add(New ConversionItem("Kilogram-force per square millimeter", 9.80665E-09, StringTable.LookupString(73660771)))
             conversion_Ratios.Add(New ConversionItem("Kilogram-force per square meter", 9.80665, StringTable.LookupString(73660051)))
-            ' 47880.26 is 1000 × 47.8802589803358, rounded. Kip and megapound per square inch both
-            ' use 1000 × 6894.75729316836.
+            ' 47880.26 is 1000 × 47.8802589803358, rounded. Kip per square inch uses
+            ' 1000 × 6894.75729316836 and megapound per square inch uses 10^6 × 6894.75729316836.
             conversion_Ratios.Add(New ConversionItem("Kip per square foot", 47880.26, StringTable.LookupString(73660101)))
             conversion_Ratios.Add(New ConversionItem("Kip per square inch", 6894757.2931783, StringTable.LookupString(73660137)))
-            conversion_Ratios.Add(New ConversionItem("Megapound per square inch", 6894757.2931783, Nothing))
+            conversion_Ratios.Add(New ConversionItem("Megapound per square inch", 6894757293.16836, Nothing))
             ' 4448.2216152605 = 1000 × 4.4482216152605, the ratio used further down.
             conversion_Ratios.Add(New ConversionItem("Pound-force per square millimeter", 4448.2216152605, StringTable.LookupString(73659936)))
             conversion_Ratios.Add(New ConversionItem(StringTable.LookupString(73659959), 430.922330823022, StringTable.LookupString(73659997)))
