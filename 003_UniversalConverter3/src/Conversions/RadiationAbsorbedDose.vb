@@ -19,8 +19,8 @@ Namespace Conversions
             conversion_Ratios.Add(New ConversionItem("Rem", 1, "Sievert"))
             ' The target name is resolved from the string table during construction.
             conversion_Ratios.Add(New ConversionItem("Kilojoule", 1000, StringTable.LookupString(73658743)))
-            conversion_Ratios.Add(New ConversionItem("Centigray", 100000, "Milligray"))
-            conversion_Ratios.Add(New ConversionItem("Millirads", 1000000, "Microgray"))
+            conversion_Ratios.Add(New ConversionItem("Centigray", 0.01, "Milligray"))
+            conversion_Ratios.Add(New ConversionItem("Millirads", 0.00001, "Microgray"))
             ' This store must come before the read-back below, or the default would be searched
             ' for in a list without these units.
             Me.SetConversionRatios(conversion_Ratios)
