@@ -39,9 +39,8 @@ Public NotInheritable Class RadiationExposure
         result.SetTargetName(desc)
         result.SetOptions(GetConvertFromList.ToList)
 
-        ' List.Find returns Nothing when no item's trimmed symbol matches, and SetItem then
-        ' receives Nothing.
-        Dim fromItem As ConversionItem = Convs.Find(Function(z) (z.GetUnit.Symbol.Trim = "Millibecquerel"))
+        ' The base unit is found by its name, the one MakeBaseUnit is given.
+        Dim fromItem As ConversionItem = Convs.Find(Function(z) (z.GetId = "Coulombs per Kilogram"))
 
         result.SetItem(fromItem)
 
