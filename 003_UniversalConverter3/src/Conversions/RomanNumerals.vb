@@ -66,7 +66,7 @@ Public NotInheritable Class RomanNumerals
         ElseIf o = "Numerals" And r = "Roman Numerals" Then 'If numerals, then produce the numerals
             ' IsNumeric also accepts decimals, and CInt rounds half to even, so "2.5" becomes II
             ' and "3.5" becomes IV.
-            If IsNumeric(n) Then
+            If IsNumeric(n) AndAlso Math.Abs(CDbl(n)) <= Integer.MaxValue Then
                 Return New ConversionResult(NumeralsToString_Convert(CInt(n), cancel, bx), Nothing)
             Else
                 bx.ShowFeedback("Please enter an integer value: range 0 - 3999", "Invalid entry", IConversionHost.FeedbackCallback.Error)
