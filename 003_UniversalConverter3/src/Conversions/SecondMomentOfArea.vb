@@ -37,7 +37,7 @@ Public NotInheritable Class SecondMomentOfArea
 
         ' List.Find returns Nothing when no trimmed symbol matches, and that result is passed to
         ' SetItem as it is.
-        Dim fromItem As ConversionItem = Convs.Find(Function(z) (z.GetUnit.Symbol.Trim = "Millimetres^4"))
+        Dim fromItem As ConversionItem = Convs.Find(Function(z) (z.GetUnit.Symbol.Trim = "mm^4"))
 
         result.SetItem(fromItem)
 
