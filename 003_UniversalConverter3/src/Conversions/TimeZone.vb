@@ -54,7 +54,13 @@ Namespace Conversions
             Dim fromdate = DateTimeOffset.Now
             ' tod must equal a DisplayName in timeZoneList, ignoring case. The first match is
             ' used.
-            Dim todate As DateTimeOffset = System.TimeZoneInfo.ConvertTime(fromdate, timeZoneList.Where(Function(tz) tz.DisplayName.ToLower = tod.ToLower).ElementAtOrDefault(0))
+            Dim targetZone As System.TimeZoneInfo = timeZoneList.Where(Function(tz) tz.DisplayName.ToLower = tod.ToLower).ElementAtOrDefault(0)
+            If targetZone Is Nothing Then
+                form.ShowInvalidEntryError(Me)
+                showerror = True
+                Return Nothing
+            End If
+            Dim todate As DateTimeOffset = System.TimeZoneInfo.ConvertTime(fromdate, targetZone)
             ' Local +01:00 and target +05:30 give 04:30, so Hours 4 and Minutes 30. A target
             ' behind local time makes both parts negative, for example -3 and -30.
             Dim diff As TimeSpan = todate.Offset.Subtract(fromdate.Offset)
@@ -72,6 +78,9 @@ Namespace Conversions
                 OffUTC = OffUTC.Substring(1) & rt.rsDot & rt.rs00
             Else
                 OffUTC &= rt.rsDotZero
+            End If
+            If diff < TimeSpan.Zero Then
+                OffUTC = rt.rsMinus & OffUTC
             End If
 
             Return New ConversionResult(todate.ToString(rt.rsCommaSpace).TrimStart(rt.rsZero) & rt.rsSpace & OffUTC & rt.rsSpace & rt.rsHour, Nothing)
