@@ -322,7 +322,7 @@ Public NotInheritable Class VehicleRegistrationGB
                 ' These digits are used as written, with "20" in front. For example, "AB12CDE"
                 ' gives "The vehicle was registered in Coventry plates between March 2012 and 31th
                 ' Aug 2012".
-                Case "1", "2", "3", "0", "8"
+                Case "1", "2", "3", "0"
                     Dim val As String = "20" & inputstr.Substring(2, 2)
                     toret &= " March " & val & " and 31th Aug " & val
                     Return New ConversionResult(toret, Nothing)
@@ -333,15 +333,18 @@ Public NotInheritable Class VehicleRegistrationGB
                         hasErrOccurred = True
                         Return New ConversionResult(Nothing, Nothing)
                     End If
-                    ' This is the same start-year derivation as the 5, 6, 7 and 9 branch below.
-                    Dim val As String = "20" & CInt(inputstr.Substring(2, 1)) - 5
+                    ' The age digits are used as written, with "20" in front, so "42" gives 2042.
+                    Dim val As String = "20" & inputstr.Substring(2, 1)
                     val = val & inputstr.Substring(3, 1)
-                    Dim comp As String = CInt(val) + 1
-                    Dim svar = If(CInt(comp) Mod 4 <> 0, False, True)
-                    toret &= " March " & val & " and 31th Aug " & If(svar, "20" & comp, "19" & comp)
+                    toret &= " March " & val & " and 31th Aug " & val
                     Return New ConversionResult(toret, Nothing)
 
-                Case "5", "6", "7", "9"
+                Case "5", "6", "7", "8", "9"
+                    If Not IsNumeric(inputstr.Substring(3, 1)) Then
+                        __input.ShowFeedback("Invalid input.", Name, IConversionHost.FeedbackCallback.Error)
+                        hasErrOccurred = True
+                        Return New ConversionResult(Nothing, Nothing)
+                    End If
                     ' Subtraction binds tighter than &, so this is "20" & (digit - 5). A 6 gives
                     ' "201", and appending the second digit turns "62" into the start year 2012.
                     ' Likewise "51" gives 2001 and "71" gives 2021.
@@ -351,7 +354,7 @@ Public NotInheritable Class VehicleRegistrationGB
                     ' can be concatenated into the end date.
                     Dim comp As String = CInt(val) + 1
                     Dim svar = If(CInt(comp) Mod 4 <> 0, False, True)
-                    toret &= " March " & val & " and 31th Aug " & If(svar, "20" & comp, "19" & comp)
+                    toret &= " September " & val & " and " & If(svar, "29th", "28th") & " Feb " & comp
                     Return New ConversionResult(toret, Nothing)
 
                 Case Else
