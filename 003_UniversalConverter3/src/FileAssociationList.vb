@@ -552,7 +552,9 @@ Partial Public NotInheritable Class FileAssociationList
                 Try
                     ' A missing key or default value throws here, and the description found so far
                     ' is returned.
-                    keyValue = Registry.ClassesRoot.OpenSubKey(keyName).GetValue(String.Empty).ToString()
+                    Using subKey As RegistryKey = Registry.ClassesRoot.OpenSubKey(keyName)
+                        keyValue = subKey.GetValue(String.Empty).ToString()
+                    End Using
                 Catch ex As Exception
                     Return description
                 End Try
@@ -592,7 +594,9 @@ Partial Public NotInheritable Class FileAssociationList
             If keyName = Item Then
                 Dim keyValue As String = String.Empty
                 Try
-                    keyValue = Registry.ClassesRoot.OpenSubKey(keyName).GetValue(String.Empty).ToString()
+                    Using subKey As RegistryKey = Registry.ClassesRoot.OpenSubKey(keyName)
+                        keyValue = subKey.GetValue(String.Empty).ToString()
+                    End Using
                 Catch ex As Exception
                     Return description
                 End Try
