@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 
 Friend Class IconLoader
 
-    Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" (ByVal hInst As Integer, ByRef lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
+    Private Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" (ByVal hInst As Integer, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
 
     '_______________________________________________________________________
     Public Shared IconPathTable As Hashtable
@@ -49,6 +49,7 @@ Friend Class IconLoader
                     If fileType Is Nothing Then
                         ' Keys without a default value, or whose type key lacks one, are left out
                         ' of the table rather than stored empty.
+                        fileTypeKey.Close()
                         Continue For
                     End If
                     'Open the file type info subkey 
@@ -86,7 +87,9 @@ Friend Class IconLoader
             sh = ParseIconLocation(programPath)
             Dim handleComplete As IntPtr
             handleComplete = ExtractIcon(0, sh.FilePath, sh.IconIndex)
-            Return Icon.FromHandle(handleComplete)
+            Dim result As Icon = DirectCast(Icon.FromHandle(handleComplete).Clone(), Icon)
+            DestroyIcon(handleComplete)
+            Return result
         Catch ex As Exception
             Throw ex
         End Try
