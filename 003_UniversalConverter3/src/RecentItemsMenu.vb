@@ -241,6 +241,7 @@ Public NotInheritable Class RecentItemsMenu
             'add them to the dropdown menu
             GetRecentMenu().DropDownItems.Add(separator)
             GetRecentMenu().DropDownItems.Add(clearHistoryMenuItem)
+            GetRecentMenu().Enabled = True
         End If
         'now save this information to a file
         Using writer As New StreamWriter(GetStoragePath() + StringTable.LookupString(73413926))
