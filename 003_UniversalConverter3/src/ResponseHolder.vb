@@ -7,7 +7,7 @@ Public NotInheritable Class ResponseHolder
   End Sub
 
   Public Function HasResponse() As Boolean
-    Return mcr <> Globals.GetResponse()
+    Return mcr <> Nothing
   End Function
 
   Public Sub ClearResponse()
