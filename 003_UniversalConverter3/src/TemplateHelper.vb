@@ -26,6 +26,9 @@ Public Module TemplateHelper
     ''' </summary>
     Private templateName As String = StringTable.LookupString(73452893)
 
+    ' True when the last doSaveTemplate call wrote its file.
+    Private lastSaveSucceeded As Boolean = False
+
 #Region " Save Template "
     Private Function GetTemplateName() As String
         Return templateName
@@ -81,10 +84,12 @@ Public Module TemplateHelper
         ' Save the templateEditor.rteTemplateEditor.Rtf file
         doSaveTemplate(frmTemplateEditor, Path.Combine(currFileSavePath, GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text)
 
-        ' These run even if doSaveTemplate failed, so the editor is always marked unmodified
-        ' afterwards.
-        frmTemplateEditor.rteTemplateEditor.DeselectAll()
-        frmTemplateEditor.rteTemplateEditor.Modified = False
+        ' These run only if doSaveTemplate wrote the file, so the editor is marked unmodified
+        ' only after a successful save.
+        If lastSaveSucceeded Then
+            frmTemplateEditor.rteTemplateEditor.DeselectAll()
+            frmTemplateEditor.rteTemplateEditor.Modified = False
+        End If
     End Sub
 
     ' Saves the current template under the given name in the templates folder
@@ -103,18 +108,22 @@ Public Module TemplateHelper
         ' Save the templateEditor.rteTemplateEditor.Rtf file
         doSaveTemplate(frmTemplateEditor, Path.Combine(Globals.GetTemplatesFolder(), GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text)
 
-        frmTemplateEditor.rteTemplateEditor.DeselectAll()
-        frmTemplateEditor.rteTemplateEditor.Modified = False
+        If lastSaveSucceeded Then
+            frmTemplateEditor.rteTemplateEditor.DeselectAll()
+            frmTemplateEditor.rteTemplateEditor.Modified = False
+        End If
     End Sub
 
     ' Handles the saving of the template files
     Private Sub doSaveTemplate(ByVal frmTemplateEditor As frmTemplateEditor, ByVal fileName As String, ByVal rtfData As String, ByVal txtTemplateData As String)
+        lastSaveSucceeded = False
         Try
             ' The StreamWriter replaces any existing file of the same name without asking.
             Dim f1 As StreamWriter = New StreamWriter(fileName)
             f1.Write(rtfData)
             f1.Close()
             f1 = Nothing
+            lastSaveSucceeded = True
         Catch fileEx As Exception
             XtraMessageBox.Show(StringTable.LookupString(73411678), StringTable.LookupString(73413465), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' This returns before the buttons are turned back on. After a failed save, controls
@@ -207,6 +216,7 @@ Public Module TemplateHelper
         Dim tplFolder As String = Globals.GetTemplatesFolder()
         ' The copy keeps its source file name, extension included, in the templates folder.
         Dim destinationPath As String = Path.Combine(tplFolder, fi.Name)
+        Dim sameFile As Boolean = String.Equals(fi.FullName, Path.GetFullPath(destinationPath), StringComparison.OrdinalIgnoreCase)
 
         ' Check to see if the file already exists.
         If File.Exists(destinationPath) Then
@@ -218,14 +228,14 @@ Public Module TemplateHelper
             Else
                 ' File.Copy without overwrite throws if the target exists, so the old file is
                 ' removed first. Any answer other than No counts as consent.
-                File.Delete(destinationPath)  ' Delete the file 
+                If Not sameFile Then File.Delete(destinationPath)  ' Delete the file 
             End If
         End If
 
         ' Save the file
         Try
             ' This only runs after the check for an existing file, so the copy never overwrites.
-            File.Copy(fileName, Path.Combine(tplFolder, fi.Name))
+            If Not sameFile Then File.Copy(fileName, Path.Combine(tplFolder, fi.Name))
         Catch ex As Exception
             XtraMessageBox.Show(StringTable.LookupString(73411594), StringTable.LookupString(73415995), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
@@ -274,8 +284,8 @@ Public Module TemplateHelper
             Return
         End If
 
-        ' Whatever the outcome of the delete, the editor is cleared, the list is rebuilt and the
-        ' final message is shown.
+        ' Only after a successful delete is the editor cleared, the list rebuilt and the final
+        ' message shown.
         Try  ' attempt to delete the file
             File.Delete(fileName)
 
@@ -283,8 +293,10 @@ Public Module TemplateHelper
             frmTemplateEditor.FontNameComboBox.SelectedIndex = -1
         Catch fileNotFoundEx As IOException
             XtraMessageBox.Show(StringTable.LookupString(73413059), StringTable.LookupString(73453544), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         Catch ex As Exception
             XtraMessageBox.Show(StringTable.LookupString(73412696), StringTable.LookupString(73453544), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         End Try
 
         ' Clear the template editor
@@ -554,9 +566,8 @@ Public Module TemplateHelper
         ' Check to see if the template file exists
         Try
             If File.Exists(templatePath) Then
-                ' The file is opened with ReadWrite access. A template that can't be opened for
-                ' writing lands in the general error branch.
-                Using fs As New FileStream(templatePath, FileMode.Open, FileAccess.ReadWrite)
+                ' The file is opened for reading only, and other processes may keep it open.
+                Using fs As New FileStream(templatePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                     Using sr As New StreamReader(fs)
                         template = sr.ReadToEnd
                     End Using
