@@ -31,8 +31,6 @@ Public Class frmConversionInformation
     Private Sub UseConversion()
         ' Load up the conversion information.
 
-        Me.Close()
-
         ' With nothing selected, the main screen is left untouched and only a warning is shown.
         If Not cmbConversions.SelectedItem Is Nothing Then
             ' Update the main screen.
@@ -41,6 +39,7 @@ Public Class frmConversionInformation
             ConversionHelper.SelectConversionByName(mainForm, cmbConversions.SelectedItem.ToString)
             ' The main form is fetched, changed by name, then stored back.
             c.SetMainScreenForm(mainForm)
+            Me.Close()
         Else
             DevExpress.XtraEditors.XtraMessageBox.Show(MESSAGE_NO_CONVERSION, "Conversion Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
