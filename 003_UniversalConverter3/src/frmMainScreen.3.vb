@@ -102,16 +102,17 @@ Partial Public Class frmMainScreen
             GetMainTabs().SelectedTabPage = GetThirdTabPage()
             GetInputTextEdit().Focus()
         Else
-            Dim frmReports As New frmReportViewer
-            Dim strReports As String = TemplateHelper.BuildConvertedText(Me, GetInputTextEdit().Text.Trim, GetOutputComboBox().Text)
-            ' An empty build result means there is nothing to show, so no report dialog opens.
-            If strReports = String.Empty Then
-                Return
-            End If
+            Using frmReports As New frmReportViewer
+                Dim strReports As String = TemplateHelper.BuildConvertedText(Me, GetInputTextEdit().Text.Trim, GetOutputComboBox().Text)
+                ' An empty build result means there is nothing to show, so no report dialog opens.
+                If strReports = String.Empty Then
+                    Return
+                End If
 
-            frmReports.GetReportTextBox().Rtf = strReports
+                frmReports.GetReportTextBox().Rtf = strReports
 
-            frmReports.ShowDialog()
+                frmReports.ShowDialog()
+            End Using
         End If
     End Sub
 
