@@ -28,7 +28,7 @@ Partial Public Class frmReportViewer
                 End With
             Else
                 ReportButton45().Checked = False
-                ReportButton44().Checked = True
+                ReportButton44().Checked = False
                 With GetReportTextBox()
                     style = New RichTextExtensions.AdvancedRichTextBox.ParaListStyle
                     style.Type = RichTextExtensions.AdvancedRichTextBox.ParaListStyle.ListType.NoList
@@ -211,6 +211,7 @@ Partial Public Class frmReportViewer
             GetReportTextBox().SelectionColor2 = GetColorPicker().Color
             _isInitialized = False
         Catch ex As Exception
+            _isInitialized = False
             XtraMessageBox.Show(StringTable.LookupString(73459436), StringTable.LookupString(73460656), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End Try
@@ -224,6 +225,7 @@ Partial Public Class frmReportViewer
             AppUtilities.SetSelectionFontFamily(GetReportTextBox(), GetFontPicker().Text)
             Globals.LockWindowUpdate(IntPtr.Zero)
         Catch
+            Globals.LockWindowUpdate(IntPtr.Zero)
         End Try
         UpdateUndoRedoState()
     End Sub
@@ -250,6 +252,7 @@ Partial Public Class frmReportViewer
         prvw.Document.PrinterSettings = GetReportTextBox().PrinterSettings
         prvw.PreviewControl.Zoom = 1.0
         prvw.ShowDialog()
+        prvw.Dispose()
     End Sub
 
     Private Sub PrintWithDialog(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ToolButton04.Click, ReportMenuItem03.Click
@@ -321,7 +324,7 @@ Partial Public Class frmReportViewer
         iStart = GetReportTextBox().SelectionStart
         iLength = GetReportTextBox().SelectionLength
         GetSubscriptButton().Checked = bValue
-        GetSubscriptButton().Checked = Not bValue
+        GetSuperscriptButton().Checked = Not bValue
         GetReportTextBox().SelectionSubScript = bValue
         GetReportTextBox().SelectionStart = iStart
         GetReportTextBox().SelectionLength = iLength
