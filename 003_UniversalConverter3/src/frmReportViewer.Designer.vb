@@ -351,7 +351,7 @@ Partial Class frmReportViewer
     CharStyle1.Strikeout = False
     CharStyle1.Underline = False
     Me.ReportTextBox.SelectionCharStyle = CharStyle1
-    Me.ReportTextBox.SelectionFont2 = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Inch)
+    Me.ReportTextBox.SelectionFont2 = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
     ParaLineSpacing1.ExactSpacing = 0
     ParaLineSpacing1.SpacingStyle = RichTextExtensions.AdvancedRichTextBox.ParaLineSpacing.LineSpacingStyle.Double
     Me.ReportTextBox.SelectionLineSpacing = ParaLineSpacing1
