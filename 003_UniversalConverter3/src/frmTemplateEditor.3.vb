@@ -53,16 +53,17 @@ Partial Public Class frmTemplateEditor
             Try
 
                 Dim ImageFN As String = dialog.FileName
-                Dim ImageVar As Image = Image.FromFile(ImageFN)
-                ' This replaces whatever the user had on the clipboard. Without the copy flag, the
-                ' image does not stay on the clipboard after the program exits.
-                Clipboard.SetDataObject(ImageVar)
-                Dim Format As DataFormats.Format = DataFormats.GetFormat(DataFormats.Bitmap)
-                ' If the box will not accept a bitmap, nothing is inserted and no message is
-                ' shown.
-                If DocumentBox.CanPaste(Format) Then
-                    DocumentBox.Paste(Format)
-                End If
+                Using ImageVar As Image = Image.FromFile(ImageFN)
+                    ' This replaces whatever the user had on the clipboard. Without the copy flag, the
+                    ' image does not stay on the clipboard after the program exits.
+                    Clipboard.SetDataObject(ImageVar)
+                    Dim Format As DataFormats.Format = DataFormats.GetFormat(DataFormats.Bitmap)
+                    ' If the box will not accept a bitmap, nothing is inserted and no message is
+                    ' shown.
+                    If DocumentBox.CanPaste(Format) Then
+                        DocumentBox.Paste(Format)
+                    End If
+                End Using
 
             Catch ex As Exception
                 XtraMessageBox.Show("There was an error pasting your image. The error code is as follows: ", "Universal Converter 3", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -155,15 +156,17 @@ Partial Public Class frmTemplateEditor
     End Sub
 
     Private Sub ClearDocument(sender As Object, e As EventArgs) Handles ToolButton01.Click, MenuItem06.Click
-        ' Unsaved changes are cleared only on Yes. Any other answer returns without touching the
-        ' document or the title.
+        ' Unsaved changes are cleared on No, or on Yes once the save succeeds. A failed save
+        ' returns without touching the document or the title.
         If DocumentBox.Modified = True Then
 
             'Define the response the user gave
             Dim result As DialogResult = XtraMessageBox.Show("You are about to clear your template. Would you like to save it first?", "Universal Converter 3", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
+            If result = DialogResult.Yes Then SaveTemplate()
+
             'If the user chose to go ahead and clear
-            If result = DialogResult.Yes Then
+            If result = DialogResult.No OrElse Not DocumentBox.Modified Then
 
                 'Clear the template
                 With DocumentBox
