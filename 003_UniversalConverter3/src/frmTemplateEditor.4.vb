@@ -152,7 +152,7 @@ Partial Public Class frmTemplateEditor
                 GetNumberListButton().Checked = False
                 Me.GetRichTextEditor().SelectionListType = New AdvancedRichTextBox.ParaListStyle With {.Type = AdvancedRichTextBox.ParaListStyle.ListType.Bullet, .Style = AdvancedRichTextBox.ParaListStyle.ListStyle.ARABIC}
             Else
-                GetToolButton022().Checked = True
+                GetToolButton022().Checked = False
                 GetNumberListButton().Checked = False
                 Me.GetRichTextEditor().SelectionListType = New AdvancedRichTextBox.ParaListStyle With {.Type = AdvancedRichTextBox.ParaListStyle.ListType.None}
             End If
@@ -180,7 +180,7 @@ Partial Public Class frmTemplateEditor
                 Me.GetRichTextEditor().SelectionListType = New AdvancedRichTextBox.ParaListStyle With {.Type = AdvancedRichTextBox.ParaListStyle.ListType.Number, .Style = AdvancedRichTextBox.ParaListStyle.ListStyle.ROMAN_UCASE}
             Else
                 GetToolButton022().Checked = False
-                GetNumberListButton().Checked = True
+                GetNumberListButton().Checked = False
                 Me.GetRichTextEditor().SelectionListType = New AdvancedRichTextBox.ParaListStyle With {.Type = AdvancedRichTextBox.ParaListStyle.ListType.None}
             End If
         Catch ex As Exception
@@ -426,6 +426,7 @@ Partial Public Class frmTemplateEditor
         previewOptions.Document.PrinterSettings = Me.GetRichTextEditor().PrinterSettings
         previewOptions.PreviewControl.Zoom = 1
         previewOptions.ShowDialog()
+        previewOptions.Dispose()
     End Sub
     Private Sub PrintDocument(ByVal sender As Object, ByVal e As EventArgs) Handles ToolButton032.Click, MenuItem082.Click
         If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
