@@ -92,15 +92,41 @@ Public Class ConversionTests
     Public Sub FractionsBothWays()
         Assert.Equal("0.75", CStr(Run("FractionsAndDecimals", "3/4", "Fraction", "Decimal")))
         Assert.Equal("3/4", CStr(Run("FractionsAndDecimals", "0.75", "Decimal", "Fraction")))
+        Assert.Equal("0", CStr(Run("FractionsAndDecimals", "0", "Decimal", "Fraction")))
     End Sub
 
     <Fact>
     Public Sub TimeZoneShowsTheTimeInTheChosenZone()
-        ' A zone one hour ahead of local time: the time there, then the offset, 1.0 hour.
-        Dim zone = TimeZoneInfo.GetSystemTimeZones().First(Function(z) z.GetUtcOffset(Date.UtcNow) - TimeZoneInfo.Local.GetUtcOffset(Date.Now) = TimeSpan.FromHours(1))
-        Dim result = CStr(Run("TimeZone", "", "Tick (20 minutes)", zone.DisplayName))
-        Dim there = TimeZoneInfo.ConvertTime(DateTimeOffset.Now, zone)
-        Assert.Equal(there.ToString("hh:mm tt,").TrimStart("0"c) & " 1.0 hour", result)
+        ' Zones one hour ahead of and behind local time: the time there, then the offset.
+        For Each offset In {"1.0", "-1.0"}
+            Dim zone = TimeZoneInfo.GetSystemTimeZones().First(Function(z) z.GetUtcOffset(Date.UtcNow) - TimeZoneInfo.Local.GetUtcOffset(Date.Now) = TimeSpan.FromHours(CDbl(offset)))
+            Dim result = CStr(Run("TimeZone", "", "Tick (20 minutes)", zone.DisplayName))
+            Dim there = TimeZoneInfo.ConvertTime(DateTimeOffset.Now, zone)
+            Assert.Equal(there.ToString("hh:mm tt,").TrimStart("0"c) & " " & offset & " hour", result)
+        Next
+    End Sub
+
+    ' Where the comma is the decimal separator: a number beyond Integer for Roman numerals, a
+    ' fraction for the number systems, and byte codes asked for as byte codes, each refused with
+    ' one message.
+    <Theory>
+    <InlineData("RomanNumerals", "99999999999", "Numerals", "Roman Numerals")>
+    <InlineData("NumberSystemHex", "1,5", "Decimal", "Hexadecimal")>
+    <InlineData("NumberSystemBinary", "1,5", "Decimal", "Binary")>
+    <InlineData("NumberSystemOctal", "1,5", "Decimal", "Octal")>
+    <InlineData("ASCII", "72 105", "ASCII", "ASCII")>
+    Public Sub EntriesAConversionCannotTakeAreRefused(name As String, data As String, convertFrom As String, convertTo As String)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim host As New RecordingHost()
+            Dim failed As Boolean
+            Make(name).Convert(host, data, convertFrom, convertTo, Nothing, failed)
+            Assert.True(failed)
+            Assert.Single(host.Feedback)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
