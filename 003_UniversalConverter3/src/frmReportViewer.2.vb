@@ -212,12 +212,13 @@ Partial Public Class frmReportViewer
                 Dim strFile As String = dlg.FileName
                 ' Image.FromFile throws for files that are not valid images, and the general catch
                 ' below turns this into the message.
-                Dim imgNew As System.Drawing.Image = System.Drawing.Image.FromFile(strFile)
+                Using imgNew As System.Drawing.Image = System.Drawing.Image.FromFile(strFile)
 
-                System.Windows.Forms.Clipboard.SetDataObject(imgNew)
-                Dim formatBitmap = DataFormats.GetFormat(DataFormats.Bitmap)
-                ' If the box does not accept bitmaps, nothing is inserted and no message appears.
-                If GetReportTextBox.CanPaste(formatBitmap) Then GetReportTextBox.Paste(formatBitmap)
+                    System.Windows.Forms.Clipboard.SetDataObject(imgNew)
+                    Dim formatBitmap = DataFormats.GetFormat(DataFormats.Bitmap)
+                    ' If the box does not accept bitmaps, nothing is inserted and no message appears.
+                    If GetReportTextBox.CanPaste(formatBitmap) Then GetReportTextBox.Paste(formatBitmap)
+                End Using
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show("Error: Unable to insert image. The file was not a valid image.", "Universal Converter - Warning!", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -761,7 +762,7 @@ Partial Public Class frmReportViewer
                 PL.Style = RichTextExtensions.AdvancedRichTextBox.ParaListStyle.ListStyle.LS_NOLIST
                 GetReportTextBox.SelectionListType = PL
             Else 'turn Bullets List "off"
-                ReportButton45.Checked = True
+                ReportButton45.Checked = False
                 ReportButton44.Checked = False
                 ' Set list type on selection to NONE NO LISTS
                 Dim PL As New RichTextExtensions.AdvancedRichTextBox.ParaListStyle
