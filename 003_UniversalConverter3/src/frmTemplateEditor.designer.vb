@@ -412,7 +412,7 @@ Partial Class frmTemplateEditor
         CharStyle1.Strikeout = False
         CharStyle1.Underline = False
         Me.EditorTextBox.SelectionCharStyle = CharStyle1
-        Me.EditorTextBox.SelectionFont2 = New System.Drawing.Font(StringTable.LookupString(73616815), 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Inch)
+        Me.EditorTextBox.SelectionFont2 = New System.Drawing.Font(StringTable.LookupString(73616815), 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
         ParaLineSpacing1.ExactSpacing = 0
         ParaLineSpacing1.SpacingStyle = RichTextExtensions.AdvancedRichTextBox.ParaLineSpacing.LineSpacingStyle.SingleSpacing
         Me.EditorTextBox.SelectionLineSpacing = ParaLineSpacing1
