@@ -295,14 +295,14 @@ Module AppUtilities
             .GetInputButtonEdit().Text = String.Empty
 
             'Clear out the Collections of the fields
-            .GetTargetComboBox().Properties.Items.Clear()
+            .GetFromUnitComboBox().Properties.Items.Clear()
 
-            .GetSourceComboBox().Properties.Items.Clear()
+            .GetToUnitComboBox().Properties.Items.Clear()
 
             'Clear out the Selected Item of the fields
-            .GetTargetComboBox().SelectedItem = Nothing
+            .GetFromUnitComboBox().SelectedItem = Nothing
 
-            .GetSourceComboBox().SelectedItem = Nothing
+            .GetToUnitComboBox().SelectedItem = Nothing
 
             .GetFormatComboBox().SelectedItem = Nothing
 
@@ -342,8 +342,8 @@ Module AppUtilities
             Next
 
             ' The first button of both combos is set back to the drop-down glyph.
-            CType(.GetTargetComboBox().Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo
-            CType(.GetSourceComboBox().Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo
+            CType(.GetFromUnitComboBox().Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo
+            CType(.GetToUnitComboBox().Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo
 
             .GetConversionSelector().Enabled = True
 
@@ -403,8 +403,8 @@ Module AppUtilities
             .GetStepTwoMenu().Visible = False
             .GetStepThreeMenu().Visible = False
             .GetStepFourMenu().Visible = False
-            .GetTargetComboBox().Enabled = False
-            .GetSourceComboBox().Enabled = False
+            .GetFromUnitComboBox().Enabled = False
+            .GetToUnitComboBox().Enabled = False
             .GetFirstActionButton().Enabled = False
             .GetInputButtonEdit().Enabled = False
             .GetSecondActionButton().Enabled = False
@@ -421,10 +421,10 @@ Module AppUtilities
             .GetStepTwoMenu().Visible = True
             .GetStepThreeMenu().Visible = False
             .GetStepFourMenu().Visible = False
-            .GetTargetComboBox().Enabled = True
-            .GetSourceComboBox().Enabled = True
+            .GetFromUnitComboBox().Enabled = True
+            .GetToUnitComboBox().Enabled = True
             .GetFirstActionButton().Enabled = True
-            .GetTargetComboBox().Focus()
+            .GetFromUnitComboBox().Focus()
             .GetInputButtonEdit().Enabled = False
             .GetSecondActionButton().Enabled = False
             .GetMenuItemEighteen().Enabled = False
@@ -439,8 +439,8 @@ Module AppUtilities
             .GetStepTwoMenu().Visible = False
             .GetStepThreeMenu().Visible = True
             .GetStepFourMenu().Visible = False
-            .GetTargetComboBox().Enabled = True
-            .GetSourceComboBox().Enabled = True
+            .GetFromUnitComboBox().Enabled = True
+            .GetToUnitComboBox().Enabled = True
             .GetFirstActionButton().Enabled = True
             .GetInputButtonEdit().Enabled = True
             .GetInputButtonEdit().Focus()
@@ -457,8 +457,8 @@ Module AppUtilities
             .GetStepTwoMenu().Visible = False
             .GetStepThreeMenu().Visible = False
             .GetStepFourMenu().Visible = True
-            .GetTargetComboBox().Enabled = True
-            .GetSourceComboBox().Enabled = True
+            .GetFromUnitComboBox().Enabled = True
+            .GetToUnitComboBox().Enabled = True
             .GetFirstActionButton().Enabled = True
             .GetInputButtonEdit().Enabled = True
             ' Only step four enables the second action button and menu items eighteen and
@@ -480,12 +480,12 @@ Module AppUtilities
         With current
             ' Without a current conversion the wizard step is left as it is.
             If Globals.Conversion IsNot Nothing Then
-                If String.IsNullOrWhiteSpace(.GetSourceComboBox().Text) Then
+                If String.IsNullOrWhiteSpace(.GetToUnitComboBox().Text) Then
                     ShowStepTwoLayout(current)
-                    .GetSourceComboBox().Focus()
-                ' Index 0 on the target combo is treated as no target chosen and sends the wizard
+                    .GetToUnitComboBox().Focus()
+                ' Index 0 on the from-unit combo is treated as no unit chosen and sends the wizard
                 ' back to step two.
-                ElseIf .GetTargetComboBox().SelectedIndex <> 0 Then
+                ElseIf .GetFromUnitComboBox().SelectedIndex <> 0 Then
                     ' Non-numerical conversions accept any non-blank input; numerical ones need
                     ' text that IsNumeric accepts, so "12.5" reaches step four and "abc" stays on
                     ' step three.
@@ -585,8 +585,8 @@ Module AppUtilities
             ' from the saved request here.
             If Not Globals.Conversion.OverrideDefaultOpen Then
                 With current
-                    .GetTargetComboBox().Text = fcr.GetRequest().GetConvertFrom().ToString
-                    .GetSourceComboBox().Text = fcr.GetRequest().GetConvertTo().ToString
+                    .GetFromUnitComboBox().Text = fcr.GetRequest().GetConvertFrom().ToString
+                    .GetToUnitComboBox().Text = fcr.GetRequest().GetConvertTo().ToString
                     .GetInputButtonEdit().Text = fcr.GetRequest().GetData().ToString
                 End With
             End If

@@ -223,18 +223,18 @@ Public Module ConversionHelper
     lstFromList = conv.GetConvertFromList().ToList()
     If lstFromList.Count > 0 Then lstFromList.Insert(0, StringTable.LookupString(73578506))
 
-    MyInstances.GetForms().GetMainScreenForm().GetTargetComboBox().Properties.Items.Clear()
-    MyInstances.GetForms().GetMainScreenForm().GetTargetComboBox().Properties.Items.AddRange(lstFromList)
+    MyInstances.GetForms().GetMainScreenForm().GetFromUnitComboBox().Properties.Items.Clear()
+    MyInstances.GetForms().GetMainScreenForm().GetFromUnitComboBox().Properties.Items.AddRange(lstFromList)
 
     lstToList = conv.GetConvertToList().ToList()
     If lstToList.Count > 0 Then lstToList.Insert(0, StringTable.LookupString(73578506))
 
-    MyInstances.GetForms().GetMainScreenForm().GetSourceComboBox().Properties.Items.Clear()
-    MyInstances.GetForms().GetMainScreenForm().GetSourceComboBox().Properties.Items.AddRange(lstToList)
+    MyInstances.GetForms().GetMainScreenForm().GetToUnitComboBox().Properties.Items.Clear()
+    MyInstances.GetForms().GetMainScreenForm().GetToUnitComboBox().Properties.Items.AddRange(lstToList)
 
-    If MyInstances.GetForms().GetMainScreenForm().GetTargetComboBox().Properties.Items.Count > 0 AndAlso MyInstances.GetForms().GetMainScreenForm().GetSourceComboBox().Properties.Items.Count > 0 Then
-      MyInstances.GetForms().GetMainScreenForm().GetTargetComboBox().SelectedIndex = 0
-      MyInstances.GetForms().GetMainScreenForm().GetSourceComboBox().SelectedIndex = 0
+    If MyInstances.GetForms().GetMainScreenForm().GetFromUnitComboBox().Properties.Items.Count > 0 AndAlso MyInstances.GetForms().GetMainScreenForm().GetToUnitComboBox().Properties.Items.Count > 0 Then
+      MyInstances.GetForms().GetMainScreenForm().GetFromUnitComboBox().SelectedIndex = 0
+      MyInstances.GetForms().GetMainScreenForm().GetToUnitComboBox().SelectedIndex = 0
     End If
 
     forms = MyInstances.GetForms()

@@ -51,8 +51,8 @@ Public Module ConversionRunner
         Dim request As ConversionRequest
         request = New ConversionRequest()
         request.SetConversion(Globals.GetCurrentConversion())
-        request.SetConvertFrom(frm.GetTargetComboBox().SelectedItem)
-        request.SetConvertTo(frm.GetSourceComboBox().SelectedItem)
+        request.SetConvertFrom(frm.GetFromUnitComboBox().SelectedItem)
+        request.SetConvertTo(frm.GetToUnitComboBox().SelectedItem)
         request.SetData(frm.GetInputButtonEdit().Text)
         ' Nothing means the conversion takes no extra arguments.
         If request.GetConversion().DefineOtherArgs() Is Nothing Then

@@ -118,8 +118,8 @@ Partial Class frmMainScreen
         Me.FirstActionButton = New DevExpress.XtraEditors.SimpleButton()
         Me.StatusCaption = New System.Windows.Forms.Label()
         Me.SecondActionButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.SourceComboBox = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.TargetComboBox = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.ToUnitComboBox = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.FromUnitComboBox = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.SourceLabel = New System.Windows.Forms.Label()
         Me.TargetLabel = New System.Windows.Forms.Label()
         Me.ThirdActionButton = New DevExpress.XtraEditors.SimpleButton()
@@ -247,8 +247,8 @@ Partial Class frmMainScreen
         Me.XtraTabPage2.SuspendLayout()
         CType(Me.lbxQueue, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FormatComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SourceComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TargetComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ToUnitComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.FromUnitComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.InputButtonEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.MainMenuStrip.SuspendLayout()
         Me.MainToolStrip.SuspendLayout()
@@ -315,8 +315,8 @@ Partial Class frmMainScreen
         Me.ContentPanel.Controls.Add(Me.FirstActionButton)
         Me.ContentPanel.Controls.Add(Me.StatusCaption)
         Me.ContentPanel.Controls.Add(Me.SecondActionButton)
-        Me.ContentPanel.Controls.Add(Me.SourceComboBox)
-        Me.ContentPanel.Controls.Add(Me.TargetComboBox)
+        Me.ContentPanel.Controls.Add(Me.ToUnitComboBox)
+        Me.ContentPanel.Controls.Add(Me.FromUnitComboBox)
         Me.ContentPanel.Controls.Add(Me.SourceLabel)
         Me.ContentPanel.Controls.Add(Me.TargetLabel)
         Me.ContentPanel.Controls.Add(Me.ThirdActionButton)
@@ -685,48 +685,48 @@ Partial Class frmMainScreen
         Me.SecondActionButton.TabIndex = 4
         Me.SecondActionButton.Text = StringResources.LookupString(73624175)
         Me.SecondActionButton.ToolTipIconType = DevExpress.Utils.ToolTipIconType.Hand
-        'SourceComboBox
-        Me.SourceComboBox.Enabled = False
-        Me.SourceComboBox.Location = New System.Drawing.Point(389, 80)
-        Me.SourceComboBox.Name = StringResources.LookupString(73443478)
-        Me.SourceComboBox.Properties.Appearance.Font = New System.Drawing.Font(StringResources.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.SourceComboBox.Properties.Appearance.Options.UseFont = True
-        Me.SourceComboBox.Properties.AppearanceDropDown.Font = New System.Drawing.Font(StringResources.LookupString(73613822), 8.25!)
-        Me.SourceComboBox.Properties.AppearanceDropDown.Options.UseFont = True
-        Me.SourceComboBox.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
-        Me.SourceComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.SourceComboBox.Properties.DropDownRows = 8
-        Me.SourceComboBox.Properties.Sorted = True
-        Me.SourceComboBox.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
-        Me.SourceComboBox.Size = New System.Drawing.Size(149, 20)
+        'ToUnitComboBox
+        Me.ToUnitComboBox.Enabled = False
+        Me.ToUnitComboBox.Location = New System.Drawing.Point(389, 80)
+        Me.ToUnitComboBox.Name = StringResources.LookupString(73443478)
+        Me.ToUnitComboBox.Properties.Appearance.Font = New System.Drawing.Font(StringResources.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ToUnitComboBox.Properties.Appearance.Options.UseFont = True
+        Me.ToUnitComboBox.Properties.AppearanceDropDown.Font = New System.Drawing.Font(StringResources.LookupString(73613822), 8.25!)
+        Me.ToUnitComboBox.Properties.AppearanceDropDown.Options.UseFont = True
+        Me.ToUnitComboBox.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
+        Me.ToUnitComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ToUnitComboBox.Properties.DropDownRows = 8
+        Me.ToUnitComboBox.Properties.Sorted = True
+        Me.ToUnitComboBox.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.ToUnitComboBox.Size = New System.Drawing.Size(149, 20)
         ToolTipTitleItem9.Text = StringResources.LookupString(73443489)
         ToolTipItem9.LeftIndent = 6
         ToolTipItem9.Text = StringResources.LookupString(73443506)
         SuperToolTip9.Items.Add(ToolTipTitleItem9)
         SuperToolTip9.Items.Add(ToolTipItem9)
-        Me.SourceComboBox.SuperTip = SuperToolTip9
-        Me.SourceComboBox.TabIndex = 2
-        'TargetComboBox
-        Me.TargetComboBox.Enabled = False
-        Me.TargetComboBox.Location = New System.Drawing.Point(184, 80)
-        Me.TargetComboBox.Name = StringResources.LookupString(73443558)
-        Me.TargetComboBox.Properties.Appearance.Font = New System.Drawing.Font(StringResources.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TargetComboBox.Properties.Appearance.Options.UseFont = True
-        Me.TargetComboBox.Properties.AppearanceDropDown.Font = New System.Drawing.Font(StringResources.LookupString(73613822), 8.25!)
-        Me.TargetComboBox.Properties.AppearanceDropDown.Options.UseFont = True
-        Me.TargetComboBox.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
-        Me.TargetComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.TargetComboBox.Properties.DropDownRows = 8
-        Me.TargetComboBox.Properties.Sorted = True
-        Me.TargetComboBox.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
-        Me.TargetComboBox.Size = New System.Drawing.Size(149, 20)
+        Me.ToUnitComboBox.SuperTip = SuperToolTip9
+        Me.ToUnitComboBox.TabIndex = 2
+        'FromUnitComboBox
+        Me.FromUnitComboBox.Enabled = False
+        Me.FromUnitComboBox.Location = New System.Drawing.Point(184, 80)
+        Me.FromUnitComboBox.Name = StringResources.LookupString(73443558)
+        Me.FromUnitComboBox.Properties.Appearance.Font = New System.Drawing.Font(StringResources.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FromUnitComboBox.Properties.Appearance.Options.UseFont = True
+        Me.FromUnitComboBox.Properties.AppearanceDropDown.Font = New System.Drawing.Font(StringResources.LookupString(73613822), 8.25!)
+        Me.FromUnitComboBox.Properties.AppearanceDropDown.Options.UseFont = True
+        Me.FromUnitComboBox.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
+        Me.FromUnitComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.FromUnitComboBox.Properties.DropDownRows = 8
+        Me.FromUnitComboBox.Properties.Sorted = True
+        Me.FromUnitComboBox.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.FromUnitComboBox.Size = New System.Drawing.Size(149, 20)
         ToolTipTitleItem10.Text = StringResources.LookupString(73553865)
         ToolTipItem10.LeftIndent = 6
         ToolTipItem10.Text = StringResources.LookupString(73553892)
         SuperToolTip10.Items.Add(ToolTipTitleItem10)
         SuperToolTip10.Items.Add(ToolTipItem10)
-        Me.TargetComboBox.SuperTip = SuperToolTip10
-        Me.TargetComboBox.TabIndex = 1
+        Me.FromUnitComboBox.SuperTip = SuperToolTip10
+        Me.FromUnitComboBox.TabIndex = 1
         'SourceLabel
         Me.SourceLabel.AutoSize = True
         Me.SourceLabel.Font = New System.Drawing.Font(StringResources.LookupString(73616815), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1379,8 +1379,8 @@ Partial Class frmMainScreen
         Me.XtraTabPage2.ResumeLayout(False)
         CType(Me.lbxQueue, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FormatComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SourceComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TargetComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ToUnitComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.FromUnitComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.InputButtonEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MainMenuStrip.ResumeLayout(False)
         Me.MainMenuStrip.PerformLayout()
@@ -1427,8 +1427,8 @@ Partial Class frmMainScreen
     Friend WithEvents FirstActionButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents StatusCaption As System.Windows.Forms.Label
     Friend WithEvents SecondActionButton As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents SourceComboBox As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents TargetComboBox As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ToUnitComboBox As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents FromUnitComboBox As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents SourceLabel As System.Windows.Forms.Label
     Friend WithEvents TargetLabel As System.Windows.Forms.Label
     Friend WithEvents ThirdActionButton As DevExpress.XtraEditors.SimpleButton

@@ -25,11 +25,11 @@ Partial Public Class frmMainScreen
     Public Function GetInputTextEdit() As TextEdit
         Return InputTextEdit
     End Function
-    Public Function GetTargetComboBox() As ComboBoxEdit
-        Return TargetComboBox
+    Public Function GetFromUnitComboBox() As ComboBoxEdit
+        Return FromUnitComboBox
     End Function
-    Public Function GetSourceComboBox() As ComboBoxEdit
-        Return SourceComboBox
+    Public Function GetToUnitComboBox() As ComboBoxEdit
+        Return ToUnitComboBox
     End Function
     Public Function GetFormatComboBox() As ComboBoxEdit
         Return FormatComboBox
@@ -192,10 +192,10 @@ Partial Public Class frmMainScreen
         Return InputButtonEdit
     End Function
     Public Function CmbFromSelection() As ComboBoxEdit
-        Return TargetComboBox
+        Return FromUnitComboBox
     End Function
     Public Function CElement_otherArgs() As ComboBoxEdit
-        Return TargetComboBox
+        Return FromUnitComboBox
     End Function
     Public Function ChangeValueRecommendedFeedback() As CheckEdit
         Return FirstCheckBox
@@ -277,7 +277,7 @@ Partial Public Class frmMainScreen
         End If
     End Sub
 
-    Private Sub UpdateStep(ByVal sender As Object, ByVal e As EventArgs) Handles TargetComboBox.SelectedIndexChanged, SourceComboBox.SelectedIndexChanged, InputButtonEdit.TextChanged
+    Private Sub UpdateStep(ByVal sender As Object, ByVal e As EventArgs) Handles FromUnitComboBox.SelectedIndexChanged, ToUnitComboBox.SelectedIndexChanged, InputButtonEdit.TextChanged
         AppUtilities.UpdateWizardStep(Me)
     End Sub
 
