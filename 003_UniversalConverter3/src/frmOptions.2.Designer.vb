@@ -17,7 +17,7 @@ Partial Class frmOptions
     Friend WithEvents PathHeaderLabel As Label
     Friend WithEvents PathListScrollPanel As DevExpress.XtraEditors.XtraScrollableControl
     Friend WithEvents FontDialogControl As FontDialog
-    Friend WithEvents ApplyButton As Button
+    Friend WithEvents ResultFontButton As Button
     Friend WithEvents ApplyStatusLabel As Label
     Friend WithEvents AdvancedScrollPanel As DevExpress.XtraEditors.XtraScrollableControl
     Friend WithEvents AdvancedHeaderLabel As Label
@@ -37,21 +37,21 @@ Partial Class frmOptions
     Friend WithEvents LanguageValueLabel As Label
     Friend WithEvents ShortcutLabel As Label
     Friend WithEvents ResetButton As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents ThresholdSpin As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents PrecisionSpin As DevExpress.XtraEditors.SpinEdit
     Friend WithEvents BrowseButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents OpenFolderButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents FunctionKey1Combo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents QualityCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ChannelCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents SampleRateCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents BitrateCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents CodecCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ContainerCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents ProfileCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents PresetCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents DeviceCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents EncoderCombo As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents OutputCombo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite2Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite3Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite4Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite5Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite6Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite7Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite8Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite9Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite10Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite11Combo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite12Combo As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents SaveButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents OtherRestoreButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents ButtonPanel As Windows.Forms.Panel
@@ -62,19 +62,19 @@ Partial Class frmOptions
     Friend WithEvents PreviewHeaderLabel As Label
     Friend WithEvents PreviewCaptionLabel As Label
     Friend WithEvents PreviewNoteLabel As Label
-    Friend WithEvents EnableCheck As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckForUpdatesCheck As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents TestButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents HelpButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents HelpLabel As Label
-    Friend WithEvents LocaleCombo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ThemeCombo As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents LocaleLabel As Label
     Friend WithEvents LocaleNoteLabel As Label
     Friend WithEvents LocaleHintLabel As Label
-    Friend WithEvents QueueSpin As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents RecentFileCountSpin As DevExpress.XtraEditors.SpinEdit
     Friend WithEvents NotesMemo As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents LogMemo As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents ErrorMemo As DevExpress.XtraEditors.MemoEdit
-    Friend WithEvents SourceCombo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Favourite1Combo As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents PathListHeaderLabel As Label
     Friend WithEvents PathListResetButton As DevExpress.XtraEditors.SimpleButton
 

@@ -13,18 +13,18 @@ Partial Public Class frmOptions
     ''' is then filled from settings, so index n holds Conversion(n+1), e.g. index 0 = Conversion1.
     ''' </summary>
     Private Sub SaveTextBoxValues()
-        GetSettings.SetConversion1(ConversionHelper.FindConversion(SourceCombo.Text, False))
-        GetSettings.SetConversion2(ConversionHelper.FindConversion(QualityCombo.Text, False))
-        GetSettings.SetConversion3(ConversionHelper.FindConversion(ChannelCombo.Text, False))
-        GetSettings.SetConversion4(ConversionHelper.FindConversion(SampleRateCombo.Text, False))
-        GetSettings.SetConversion5(ConversionHelper.FindConversion(BitrateCombo.Text, False))
-        GetSettings.SetConversion6(ConversionHelper.FindConversion(CodecCombo.Text, False))
-        GetSettings.SetConversion7(ConversionHelper.FindConversion(ContainerCombo.Text, False))
-        GetSettings.SetConversion8(ConversionHelper.FindConversion(ProfileCombo.Text, False))
-        GetSettings.SetConversion9(ConversionHelper.FindConversion(PresetCombo.Text, False))
-        GetSettings.SetConversion10(ConversionHelper.FindConversion(DeviceCombo.Text, False))
-        GetSettings.SetConversion11(ConversionHelper.FindConversion(EncoderCombo.Text, False))
-        GetSettings.SetConversion12(ConversionHelper.FindConversion(OutputCombo.Text, False))
+        GetSettings.SetConversion1(ConversionHelper.FindConversion(Favourite1Combo.Text, False))
+        GetSettings.SetConversion2(ConversionHelper.FindConversion(Favourite2Combo.Text, False))
+        GetSettings.SetConversion3(ConversionHelper.FindConversion(Favourite3Combo.Text, False))
+        GetSettings.SetConversion4(ConversionHelper.FindConversion(Favourite4Combo.Text, False))
+        GetSettings.SetConversion5(ConversionHelper.FindConversion(Favourite5Combo.Text, False))
+        GetSettings.SetConversion6(ConversionHelper.FindConversion(Favourite6Combo.Text, False))
+        GetSettings.SetConversion7(ConversionHelper.FindConversion(Favourite7Combo.Text, False))
+        GetSettings.SetConversion8(ConversionHelper.FindConversion(Favourite8Combo.Text, False))
+        GetSettings.SetConversion9(ConversionHelper.FindConversion(Favourite9Combo.Text, False))
+        GetSettings.SetConversion10(ConversionHelper.FindConversion(Favourite10Combo.Text, False))
+        GetSettings.SetConversion11(ConversionHelper.FindConversion(Favourite11Combo.Text, False))
+        GetSettings.SetConversion12(ConversionHelper.FindConversion(Favourite12Combo.Text, False))
         FavouriteConversions(0) = GetSettings.GetConversion1
         FavouriteConversions(1) = GetSettings.GetConversion2
         FavouriteConversions(2) = GetSettings.GetConversion3
@@ -51,8 +51,8 @@ Partial Public Class frmOptions
         AppUtilities.ApplyUnitLabels(My.Forms.frmMainScreen)
 
         With GetSettings
-            .SetCheckForUpdatesOnStart(Me.EnableCheck.Checked)
-            .SetDefaultPrecision(CInt(Me.ThresholdSpin.Value))
+            .SetCheckForUpdatesOnStart(Me.CheckForUpdatesCheck.Checked)
+            .SetDefaultPrecision(CInt(Me.PrecisionSpin.Value))
             ' This is a case-insensitive prefix match on the item text, and any other item saves
             ' SignificantFigures. The load code maps DecimalPlaces to index 0, so item 0 must
             ' start with this text.
@@ -61,9 +61,9 @@ Partial Public Class frmOptions
             Else
                 .SetRoundingType(Globals.RoundingType.SignificantFigures)
             End If
-            .SetRecentFileCount(CInt(Me.QueueSpin.Value))
-            .SetResultFont(Me.ApplyButton.Font)
-            .SetThemeFileName(Me.LocaleCombo.SelectedItem.ToString)
+            .SetRecentFileCount(CInt(Me.RecentFileCountSpin.Value))
+            .SetResultFont(Me.ResultFontButton.Font)
+            .SetThemeFileName(Me.ThemeCombo.SelectedItem.ToString)
             ' The lowercased item text is compared with a resource string. Any item that does not
             ' match saves Standard. The load code maps Scientific to index 0.
             If Me.UnitDisplayStyleCombo.SelectedItem.ToString.ToLower = StringResources.LookupString(73465755) Then
@@ -112,9 +112,9 @@ Partial Public Class frmOptions
     End Sub
 
     Private Sub LoadSettingsIntoControls()
-        Me.ThresholdSpin.Value = GetSettings.GetDefaultPrecision
-        Me.ApplyButton.Font = GetSettings.GetResultFont
-        Me.EnableCheck.Checked = GetSettings.GetCheckForUpdatesOnStart
+        Me.PrecisionSpin.Value = GetSettings.GetDefaultPrecision
+        Me.ResultFontButton.Font = GetSettings.GetResultFont
+        Me.CheckForUpdatesCheck.Checked = GetSettings.GetCheckForUpdatesOnStart
         Dim roundingType As Globals.RoundingType = GetSettings.GetRoundingType
         If roundingType = Globals.RoundingType.DecimalPlaces Then
             Me.RoundingTypeCombo.SelectedIndex = 0
@@ -127,64 +127,64 @@ Partial Public Class frmOptions
         Else
             Me.UnitDisplayStyleCombo.SelectedIndex = 1
         End If
-        Me.QueueSpin.Value = GetSettings.GetRecentFileCount
+        Me.RecentFileCountSpin.Value = GetSettings.GetRecentFileCount
 
         ' Clearing before AddRange keeps repeated loads from duplicating the names.
-        LocaleCombo.Properties.Items.Clear()
-        LocaleCombo.Properties.Items.AddRange(UCTheme.GetThemeNames)
+        ThemeCombo.Properties.Items.Clear()
+        ThemeCombo.Properties.Items.AddRange(UCTheme.GetThemeNames)
         ' A saved theme name that is not among the available themes shows "Classic" instead.
-        If LocaleCombo.Properties.Items.Contains(GetSettings.GetThemeFileName) Then
-            LocaleCombo.SelectedItem = GetSettings.GetThemeFileName
+        If ThemeCombo.Properties.Items.Contains(GetSettings.GetThemeFileName) Then
+            ThemeCombo.SelectedItem = GetSettings.GetThemeFileName
         Else
-            LocaleCombo.SelectedItem = "Classic"
+            ThemeCombo.SelectedItem = "Classic"
         End If
 
-        SourceCombo.Properties.Items.Clear()
-        QualityCombo.Properties.Items.Clear()
-        ChannelCombo.Properties.Items.Clear()
-        SampleRateCombo.Properties.Items.Clear()
-        BitrateCombo.Properties.Items.Clear()
-        CodecCombo.Properties.Items.Clear()
-        ContainerCombo.Properties.Items.Clear()
-        ProfileCombo.Properties.Items.Clear()
-        PresetCombo.Properties.Items.Clear()
-        DeviceCombo.Properties.Items.Clear()
-        EncoderCombo.Properties.Items.Clear()
-        OutputCombo.Properties.Items.Clear()
+        Favourite1Combo.Properties.Items.Clear()
+        Favourite2Combo.Properties.Items.Clear()
+        Favourite3Combo.Properties.Items.Clear()
+        Favourite4Combo.Properties.Items.Clear()
+        Favourite5Combo.Properties.Items.Clear()
+        Favourite6Combo.Properties.Items.Clear()
+        Favourite7Combo.Properties.Items.Clear()
+        Favourite8Combo.Properties.Items.Clear()
+        Favourite9Combo.Properties.Items.Clear()
+        Favourite10Combo.Properties.Items.Clear()
+        Favourite11Combo.Properties.Items.Clear()
+        Favourite12Combo.Properties.Items.Clear()
 
         ' Every favourite combo gets the same full list of conversion names.
-        SourceCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        QualityCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        ChannelCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        SampleRateCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        BitrateCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        CodecCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        ContainerCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        ProfileCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        PresetCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        DeviceCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        EncoderCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
-        OutputCombo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite1Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite2Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite3Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite4Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite5Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite6Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite7Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite8Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite9Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite10Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite11Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
+        Favourite12Combo.Properties.Items.AddRange(ConversionHelper.GetConversionNames)
 
         ' SelectedItem is matched against the list just added, so it must run after AddRange.
-        SourceCombo.SelectedItem = GetSettings.GetConversion1.Name
-        QualityCombo.SelectedItem = GetSettings.GetConversion2.Name
-        ChannelCombo.SelectedItem = GetSettings.GetConversion3.Name
-        SampleRateCombo.SelectedItem = GetSettings.GetConversion4.Name
-        BitrateCombo.SelectedItem = GetSettings.GetConversion5.Name
-        CodecCombo.SelectedItem = GetSettings.GetConversion6.Name
-        ContainerCombo.SelectedItem = GetSettings.GetConversion7.Name
-        ProfileCombo.SelectedItem = GetSettings.GetConversion8.Name
-        PresetCombo.SelectedItem = GetSettings.GetConversion9.Name
-        DeviceCombo.SelectedItem = GetSettings.GetConversion10.Name
-        EncoderCombo.SelectedItem = GetSettings.GetConversion11.Name
-        OutputCombo.SelectedItem = GetSettings.GetConversion12.Name
+        Favourite1Combo.SelectedItem = GetSettings.GetConversion1.Name
+        Favourite2Combo.SelectedItem = GetSettings.GetConversion2.Name
+        Favourite3Combo.SelectedItem = GetSettings.GetConversion3.Name
+        Favourite4Combo.SelectedItem = GetSettings.GetConversion4.Name
+        Favourite5Combo.SelectedItem = GetSettings.GetConversion5.Name
+        Favourite6Combo.SelectedItem = GetSettings.GetConversion6.Name
+        Favourite7Combo.SelectedItem = GetSettings.GetConversion7.Name
+        Favourite8Combo.SelectedItem = GetSettings.GetConversion8.Name
+        Favourite9Combo.SelectedItem = GetSettings.GetConversion9.Name
+        Favourite10Combo.SelectedItem = GetSettings.GetConversion10.Name
+        Favourite11Combo.SelectedItem = GetSettings.GetConversion11.Name
+        Favourite12Combo.SelectedItem = GetSettings.GetConversion12.Name
     End Sub
 
-    Private Sub OnChooseFontClicked(sender As Object, e As EventArgs) Handles ApplyButton.Click
-        ' The font is held on ApplyButton and read from there on save. Cancelling the dialog
+    Private Sub OnChooseFontClicked(sender As Object, e As EventArgs) Handles ResultFontButton.Click
+        ' The font is held on ResultFontButton and read from there on save. Cancelling the dialog
         ' leaves it unchanged.
-        If FontDialogControl.ShowDialog() = DialogResult.OK Then ApplyButton.Font = FontDialogControl.Font
+        If FontDialogControl.ShowDialog() = DialogResult.OK Then ResultFontButton.Font = FontDialogControl.Font
     End Sub
 
     Private Sub OnReloadClicked(sender As Object, e As EventArgs) Handles Me.Load
@@ -221,7 +221,7 @@ Partial Public Class frmOptions
     Private Sub OnResetRoundingClicked(sender As Object, e As EventArgs) Handles BrowseButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
         ' Index 1 is SignificantFigures and index 0 is Scientific, matching the load mapping.
-        Me.ThresholdSpin.Value = 4
+        Me.PrecisionSpin.Value = 4
         Me.RoundingTypeCombo.SelectedIndex = 1
         Me.UnitDisplayStyleCombo.SelectedIndex = 0
         ' PerformClick raises MoveDownButton's Click handlers, so the reset values go through the
@@ -231,32 +231,32 @@ Partial Public Class frmOptions
 
     Private Sub OnResetFontClicked(sender As Object, e As EventArgs) Handles SaveButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
-        ApplyButton.Font = New Font("Segoe UI", 11.25F, FontStyle.Bold)
+        ResultFontButton.Font = New Font("Segoe UI", 11.25F, FontStyle.Bold)
         MoveDownButton.PerformClick()
     End Sub
 
     Private Sub OnResetUnitNamesClicked(sender As Object, e As EventArgs) Handles OpenFolderButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your favourite conversions?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
-        Me.SourceCombo.SelectedItem = "Kilometres"
-        Me.QualityCombo.SelectedItem = "Kilometres/Hour"
-        Me.ChannelCombo.SelectedItem = "Hectares"
-        Me.SampleRateCombo.SelectedItem = "Kilowatt Hours"
-        Me.BitrateCombo.SelectedItem = "Ohms"
-        Me.CodecCombo.SelectedItem = "Degrees Celcius"
-        Me.ContainerCombo.SelectedItem = "Pascals"
-        Me.ProfileCombo.SelectedItem = "Newtons"
-        Me.PresetCombo.SelectedItem = "Second"
-        Me.DeviceCombo.SelectedItem = "Seconds"
-        Me.EncoderCombo.SelectedItem = "Torque"
-        Me.OutputCombo.SelectedItem = "Volume"
+        Me.Favourite1Combo.SelectedItem = "Kilometres"
+        Me.Favourite2Combo.SelectedItem = "Kilometres/Hour"
+        Me.Favourite3Combo.SelectedItem = "Hectares"
+        Me.Favourite4Combo.SelectedItem = "Kilowatt Hours"
+        Me.Favourite5Combo.SelectedItem = "Ohms"
+        Me.Favourite6Combo.SelectedItem = "Degrees Celcius"
+        Me.Favourite7Combo.SelectedItem = "Pascals"
+        Me.Favourite8Combo.SelectedItem = "Newtons"
+        Me.Favourite9Combo.SelectedItem = "Second"
+        Me.Favourite10Combo.SelectedItem = "Seconds"
+        Me.Favourite11Combo.SelectedItem = "Torque"
+        Me.Favourite12Combo.SelectedItem = "Volume"
         MoveDownButton.PerformClick()
     End Sub
 
     Private Sub OnResetDisplayClicked(sender As Object, e As EventArgs) Handles PathListResetButton.Click
         If XtraMessageBox.Show("Are you sure you want to reset your settings?", "Universal Converter", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Return
-        EnableCheck.Checked = True
-        LocaleCombo.SelectedItem = "Classic"
-        QueueSpin.Value = 8
+        CheckForUpdatesCheck.Checked = True
+        ThemeCombo.SelectedItem = "Classic"
+        RecentFileCountSpin.Value = 8
         MoveDownButton.PerformClick()
     End Sub
 

@@ -38,7 +38,7 @@ Partial Public Class frmOptions
         Me.Label31 = New System.Windows.Forms.Label()
         Me.RoundingTypeCombo = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.BrowseButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.ThresholdSpin = New DevExpress.XtraEditors.SpinEdit()
+        Me.PrecisionSpin = New DevExpress.XtraEditors.SpinEdit()
         Me.ShortcutLabel = New System.Windows.Forms.Label()
         Me.GeneralCaptionLabel = New System.Windows.Forms.Label()
         Me.TitleLabel = New System.Windows.Forms.Label()
@@ -64,22 +64,22 @@ Partial Public Class frmOptions
         Me.ThemeHintLabel = New System.Windows.Forms.Label()
         Me.AdvancedHeaderLabel = New System.Windows.Forms.Label()
         Me.AdvancedCaptionLabel = New System.Windows.Forms.Label()
-        Me.SourceCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.QualityCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.ChannelCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.SampleRateCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.BitrateCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.CodecCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.ContainerCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.ProfileCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.PresetCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.DeviceCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.EncoderCombo = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.OutputCombo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite1Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite2Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite3Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite4Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite5Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite6Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite7Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite8Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite9Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite10Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite11Combo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Favourite12Combo = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.FontScrollPanel = New DevExpress.XtraEditors.XtraScrollableControl()
         Me.SaveButton = New DevExpress.XtraEditors.SimpleButton()
         Me.FontPreviewLabel = New System.Windows.Forms.Label()
-        Me.ApplyButton = New System.Windows.Forms.Button()
+        Me.ResultFontButton = New System.Windows.Forms.Button()
         Me.ApplyStatusLabel = New System.Windows.Forms.Label()
         Me.PathScrollPanel = New DevExpress.XtraEditors.XtraScrollableControl()
         Me.PathHeaderLabel = New System.Windows.Forms.Label()
@@ -90,13 +90,13 @@ Partial Public Class frmOptions
         Me.PathListScrollPanel = New DevExpress.XtraEditors.XtraScrollableControl()
         Me.LocaleNoteLabel = New System.Windows.Forms.Label()
         Me.LocaleHintLabel = New System.Windows.Forms.Label()
-        Me.QueueSpin = New DevExpress.XtraEditors.SpinEdit()
+        Me.RecentFileCountSpin = New DevExpress.XtraEditors.SpinEdit()
         Me.LocaleLabel = New System.Windows.Forms.Label()
         Me.HelpLabel = New System.Windows.Forms.Label()
-        Me.LocaleCombo = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.ThemeCombo = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.PreviewCaptionLabel = New System.Windows.Forms.Label()
         Me.PreviewNoteLabel = New System.Windows.Forms.Label()
-        Me.EnableCheck = New DevExpress.XtraEditors.CheckEdit()
+        Me.CheckForUpdatesCheck = New DevExpress.XtraEditors.CheckEdit()
         Me.PathListHeaderLabel = New System.Windows.Forms.Label()
         Me.PathListResetButton = New DevExpress.XtraEditors.SimpleButton()
         Me.FontPanel = New System.Windows.Forms.Panel()
@@ -112,30 +112,30 @@ Partial Public Class frmOptions
         Me.GeneralScrollPanel.SuspendLayout()
         CType(Me.UnitDisplayStyleCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RoundingTypeCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ThresholdSpin.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PrecisionSpin.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.FormatPanel.SuspendLayout()
         Me.AdvancedScrollPanel.SuspendLayout()
-        CType(Me.SourceCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.QualityCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ChannelCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SampleRateCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.BitrateCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CodecCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ContainerCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ProfileCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PresetCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.DeviceCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.EncoderCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.OutputCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite1Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite2Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite3Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite4Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite5Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite6Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite7Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite8Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite9Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite10Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite11Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Favourite12Combo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.FontScrollPanel.SuspendLayout()
         Me.PathScrollPanel.SuspendLayout()
         CType(Me.LogMemo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.FormatScrollPanel.SuspendLayout()
         CType(Me.ErrorMemo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.PathListScrollPanel.SuspendLayout()
-        CType(Me.QueueSpin.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LocaleCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.EnableCheck.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RecentFileCountSpin.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ThemeCombo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CheckForUpdatesCheck.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.FontPanel.SuspendLayout()
         CType(Me.NotesMemo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ButtonPanel.SuspendLayout()
@@ -166,7 +166,7 @@ Partial Public Class frmOptions
         Me.GeneralScrollPanel.Controls.Add(Me.Label31)
         Me.GeneralScrollPanel.Controls.Add(Me.RoundingTypeCombo)
         Me.GeneralScrollPanel.Controls.Add(Me.BrowseButton)
-        Me.GeneralScrollPanel.Controls.Add(Me.ThresholdSpin)
+        Me.GeneralScrollPanel.Controls.Add(Me.PrecisionSpin)
         Me.GeneralScrollPanel.Controls.Add(Me.ShortcutLabel)
         Me.GeneralScrollPanel.Controls.Add(Me.GeneralHeaderLabel)
         Me.GeneralScrollPanel.Controls.Add(Me.GeneralCaptionLabel)
@@ -247,18 +247,18 @@ Partial Public Class frmOptions
         Me.BrowseButton.Text = "Reset Settings"
         Me.BrowseButton.ToolTipIconType = DevExpress.Utils.ToolTipIconType.Information
         '
-        'ThresholdSpin
+        'PrecisionSpin
         '
-        Me.ThresholdSpin.EditValue = New Decimal(New Integer() {4, 0, 0, 0})
-        Me.ThresholdSpin.Location = New System.Drawing.Point(32, 60)
-        Me.ThresholdSpin.Name = "Spin_CRTL"
-        Me.ThresholdSpin.Properties.Appearance.Options.UseTextOptions = True
-        Me.ThresholdSpin.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        Me.ThresholdSpin.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.ThresholdSpin.Properties.Mask.EditMask = "D"
-        Me.ThresholdSpin.Properties.MaxValue = New Decimal(New Integer() {15, 0, 0, 0})
-        Me.ThresholdSpin.Size = New System.Drawing.Size(39, 20)
-        Me.ThresholdSpin.TabIndex = 29
+        Me.PrecisionSpin.EditValue = New Decimal(New Integer() {4, 0, 0, 0})
+        Me.PrecisionSpin.Location = New System.Drawing.Point(32, 60)
+        Me.PrecisionSpin.Name = "Spin_CRTL"
+        Me.PrecisionSpin.Properties.Appearance.Options.UseTextOptions = True
+        Me.PrecisionSpin.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
+        Me.PrecisionSpin.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.PrecisionSpin.Properties.Mask.EditMask = "D"
+        Me.PrecisionSpin.Properties.MaxValue = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.PrecisionSpin.Size = New System.Drawing.Size(39, 20)
+        Me.PrecisionSpin.TabIndex = 29
         '
         'ShortcutLabel
         '
@@ -381,18 +381,18 @@ Partial Public Class frmOptions
         Me.AdvancedScrollPanel.Controls.Add(Me.ThemeHintLabel)
         Me.AdvancedScrollPanel.Controls.Add(Me.AdvancedHeaderLabel)
         Me.AdvancedScrollPanel.Controls.Add(Me.AdvancedCaptionLabel)
-        Me.AdvancedScrollPanel.Controls.Add(Me.SourceCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.QualityCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.ChannelCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.SampleRateCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.BitrateCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.CodecCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.ContainerCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.ProfileCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.PresetCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.DeviceCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.EncoderCombo)
-        Me.AdvancedScrollPanel.Controls.Add(Me.OutputCombo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite1Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite2Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite3Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite4Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite5Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite6Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite7Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite8Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite9Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite10Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite11Combo)
+        Me.AdvancedScrollPanel.Controls.Add(Me.Favourite12Combo)
         Me.AdvancedScrollPanel.Location = New System.Drawing.Point(0, 0)
         Me.AdvancedScrollPanel.Name = StringTable.LookupString(73434804)
         Me.AdvancedScrollPanel.Size = New System.Drawing.Size(440, 273)
@@ -571,125 +571,125 @@ Partial Public Class frmOptions
         Me.AdvancedCaptionLabel.TabIndex = 1
         Me.AdvancedCaptionLabel.Text = StringTable.LookupString(73435695)
         '
-        'SourceCombo
+        'Favourite1Combo
         '
-        Me.SourceCombo.Location = New System.Drawing.Point(200, 125)
-        Me.SourceCombo.Name = StringTable.LookupString(73434116)
-        Me.SourceCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.SourceCombo.Properties.Sorted = True
-        Me.SourceCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.SourceCombo.Size = New System.Drawing.Size(138, 20)
-        Me.SourceCombo.TabIndex = 0
+        Me.Favourite1Combo.Location = New System.Drawing.Point(200, 125)
+        Me.Favourite1Combo.Name = StringTable.LookupString(73434116)
+        Me.Favourite1Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite1Combo.Properties.Sorted = True
+        Me.Favourite1Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite1Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite1Combo.TabIndex = 0
         '
-        'QualityCombo
+        'Favourite2Combo
         '
-        Me.QualityCombo.Location = New System.Drawing.Point(200, 156)
-        Me.QualityCombo.Name = StringTable.LookupString(73434120)
-        Me.QualityCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.QualityCombo.Properties.Sorted = True
-        Me.QualityCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.QualityCombo.Size = New System.Drawing.Size(138, 20)
-        Me.QualityCombo.TabIndex = 1
+        Me.Favourite2Combo.Location = New System.Drawing.Point(200, 156)
+        Me.Favourite2Combo.Name = StringTable.LookupString(73434120)
+        Me.Favourite2Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite2Combo.Properties.Sorted = True
+        Me.Favourite2Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite2Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite2Combo.TabIndex = 1
         '
-        'ChannelCombo
+        'Favourite3Combo
         '
-        Me.ChannelCombo.Location = New System.Drawing.Point(200, 187)
-        Me.ChannelCombo.Name = StringTable.LookupString(73434140)
-        Me.ChannelCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.ChannelCombo.Properties.Sorted = True
-        Me.ChannelCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.ChannelCombo.Size = New System.Drawing.Size(138, 20)
-        Me.ChannelCombo.TabIndex = 3
+        Me.Favourite3Combo.Location = New System.Drawing.Point(200, 187)
+        Me.Favourite3Combo.Name = StringTable.LookupString(73434140)
+        Me.Favourite3Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite3Combo.Properties.Sorted = True
+        Me.Favourite3Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite3Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite3Combo.TabIndex = 3
         '
-        'SampleRateCombo
+        'Favourite4Combo
         '
-        Me.SampleRateCombo.Location = New System.Drawing.Point(200, 218)
-        Me.SampleRateCombo.Name = StringTable.LookupString(73434144)
-        Me.SampleRateCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.SampleRateCombo.Properties.Sorted = True
-        Me.SampleRateCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.SampleRateCombo.Size = New System.Drawing.Size(138, 20)
-        Me.SampleRateCombo.TabIndex = 4
+        Me.Favourite4Combo.Location = New System.Drawing.Point(200, 218)
+        Me.Favourite4Combo.Name = StringTable.LookupString(73434144)
+        Me.Favourite4Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite4Combo.Properties.Sorted = True
+        Me.Favourite4Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite4Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite4Combo.TabIndex = 4
         '
-        'BitrateCombo
+        'Favourite5Combo
         '
-        Me.BitrateCombo.Location = New System.Drawing.Point(200, 249)
-        Me.BitrateCombo.Name = StringTable.LookupString(73434164)
-        Me.BitrateCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.BitrateCombo.Properties.Sorted = True
-        Me.BitrateCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.BitrateCombo.Size = New System.Drawing.Size(138, 20)
-        Me.BitrateCombo.TabIndex = 5
+        Me.Favourite5Combo.Location = New System.Drawing.Point(200, 249)
+        Me.Favourite5Combo.Name = StringTable.LookupString(73434164)
+        Me.Favourite5Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite5Combo.Properties.Sorted = True
+        Me.Favourite5Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite5Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite5Combo.TabIndex = 5
         '
-        'CodecCombo
+        'Favourite6Combo
         '
-        Me.CodecCombo.Location = New System.Drawing.Point(200, 280)
-        Me.CodecCombo.Name = StringTable.LookupString(73434168)
-        Me.CodecCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.CodecCombo.Properties.Sorted = True
-        Me.CodecCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.CodecCombo.Size = New System.Drawing.Size(138, 20)
-        Me.CodecCombo.TabIndex = 6
+        Me.Favourite6Combo.Location = New System.Drawing.Point(200, 280)
+        Me.Favourite6Combo.Name = StringTable.LookupString(73434168)
+        Me.Favourite6Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite6Combo.Properties.Sorted = True
+        Me.Favourite6Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite6Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite6Combo.TabIndex = 6
         '
-        'ContainerCombo
+        'Favourite7Combo
         '
-        Me.ContainerCombo.Location = New System.Drawing.Point(200, 311)
-        Me.ContainerCombo.Name = StringTable.LookupString(73434188)
-        Me.ContainerCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.ContainerCombo.Properties.Sorted = True
-        Me.ContainerCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.ContainerCombo.Size = New System.Drawing.Size(138, 20)
-        Me.ContainerCombo.TabIndex = 7
+        Me.Favourite7Combo.Location = New System.Drawing.Point(200, 311)
+        Me.Favourite7Combo.Name = StringTable.LookupString(73434188)
+        Me.Favourite7Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite7Combo.Properties.Sorted = True
+        Me.Favourite7Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite7Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite7Combo.TabIndex = 7
         '
-        'ProfileCombo
+        'Favourite8Combo
         '
-        Me.ProfileCombo.Location = New System.Drawing.Point(200, 342)
-        Me.ProfileCombo.Name = StringTable.LookupString(73434192)
-        Me.ProfileCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.ProfileCombo.Properties.Sorted = True
-        Me.ProfileCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.ProfileCombo.Size = New System.Drawing.Size(138, 20)
-        Me.ProfileCombo.TabIndex = 8
+        Me.Favourite8Combo.Location = New System.Drawing.Point(200, 342)
+        Me.Favourite8Combo.Name = StringTable.LookupString(73434192)
+        Me.Favourite8Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite8Combo.Properties.Sorted = True
+        Me.Favourite8Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite8Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite8Combo.TabIndex = 8
         '
-        'PresetCombo
+        'Favourite9Combo
         '
-        Me.PresetCombo.Location = New System.Drawing.Point(200, 373)
-        Me.PresetCombo.Name = StringTable.LookupString(73434212)
-        Me.PresetCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.PresetCombo.Properties.Sorted = True
-        Me.PresetCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.PresetCombo.Size = New System.Drawing.Size(138, 20)
-        Me.PresetCombo.TabIndex = 9
+        Me.Favourite9Combo.Location = New System.Drawing.Point(200, 373)
+        Me.Favourite9Combo.Name = StringTable.LookupString(73434212)
+        Me.Favourite9Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite9Combo.Properties.Sorted = True
+        Me.Favourite9Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite9Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite9Combo.TabIndex = 9
         '
-        'DeviceCombo
+        'Favourite10Combo
         '
-        Me.DeviceCombo.Location = New System.Drawing.Point(200, 404)
-        Me.DeviceCombo.Name = StringTable.LookupString(73434216)
-        Me.DeviceCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.DeviceCombo.Properties.Sorted = True
-        Me.DeviceCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.DeviceCombo.Size = New System.Drawing.Size(138, 20)
-        Me.DeviceCombo.TabIndex = 10
+        Me.Favourite10Combo.Location = New System.Drawing.Point(200, 404)
+        Me.Favourite10Combo.Name = StringTable.LookupString(73434216)
+        Me.Favourite10Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite10Combo.Properties.Sorted = True
+        Me.Favourite10Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite10Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite10Combo.TabIndex = 10
         '
-        'EncoderCombo
+        'Favourite11Combo
         '
-        Me.EncoderCombo.Location = New System.Drawing.Point(200, 435)
-        Me.EncoderCombo.Name = StringTable.LookupString(73434237)
-        Me.EncoderCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.EncoderCombo.Properties.Sorted = True
-        Me.EncoderCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.EncoderCombo.Size = New System.Drawing.Size(138, 20)
-        Me.EncoderCombo.TabIndex = 11
+        Me.Favourite11Combo.Location = New System.Drawing.Point(200, 435)
+        Me.Favourite11Combo.Name = StringTable.LookupString(73434237)
+        Me.Favourite11Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite11Combo.Properties.Sorted = True
+        Me.Favourite11Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite11Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite11Combo.TabIndex = 11
         '
-        'OutputCombo
+        'Favourite12Combo
         '
-        Me.OutputCombo.Location = New System.Drawing.Point(200, 466)
-        Me.OutputCombo.Name = StringTable.LookupString(73434498)
-        Me.OutputCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.OutputCombo.Properties.Sorted = True
-        Me.OutputCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.OutputCombo.Size = New System.Drawing.Size(138, 20)
-        Me.OutputCombo.TabIndex = 12
+        Me.Favourite12Combo.Location = New System.Drawing.Point(200, 466)
+        Me.Favourite12Combo.Name = StringTable.LookupString(73434498)
+        Me.Favourite12Combo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.Favourite12Combo.Properties.Sorted = True
+        Me.Favourite12Combo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.Favourite12Combo.Size = New System.Drawing.Size(138, 20)
+        Me.Favourite12Combo.TabIndex = 12
         '
         'FontScrollPanel
         '
@@ -700,7 +700,7 @@ Partial Public Class frmOptions
         Me.FontScrollPanel.Appearance.Options.UseBackColor = True
         Me.FontScrollPanel.Controls.Add(Me.SaveButton)
         Me.FontScrollPanel.Controls.Add(Me.FontPreviewLabel)
-        Me.FontScrollPanel.Controls.Add(Me.ApplyButton)
+        Me.FontScrollPanel.Controls.Add(Me.ResultFontButton)
         Me.FontScrollPanel.Controls.Add(Me.ApplyStatusLabel)
         Me.FontScrollPanel.Location = New System.Drawing.Point(0, 0)
         Me.FontScrollPanel.Name = StringTable.LookupString(73434519)
@@ -731,18 +731,18 @@ Partial Public Class frmOptions
         Me.FontPreviewLabel.TabIndex = 1
         Me.FontPreviewLabel.Text = StringTable.LookupString(73435721)
         '
-        'ApplyButton
+        'ResultFontButton
         '
-        Me.ApplyButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ApplyButton.BackColor = System.Drawing.Color.White
-        Me.ApplyButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ApplyButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ApplyButton.Location = New System.Drawing.Point(33, 57)
-        Me.ApplyButton.Name = StringTable.LookupString(73434613)
-        Me.ApplyButton.Size = New System.Drawing.Size(134, 25)
-        Me.ApplyButton.TabIndex = 12
-        Me.ApplyButton.Text = StringTable.LookupString(73434369)
-        Me.ApplyButton.UseVisualStyleBackColor = False
+        Me.ResultFontButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.ResultFontButton.BackColor = System.Drawing.Color.White
+        Me.ResultFontButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ResultFontButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ResultFontButton.Location = New System.Drawing.Point(33, 57)
+        Me.ResultFontButton.Name = StringTable.LookupString(73434613)
+        Me.ResultFontButton.Size = New System.Drawing.Size(134, 25)
+        Me.ResultFontButton.TabIndex = 12
+        Me.ResultFontButton.Text = StringTable.LookupString(73434369)
+        Me.ResultFontButton.UseVisualStyleBackColor = False
         '
         'ApplyStatusLabel
         '
@@ -844,13 +844,13 @@ Partial Public Class frmOptions
         Me.PathListScrollPanel.Appearance.Options.UseBackColor = True
         Me.PathListScrollPanel.Controls.Add(Me.LocaleNoteLabel)
         Me.PathListScrollPanel.Controls.Add(Me.LocaleHintLabel)
-        Me.PathListScrollPanel.Controls.Add(Me.QueueSpin)
+        Me.PathListScrollPanel.Controls.Add(Me.RecentFileCountSpin)
         Me.PathListScrollPanel.Controls.Add(Me.LocaleLabel)
         Me.PathListScrollPanel.Controls.Add(Me.HelpLabel)
-        Me.PathListScrollPanel.Controls.Add(Me.LocaleCombo)
+        Me.PathListScrollPanel.Controls.Add(Me.ThemeCombo)
         Me.PathListScrollPanel.Controls.Add(Me.PreviewCaptionLabel)
         Me.PathListScrollPanel.Controls.Add(Me.PreviewNoteLabel)
-        Me.PathListScrollPanel.Controls.Add(Me.EnableCheck)
+        Me.PathListScrollPanel.Controls.Add(Me.CheckForUpdatesCheck)
         Me.PathListScrollPanel.Controls.Add(Me.PathListHeaderLabel)
         Me.PathListScrollPanel.Controls.Add(Me.PathListResetButton)
         Me.PathListScrollPanel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -881,18 +881,18 @@ Partial Public Class frmOptions
         Me.LocaleHintLabel.TabIndex = 63
         Me.LocaleHintLabel.Text = "# of Item Lines to Extract:"
         '
-        'QueueSpin
+        'RecentFileCountSpin
         '
-        Me.QueueSpin.EditValue = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.QueueSpin.Location = New System.Drawing.Point(33, 119)
-        Me.QueueSpin.Name = StringTable.LookupString(73434099)
-        Me.QueueSpin.Properties.Appearance.Options.UseTextOptions = True
-        Me.QueueSpin.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
-        Me.QueueSpin.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.QueueSpin.Properties.Mask.EditMask = "D"
-        Me.QueueSpin.Properties.MaxValue = New Decimal(New Integer() {15, 0, 0, 0})
-        Me.QueueSpin.Size = New System.Drawing.Size(39, 20)
-        Me.QueueSpin.TabIndex = 62
+        Me.RecentFileCountSpin.EditValue = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.RecentFileCountSpin.Location = New System.Drawing.Point(33, 119)
+        Me.RecentFileCountSpin.Name = StringTable.LookupString(73434099)
+        Me.RecentFileCountSpin.Properties.Appearance.Options.UseTextOptions = True
+        Me.RecentFileCountSpin.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
+        Me.RecentFileCountSpin.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.RecentFileCountSpin.Properties.Mask.EditMask = "D"
+        Me.RecentFileCountSpin.Properties.MaxValue = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.RecentFileCountSpin.Size = New System.Drawing.Size(39, 20)
+        Me.RecentFileCountSpin.TabIndex = 62
         '
         'LocaleLabel
         '
@@ -914,15 +914,15 @@ Partial Public Class frmOptions
         Me.HelpLabel.TabIndex = 60
         Me.HelpLabel.Text = "The report will be displayed as a pivot table style report of the extracted items."
         '
-        'LocaleCombo
+        'ThemeCombo
         '
-        Me.LocaleCombo.Location = New System.Drawing.Point(32, 187)
-        Me.LocaleCombo.Name = StringTable.LookupString(73433241)
-        Me.LocaleCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.LocaleCombo.Properties.Sorted = True
-        Me.LocaleCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
-        Me.LocaleCombo.Size = New System.Drawing.Size(134, 20)
-        Me.LocaleCombo.TabIndex = 59
+        Me.ThemeCombo.Location = New System.Drawing.Point(32, 187)
+        Me.ThemeCombo.Name = StringTable.LookupString(73433241)
+        Me.ThemeCombo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ThemeCombo.Properties.Sorted = True
+        Me.ThemeCombo.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+        Me.ThemeCombo.Size = New System.Drawing.Size(134, 20)
+        Me.ThemeCombo.TabIndex = 59
         '
         'PreviewCaptionLabel
         '
@@ -943,17 +943,17 @@ Partial Public Class frmOptions
         Me.PreviewNoteLabel.Text = "All shown records will be displayed with searchable text alongside the filters of" & _
             " other shown columns."
         '
-        'EnableCheck
+        'CheckForUpdatesCheck
         '
-        Me.EnableCheck.Location = New System.Drawing.Point(30, 54)
-        Me.EnableCheck.Name = StringTable.LookupString(73433092)
-        Me.EnableCheck.Properties.Appearance.Font = New System.Drawing.Font(StringTable.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Bold)
-        Me.EnableCheck.Properties.Appearance.ForeColor = System.Drawing.Color.Black
-        Me.EnableCheck.Properties.Appearance.Options.UseFont = True
-        Me.EnableCheck.Properties.Appearance.Options.UseForeColor = True
-        Me.EnableCheck.Properties.Caption = StringTable.LookupString(73433117)
-        Me.EnableCheck.Size = New System.Drawing.Size(231, 19)
-        Me.EnableCheck.TabIndex = 57
+        Me.CheckForUpdatesCheck.Location = New System.Drawing.Point(30, 54)
+        Me.CheckForUpdatesCheck.Name = StringTable.LookupString(73433092)
+        Me.CheckForUpdatesCheck.Properties.Appearance.Font = New System.Drawing.Font(StringTable.LookupString(73616067), 8.25!, System.Drawing.FontStyle.Bold)
+        Me.CheckForUpdatesCheck.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.CheckForUpdatesCheck.Properties.Appearance.Options.UseFont = True
+        Me.CheckForUpdatesCheck.Properties.Appearance.Options.UseForeColor = True
+        Me.CheckForUpdatesCheck.Properties.Caption = StringTable.LookupString(73433117)
+        Me.CheckForUpdatesCheck.Size = New System.Drawing.Size(231, 19)
+        Me.CheckForUpdatesCheck.TabIndex = 57
         '
         'PathListHeaderLabel
         '
@@ -1137,22 +1137,22 @@ Partial Public Class frmOptions
         Me.GeneralScrollPanel.PerformLayout()
         CType(Me.UnitDisplayStyleCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RoundingTypeCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ThresholdSpin.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PrecisionSpin.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.FormatPanel.ResumeLayout(False)
         Me.AdvancedScrollPanel.ResumeLayout(False)
         Me.AdvancedScrollPanel.PerformLayout()
-        CType(Me.SourceCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.QualityCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ChannelCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SampleRateCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BitrateCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CodecCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ContainerCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ProfileCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PresetCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.DeviceCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.EncoderCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.OutputCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite1Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite2Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite3Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite4Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite5Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite6Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite7Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite8Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite9Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite10Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite11Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Favourite12Combo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.FontScrollPanel.ResumeLayout(False)
         Me.FontScrollPanel.PerformLayout()
         Me.PathScrollPanel.ResumeLayout(False)
@@ -1163,9 +1163,9 @@ Partial Public Class frmOptions
         CType(Me.ErrorMemo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.PathListScrollPanel.ResumeLayout(False)
         Me.PathListScrollPanel.PerformLayout()
-        CType(Me.QueueSpin.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LocaleCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.EnableCheck.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RecentFileCountSpin.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ThemeCombo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CheckForUpdatesCheck.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.FontPanel.ResumeLayout(False)
         Me.FontPanel.PerformLayout()
         CType(Me.NotesMemo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
