@@ -94,12 +94,9 @@ Public Class EventLog
     ''' DataStore, so it must not change after registration.
     ''' </summary>
     Public Sub New(ByVal name As String)
-        m_id = rng.Next(1, 10000)
-        If DataStore IsNot Nothing Then
-            Do While DataStore.EventLogs.Exists(Function(s As EventLog) s.ID = m_id)
-                m_id = rng.Next(1, 10000)
-            Loop
-        End If
+        Do
+            m_id = rng.Next(1, 10000)
+        Loop While DataStore IsNot Nothing AndAlso DataStore.EventLogs.Exists(Function(s As EventLog) s.ID = m_id)
         Me.Name = name
         ' Registration happens only here. The Log methods require DataStore to be set and to hold
         ' an entry with this ID.

@@ -26,9 +26,6 @@ Public Module TemplateHelper
     ''' </summary>
     Private templateName As String = StringTable.LookupString(73452893)
 
-    ' True when the last doSaveTemplate call wrote its file.
-    Private lastSaveSucceeded As Boolean = False
-
 #Region " Save Template "
     Private Function GetTemplateName() As String
         Return templateName
@@ -81,12 +78,9 @@ Public Module TemplateHelper
             End Try
         End If
 
-        ' Save the templateEditor.rteTemplateEditor.Rtf file
-        doSaveTemplate(frmTemplateEditor, Path.Combine(currFileSavePath, GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text)
-
-        ' These run only if doSaveTemplate wrote the file, so the editor is marked unmodified
+        ' Save the templateEditor.rteTemplateEditor.Rtf file. The editor is marked unmodified
         ' only after a successful save.
-        If lastSaveSucceeded Then
+        If doSaveTemplate(frmTemplateEditor, Path.Combine(currFileSavePath, GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text) Then
             frmTemplateEditor.rteTemplateEditor.DeselectAll()
             frmTemplateEditor.rteTemplateEditor.Modified = False
         End If
@@ -106,29 +100,25 @@ Public Module TemplateHelper
         End If
 
         ' Save the templateEditor.rteTemplateEditor.Rtf file
-        doSaveTemplate(frmTemplateEditor, Path.Combine(Globals.GetTemplatesFolder(), GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text)
-
-        If lastSaveSucceeded Then
+        If doSaveTemplate(frmTemplateEditor, Path.Combine(Globals.GetTemplatesFolder(), GetTemplateName()), textAsRtf, frmTemplateEditor.rteTemplateEditor.Text) Then
             frmTemplateEditor.rteTemplateEditor.DeselectAll()
             frmTemplateEditor.rteTemplateEditor.Modified = False
         End If
     End Sub
 
-    ' Handles the saving of the template files
-    Private Sub doSaveTemplate(ByVal frmTemplateEditor As frmTemplateEditor, ByVal fileName As String, ByVal rtfData As String, ByVal txtTemplateData As String)
-        lastSaveSucceeded = False
+    ' Handles the saving of the template files; True once the file is written.
+    Private Function doSaveTemplate(ByVal frmTemplateEditor As frmTemplateEditor, ByVal fileName As String, ByVal rtfData As String, ByVal txtTemplateData As String) As Boolean
         Try
             ' The StreamWriter replaces any existing file of the same name without asking.
             Dim f1 As StreamWriter = New StreamWriter(fileName)
             f1.Write(rtfData)
             f1.Close()
             f1 = Nothing
-            lastSaveSucceeded = True
         Catch fileEx As Exception
             XtraMessageBox.Show(StringTable.LookupString(73411678), StringTable.LookupString(73413465), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' This returns before the buttons are turned back on. After a failed save, controls
             ' that doNewTemplateFile turned off stay off.
-            Return
+            Return False
         End Try
 
         ' A successful save is the point that turns back on the controls that doNewTemplateFile
@@ -162,7 +152,8 @@ Public Module TemplateHelper
             ' Error loading template, so lets do nothing.
         End Try
 
-    End Sub
+        Return True
+    End Function
 
 #End Region
 
