@@ -93,6 +93,21 @@ Public Class SettingsTests
         Assert.Equal(Globals.RoundingType.DecimalPlaces, defaults.GetRoundingType())
     End Sub
 
+    ''' <summary>
+    ''' A settings file from elsewhere that holds types the program never stores is refused before
+    ''' any of them is built.
+    ''' </summary>
+    <Fact>
+    Public Sub AFileHoldingOtherTypesIsRefused()
+        Dim file As String = Path.GetTempFileName()
+        Using fs As Stream = IO.File.Create(file)
+            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Serialize(fs, New SortedSet(Of String) From {"F1"})
+        End Using
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() New BinaryFileStore(Of UCSettings)().Load(file, FileAccess.Read))
+        IO.File.Delete(file)
+    End Sub
+
     <Fact>
     Public Sub SavedSettingsAreLoadedBack()
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Path.GetTempPath(), "uc3-start-tests-" & Guid.NewGuid().ToString("N")))
