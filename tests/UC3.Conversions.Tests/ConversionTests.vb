@@ -93,6 +93,10 @@ Public Class ConversionTests
         Assert.Equal("0.75", CStr(Run("FractionsAndDecimals", "3/4", "Fraction", "Decimal")))
         Assert.Equal("3/4", CStr(Run("FractionsAndDecimals", "0.75", "Decimal", "Fraction")))
         Assert.Equal("0", CStr(Run("FractionsAndDecimals", "0", "Decimal", "Fraction")))
+        ' A large whole number takes one pass, not one for each whole number below it.
+        Dim large = Threading.Tasks.Task.Run(Function() CStr(Run("FractionsAndDecimals", "123456789012", "Decimal", "Fraction")))
+        Assert.True(large.Wait(TimeSpan.FromSeconds(30)), "The search for the fraction did not end.")
+        Assert.Equal("123456789012/1", large.Result)
     End Sub
 
     <Fact>

@@ -172,10 +172,12 @@ Namespace Conversions
 
 #Region " From Decimal "
         ''' <summary>
-        ''' Searches for n/d equal to the value. It raises the numerator while below the value,
-        ''' otherwise it moves to the next denominator with the nearest numerator. For 0.75 it tries
-        ''' 1/1, 2/2, 2/3, 3/3, then 3/4 and returns "3/4". The loop ends only on exact Double
-        ''' equality, so values needing large denominators take many passes.
+        ''' Searches for n/d equal to the value. While below the value it raises the numerator, at
+        ''' once to the last whole number of d-ths below it, so a large number takes no more passes
+        ''' than a small one. Otherwise it moves to the next denominator with the nearest
+        ''' numerator. For 0.75 it tries 1/1, 2/2, 2/3, 3/3, then 3/4 and returns "3/4". The loop
+        ''' ends only on exact Double equality, so values needing large denominators take many
+        ''' passes.
         ''' </summary>
         Function DecimalToFraction(ByVal theDecimal As Double, ByVal extra_output As Boolean) As String
             Try
@@ -186,7 +188,7 @@ Namespace Conversions
 
                 Do Until _current = theDecimal
                     If _current < theDecimal Then
-                        _numerator += 1
+                        _numerator = Math.Max(_numerator + 1, Math.Floor(theDecimal * _denominator))
                     Else
                         _denominator += 1
                         ' Assigning the Double product to a Long rounds to the nearest whole
