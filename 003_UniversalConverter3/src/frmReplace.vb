@@ -202,8 +202,9 @@ Public Class frmReplace
                     oCompMethod = StringComparison.OrdinalIgnoreCase
                 End If
 
-                '-- Try to find term after the last replacement
-                Dim intPosition As Integer = RichTextBox.Text.IndexOf(tbSearchTerm.Text, intStart, oCompMethod)
+                '-- Try to find term after the last replacement. An empty term would match at every
+                ' position and never run out, so it counts as not found.
+                Dim intPosition As Integer = If(tbSearchTerm.Text.Length = 0, -1, RichTextBox.Text.IndexOf(tbSearchTerm.Text, intStart, oCompMethod))
 
                 '-- Check to see if we have any results
                 If intPosition < 0 And bFoundWord = False Then  '-- no items found

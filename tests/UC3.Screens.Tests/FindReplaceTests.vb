@@ -69,10 +69,14 @@ Public Class FindReplaceTests
         Assert.Equal("cats, cats and cats", m_box.Text)
     End Sub
 
-    <Fact>
-    Public Sub ATermThatEqualsTheReplacementIsRefused()
+    ' A term that equals the replacement, and an empty term, each end in one message with the
+    ' text unchanged.
+    <Theory>
+    <InlineData("Cat ", "cat")>
+    <InlineData("", "cat")>
+    Public Sub ATermThatCannotBeReplacedIsRefused(ByVal term As String, ByVal replacement As String)
         m_box.Text = "cat"
-        Search("Cat ", "cat")
+        Search(term, replacement)
         Click("btnReplaceALl", Yes)
         Assert.Equal("cat", m_box.Text)
     End Sub
