@@ -15,6 +15,7 @@ Public Class frmMyNotes
     ''' </summary>
     Private Sub AddNote(sender As Object, e As EventArgs) Handles tsbSave.Click
         'Adds/replaces a Saved Note
+        Dim saved As Boolean = False
         If String.IsNullOrEmpty(m_CurrentNoteName) = True Then
             'New note to be saved
             Dim objModalForm As New frmNoteName
@@ -22,12 +23,14 @@ Public Class frmMyNotes
             Dim result As DialogResult = objModalForm.ShowDialog
             If result = Windows.Forms.DialogResult.OK Then
                 'Add (Save) new note
-                AddNote_InternalFunction(objModalForm.tbNoteName.Text.Trim)
+                saved = AddNote_InternalFunction(objModalForm.tbNoteName.Text.Trim)
             End If
         Else
             'Save Existed note
-            AddNote_InternalFunction(m_CurrentNoteName)
+            saved = AddNote_InternalFunction(m_CurrentNoteName)
         End If
+        ' Nothing was written: the edits stay in the editor and still count as changed.
+        If saved = False Then Exit Sub
         'Maintain Selected note if was selected
         Dim stOldName As String = m_CurrentNoteName
         ' FillListNotes clears the selection, and SelectedNoteChanged then empties
@@ -45,7 +48,7 @@ Public Class frmMyNotes
     ''' Shopping.note". The same pattern is rebuilt in select, delete and rename, and all of them
     ''' must stay in step.
     ''' </summary>
-    Private Sub AddNote_InternalFunction(ByVal NoteName As String)
+    Private Function AddNote_InternalFunction(ByVal NoteName As String) As Boolean
         'Create folder if not exist
         If Directory.Exists(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes")) = False Then
             My.Computer.FileSystem.CreateDirectory(Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "My Saved Notes"))
@@ -60,12 +63,14 @@ Public Class frmMyNotes
             ' The name is kept only after a successful write, so a failed save leaves the previous
             ' name in place.
             m_CurrentNoteName = NoteName
+            Return True
         Catch ex As Exception
             XtraMessageBox.Show("Unexpected error while saving note." & vbNewLine &
                                 "Perhaps access was denied to the file.",
                                 "Universal Converter 3", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Sub NewNote()
         'Opens a new blank note
@@ -169,7 +174,7 @@ Public Class frmMyNotes
 
     Private Sub SaveChanges(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         'On closing note, ask to save if needed
-        If tbNotes.IsModified = True AndAlso String.IsNullOrWhiteSpace(m_CurrentNoteName) = False Then
+        If tbNotes.IsModified = True Then
             Select Case XtraMessageBox.Show("Do you want to save the changes in your note?", "Universal Converter 3", MessageBoxButtons.YesNo)
                 Case Windows.Forms.DialogResult.Yes
                     'Save current note

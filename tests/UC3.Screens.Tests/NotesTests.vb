@@ -61,6 +61,20 @@ Public Class NotesTests
         Assert.False(File.Exists(Path.Combine(m_folder, "Note - " & m_name & ".note")))
     End Sub
 
+    ' A note never saved: cancelling its name keeps it counted as changed, so closing still asks,
+    ' and Yes saves it under the name then given.
+    <Fact>
+    Public Sub ANewNoteIsNotDroppedUnasked()
+        Answering(Sub() Member(Of ToolStripButton)(m_notes, "tsbNew").PerformClick())
+        Dim editor As TextBox = Member(Of TextBox)(m_notes, "tbNotes")
+        editor.Text = "new idea"
+        editor.Modified = True
+        Click("tsbSave")
+        Assert.True(editor.Modified)
+        Answering(Sub() m_notes.Close(), Yes, Named(m_name), Yes)
+        Assert.Equal("new idea", File.ReadAllText(Path.Combine(m_folder, "Note - " & m_name & ".note")))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(Path.Combine(m_folder, "Note - " & m_name & ".note"))
         Member(Of TextBox)(m_notes, "tbNotes").Modified = False
