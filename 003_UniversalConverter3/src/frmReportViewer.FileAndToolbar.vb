@@ -163,10 +163,15 @@ Partial Public Class frmReportViewer
 
                 ' StreamReader detects the encoding from a byte order mark and otherwise reads
                 ' UTF-8.
-                Using reader As New StreamReader(filename)
-                    GetReportTextBox.Text = reader.ReadToEnd()
-                    reader.Close()
-                End Using
+                Try
+                    Using reader As New StreamReader(filename)
+                        GetReportTextBox.Text = reader.ReadToEnd()
+                        reader.Close()
+                    End Using
+                Catch ex As IOException
+                    DevExpress.XtraEditors.XtraMessageBox.Show("Error: Unable to Open file.", "Universal Converter - Warning!", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End Try
                 ' Places the caret at the start with nothing selected, so the view opens at the
                 ' top.
                 GetReportTextBox.SelectionStart = 0
@@ -338,8 +343,8 @@ Partial Public Class frmReportViewer
 #Region " New "
 
     ''' <summary>
-    ''' When the text is modified, Yes clears it and No leaves everything unchanged. The path and
-    ''' caption are reset only when the text was cleared.
+    ''' When the text is modified, Yes saves it and clears it once saved, and No leaves everything
+    ''' unchanged. The path and caption are reset only when the text was cleared.
     ''' </summary>
     Private Sub OnNewClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click, ToolButton01.Click
         ' Prompt if the file has been modified
@@ -347,6 +352,9 @@ Partial Public Class frmReportViewer
             Dim dResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("You have altered the loaded view-settings of this form. Any changes did not affect any other part of the Universal Converter. Would you like to save your changes?", "Universal Converter - Warning!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If dResult = Windows.Forms.DialogResult.Yes Then
+                SaveDocument(False)
+                ' A cancelled or failed save leaves the text modified, and then it is kept.
+                If GetReportTextBox.Modified Then Exit Sub
                 With GetReportTextBox
                     .Rtf = String.Empty
                     .Text = String.Empty
@@ -381,14 +389,16 @@ Partial Public Class frmReportViewer
 #Region " Open "
 
     ''' <summary>
-    ''' Opening goes ahead only without changes or after Yes. No keeps the current text.
+    ''' Opening goes ahead only without changes or after Yes and a successful save. No keeps the
+    ''' current text.
     ''' </summary>
     Private Sub OnOpenClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click, ToolButton02.Click
         ' Prompt if the file has been modified
         If (GetReportTextBox.Modified) Then
             Dim dResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("You have altered the loaded view-settings of this form. Any changes did not affect any other part of the Universal Converter. Would you like to save your changes?", "Universal Converter - Warning!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If dResult = Windows.Forms.DialogResult.Yes Then
-                OpenDocument()
+                SaveDocument(False)
+                If Not GetReportTextBox.Modified Then OpenDocument()
             End If
         Else
             OpenDocument()
