@@ -169,9 +169,9 @@ Namespace Conversions
             info.SetSourceName(Me.Name)
             info.SetTargetName(details)
             info.SetOptions(GetConvertFromList.ToList)
-            ' The default item is matched by its trimmed unit symbol, not its display name.
-            ' Editing a unit text in the table can change which item is picked, or leave none.
-            info.SetItem(GetConversions.Find(Function(x) x.GetUnit().GetSymbol().Trim() = "Joule"))
+            ' The default item is the base unit, found by its name: several other items carry
+            ' "Joule" as their unit text.
+            info.SetItem(GetConversions.Find(Function(x) x.GetId() = "Joule"))
 
             Return info
         End Function

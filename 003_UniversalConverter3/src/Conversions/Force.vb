@@ -83,9 +83,9 @@ Namespace Conversions
             info.SetSourceName(Me.Name)
             info.SetTargetName(details)
             info.SetOptions(GetConvertFromList.ToList)
-            ' The default item is matched by its trimmed unit symbol, not its display name, so
-            ' editing a unit text in the table changes which item is picked.
-            info.SetItem(GetConversions.Find(Function(x) x.GetUnit().GetSymbol().Trim() = "Newton"))
+            ' The default item is the base unit, found by its name: other items carry
+            ' "Newton" as their unit text.
+            info.SetItem(GetConversions.Find(Function(x) x.GetId() = "Newton"))
 
             Return info
         End Function
