@@ -46,6 +46,8 @@ Public Class ConversionTests
     <InlineData("Temperature", "100", "celsius", "kelvin", 373.15)>
     <InlineData("Force", "1", "Pound Force (N)", "Newton (N)", 4.4482216152605)>
     <InlineData("FuelConsumption", "23.5214583", "Miles Per gallon (US) (mpg (US))", "Litre Per 100 Kilometers (l/ 100km)", 10.0)>
+    <InlineData("DataStorage", "1", "double word", "word", 2.0)>
+    <InlineData("DataStorage", "1", "quad word", "word", 4.0)>
     Public Sub ConvertsAKnownValue(name As String, data As String, convertFrom As String, convertTo As String, expected As Double)
         Dim actual = CDbl(Run(name, data, convertFrom, convertTo))
         Assert.True(Math.Abs(actual - expected) <= Math.Abs(expected) * 0.000001, String.Format("{0}: {1} {2} gave {3} {4}, expected {5}", name, data, convertFrom, actual, convertTo, expected))
@@ -86,6 +88,19 @@ Public Class ConversionTests
     Public Sub ShoeAndPaperSizes()
         Assert.Equal("7 1/2", Run("ShoeSizeFemale", "5", "UK", "USA"))
         Assert.Equal("Paper size A4 = mm: 210 x 297 = inches: 8.25 x 11.75", Run("PaperSizes", "", "A4", "Any"))
+        Assert.Equal("Paper size A = mm: 431.8 x 558.8 = inches: 17 x 22", Run("PaperSizes", "", "A", "Any"))
+        Assert.Equal("Paper size Photo 3Rx5 = mm: 89 x 127 = inches: 3.5 x 5", Run("PaperSizes", "", "Photo 3Rx5", "Any"))
+        Assert.Equal("Paper size Photo 5Rx7 = mm: 127 x 178 = inches: 5 x 7", Run("PaperSizes", "", "Photo 5Rx7", "Any"))
+    End Sub
+
+    ' The information on a category names its base unit: the item of that name, not another item
+    ' that carries the name as its unit text.
+    <Theory>
+    <InlineData("EnergyWork", "Joule")>
+    <InlineData("Force", "Newton")>
+    <InlineData("FlowRateVolume", "Cubic Meter per Second")>
+    Public Sub TheInformationNamesTheBaseUnit(name As String, baseUnit As String)
+        Assert.Equal(baseUnit, Make(name).GetConversionInfo().GetItem().GetId())
     End Sub
 
     <Fact>

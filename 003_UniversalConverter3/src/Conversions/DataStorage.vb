@@ -22,8 +22,8 @@ Public NotInheritable Class DataStorage
 		list.Add(New ConversionItem("octet", 8, Nothing))
 		list.Add(New ConversionItem("half-word", 16, Nothing))
 		list.Add(New ConversionItem("word", 32, Nothing))
-		list.Add(New ConversionItem("double word", 32, Nothing))
-		list.Add(New ConversionItem("quad word", 64, Nothing))
+		list.Add(New ConversionItem("double word", 64, Nothing))
+		list.Add(New ConversionItem("quad word", 128, Nothing))
 		list.Add(New ConversionItem("page", 4096, Nothing))
 		' Math.Pow returns a Double. 2^83 is about 9.7E+24, far past Long, and powers of two stay
 		' exact in a Double.

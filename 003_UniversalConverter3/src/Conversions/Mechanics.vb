@@ -465,11 +465,12 @@ Public NotInheritable Class VolumeCapacity
         Items.Add(New ConversionItem(StringTable.LookupString(73598739), 1233.481837548, CType(StringTable.LookupString(73598755), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598782), 1233.489238468, CType(StringTable.LookupString(73598755), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598802), 102.790153129, CType(StringTable.LookupString(73598818), Unit)))
-        ' 10.0, 1.0 and 0.1 step by tens. The next entry repeats 0.1 under another display string.
+        ' 10.0, 1.0 and 0.1 step by tens. The next entry has the factor that lookup 73570214 has
+        ' in VolumeLumber.
         Items.Add(New ConversionItem(StringTable.LookupString(73598845), 10.0, CType(StringTable.LookupString(73598093), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598097), 1.0, CType(StringTable.LookupString(73598117), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598127), 0.1, CType(StringTable.LookupString(73598143), Unit)))
-        Items.Add(New ConversionItem(StringTable.LookupString(73570214), 0.1, CType(StringTable.LookupString(73645149), Unit)))
+        Items.Add(New ConversionItem(StringTable.LookupString(73570214), 3.624556363, CType(StringTable.LookupString(73645149), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598146), 0.95392377, CType(Nothing, Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598164), 0.238480942, CType(Nothing, Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73598171), 0.002359737, CType(Nothing, Unit)))
@@ -847,8 +848,7 @@ Public NotInheritable Class VolumeLumber
         Items.Add(New ConversionItem(StringTable.LookupString(73629306), 0.002359737216, CType(StringTable.LookupString(73629579), Unit)))
         ' 2.359737216 is 1000 × 0.002359737216.
         Items.Add(New ConversionItem(StringTable.LookupString(73629598), 2.359737216, CType(StringTable.LookupString(73629616), Unit)))
-        ' Lookup 73570214 has factor 0.1 in VolumeCapacity. Factors belong to each class's own
-        ' list, so the same display string may scale differently here.
+        ' Lookup 73570214 has the same factor in VolumeCapacity.
         Items.Add(New ConversionItem(StringTable.LookupString(73570214), 3.624556363, CType(Nothing, Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73629636), 2.265347727, CType(StringTable.LookupString(73629648), Unit)))
         Items.Add(New ConversionItem(StringTable.LookupString(73629668), 0.453069545, CType(Nothing, Unit)))

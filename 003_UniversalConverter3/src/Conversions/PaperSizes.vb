@@ -138,8 +138,8 @@ Namespace Conversions
             'US sizes
             .Add(New PaperSize("Letter", 215.9, 279.4, 8.5, 11))
             .Add(New PaperSize("Legal", 215.9, 355.6, 8.5, 14))
-            .Add(New PaperSize("A", 538.8, 431.8, 17, 22))
-            .Add(New PaperSize("A1", 538.8, 863.6, 22, 34))
+            .Add(New PaperSize("A", 431.8, 558.8, 17, 22))
+            .Add(New PaperSize("A1", 558.8, 863.6, 22, 34))
             .Add(New PaperSize("A2", 863.6, 1117.6, 34, 44))
 
             ' Some entries give the longer side first. Convert prints the values in stored order,
@@ -181,8 +181,8 @@ Namespace Conversions
             .Add(New PaperSize("Business Card", 85.6, 53.98, 3.375, 2.125))
 
             'Photos
-            .Add(New PaperSize("Photo 3Rx5", 89, 51, 3.5, 2))
-            .Add(New PaperSize("Photo 5Rx7", 220, 110, 8.66, 4.33))
+            .Add(New PaperSize("Photo 3Rx5", 89, 127, 3.5, 5))
+            .Add(New PaperSize("Photo 5Rx7", 127, 178, 5, 7))
         End With
 
 
