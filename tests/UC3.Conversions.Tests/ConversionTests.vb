@@ -99,6 +99,7 @@ Public Class ConversionTests
     <InlineData("EnergyWork", "Joule")>
     <InlineData("Force", "Newton")>
     <InlineData("FlowRateVolume", "Cubic Meter per Second")>
+    <InlineData("PowerDensity", "Watt per square meter")>
     Public Sub TheInformationNamesTheBaseUnit(name As String, baseUnit As String)
         Assert.Equal(baseUnit, Make(name).GetConversionInfo().GetItem().GetId())
     End Sub

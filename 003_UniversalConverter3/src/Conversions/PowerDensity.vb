@@ -62,9 +62,9 @@ Namespace Conversions
             info.SetSourceName(Me.Name)
             info.SetTargetName(author_str)
             info.SetOptions(Me.GetConvertFromList.ToList)
-            ' Find yields the first match or Nothing. A rename of this unit makes the match fail
-            ' silently, and SetItem then gets Nothing.
-            info.SetItem(Me.GetConversionRatios.Find(Function(x) (x.GetUnit.GetName.Trim = "Watt per square meter")))
+            ' Find yields the first match or Nothing. The base unit is found by its name, as its
+            ' unit text is "Watt"; a rename of this unit makes the match fail silently.
+            info.SetItem(Me.GetConversionRatios.Find(Function(x) (x.GetId = "Watt per square meter")))
             Return info
         End Function
 
