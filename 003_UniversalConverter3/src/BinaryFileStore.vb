@@ -23,8 +23,8 @@ Public NotInheritable Class BinaryFileStore(Of T)
 
   ''' <summary>
   ''' Lets a file name only the program's own types and the framework types that they keep:
-  ''' collections, enums, fonts, versions, time zones and the delegates of the unit tables. Any other
-  ''' type is refused with a SerializationException before it is built.
+  ''' collections, enums, fonts, versions, time zones and the delegates of the unit tables. Any
+  ''' other type is refused with a SerializationException before it is built.
   ''' </summary>
   Private NotInheritable Class StoredTypeBinder
     Inherits SerializationBinder
