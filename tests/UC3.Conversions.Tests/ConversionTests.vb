@@ -45,6 +45,7 @@ Public Class ConversionTests
     <Theory>
     <InlineData("Temperature", "100", "celsius", "kelvin", 373.15)>
     <InlineData("Force", "1", "Pound Force (N)", "Newton (N)", 4.4482216152605)>
+    <InlineData("Force", "1", "Kilogram Force Meters Newton (m.N)", "Newton (N)", 9.80665)>
     <InlineData("FuelConsumption", "23.5214583", "Miles Per gallon (US) (mpg (US))", "Litre Per 100 Kilometers (l/ 100km)", 10.0)>
     <InlineData("DataStorage", "1", "double word", "word", 2.0)>
     <InlineData("DataStorage", "1", "quad word", "word", 4.0)>

@@ -29,7 +29,7 @@ Namespace Conversions
             items.Add(New ConversionItem("Pound", 4.4482216152605, CType("N", Unit)))
 
             'weight kgfc
-            items.Add(New ConversionItem("Kilogram Force Meters Newton", 9806.65, CType("m.N", Unit)))
+            items.Add(New ConversionItem("Kilogram Force Meters Newton", 9.80665, CType("m.N", Unit)))
 
             'dynamics
             items.Add(New ConversionItem("Kilonewton", 1000, CType("lbf", Unit)))
