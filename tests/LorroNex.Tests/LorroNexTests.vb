@@ -105,20 +105,25 @@ Public Class LorroNexTests
 
     <Fact>
     Public Sub ClicksOnAFormAreRecorded()
-        Dim frm As New Form With {.Name = "frmClicks", .Size = New Drawing.Size(300, 200)}
-        Dim btn As New Button With {.Name = "btnGo", .Location = New Drawing.Point(20, 30)}
-        frm.Controls.Add(btn)
-        ' A control on no form (as a context menu's item is) is clicked first.
-        Dim loose As New Panel With {.Name = "loose"}
-        ' Then two left-button-down messages pass through the message loop, and the form closes.
-        AddHandler frm.Shown, Sub()
-                                  PostMessage(loose.Handle, 513)
-                                  PostMessage(btn.Handle, 513)
-                                  PostMessage(btn.Handle, 513)
-                                  Dim closer As New Timer With {.Interval = 500, .Enabled = True}
-                                  AddHandler closer.Tick, Sub() frm.Close()
-                              End Sub
-        Dim u = Session(Sub() Application.Run(frm), clicks:=True)
+        ' The controls are made once the session has started, as under Mono a server call from a
+        ' thread that holds a form's synchronization context can wait for its reply until it times out.
+        Dim frm As Form = Nothing
+        Dim u = Session(Sub()
+                            frm = New Form With {.Name = "frmClicks", .Size = New Drawing.Size(300, 200)}
+                            Dim btn As New Button With {.Name = "btnGo", .Location = New Drawing.Point(20, 30)}
+                            frm.Controls.Add(btn)
+                            ' A control on no form (as a context menu's item is) is clicked first.
+                            Dim loose As New Panel With {.Name = "loose"}
+                            ' Then two left-button-down messages pass through the message loop, and the form closes.
+                            AddHandler frm.Shown, Sub()
+                                                      PostMessage(loose.Handle, 513)
+                                                      PostMessage(btn.Handle, 513)
+                                                      PostMessage(btn.Handle, 513)
+                                                      Dim closer As New Timer With {.Interval = 500, .Enabled = True}
+                                                      AddHandler closer.Tick, Sub() frm.Close()
+                                                  End Sub
+                            Application.Run(frm)
+                        End Sub, clicks:=True)
         Dim form = u.Forms.Single(Function(x) x.Name = "frmClicks")
         Assert.Equal(300, form.Size.Width)
         Assert.InRange(Drawing.Image.FromStream(New IO.MemoryStream(form.Screenshot)).Width, frm.ClientSize.Width, frm.Width)
